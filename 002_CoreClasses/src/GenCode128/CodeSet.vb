@@ -1,0 +1,7 @@
+Namespace GenCode128
+Public Enum CodeSet
+    CodeA
+    CodeB
+
+End Enum
+End Namespace

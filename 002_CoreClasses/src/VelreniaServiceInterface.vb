@@ -1,0 +1,6 @@
+Public Interface VelreniaServiceInterface
+
+    Sub Start()
+    Sub [Stop]()
+
+End Interface

@@ -1,0 +1,10 @@
+Public Enum direction
+    up
+    upRight
+    right
+    downRight
+    down
+    downLeft
+    left
+    upLeft
+End Enum

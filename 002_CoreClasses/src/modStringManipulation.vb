@@ -1,0 +1,87 @@
+Imports System.Text
+Imports System.Windows.Forms
+
+Public Module modStringManipulation
+
+    Function containsLeftMatch(ByVal theString As String, ByVal startingPoint As Long, ByVal searchingFor As String) As Boolean
+        Return Mid(theString, startingPoint, searchingFor.Length) = searchingFor
+    End Function
+
+    Public Function TrimAM(ByRef str_Renamed As String) As String
+        Dim start_Renamed As String = Left(str_Renamed, 1)
+        Dim end_Renamed As String = Right(str_Renamed, 1)
+
+        Do While start_Renamed = vbLf Or start_Renamed = vbCr Or start_Renamed = vbTab Or start_Renamed = vbBack Or start_Renamed = Chr(160) Or start_Renamed = "#" Or start_Renamed = "$" Or start_Renamed = "&" Or start_Renamed = "%"
+            str_Renamed = Mid(str_Renamed, 2)
+            start_Renamed = Left(str_Renamed, 1)
+        Loop
+
+        end_Renamed = Right(str_Renamed, 1)
+        Do While end_Renamed = vbLf Or end_Renamed = vbCr Or end_Renamed = vbTab Or end_Renamed = vbBack Or end_Renamed = Chr(160) Or end_Renamed = "#" Or end_Renamed = "$" Or end_Renamed = "&" Or end_Renamed = "%"
+            str_Renamed = Left(str_Renamed, Len(str_Renamed) - 1)
+            end_Renamed = Right(str_Renamed, 1)
+        Loop
+
+        TrimAM = str_Renamed
+
+    End Function
+
+    Public Function SaveTextToFile(ByVal strData As String, _
+   ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
+
+        Dim bAns As Boolean = False
+
+        Dim objReader As System.IO.StreamWriter
+
+        Try
+
+            objReader = New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.GetEncoding("UTF-8"))
+
+            objReader.Write(strData)
+
+            objReader.Close()
+
+            bAns = True
+
+        Catch Ex As Exception
+
+            ErrInfo = Ex.Message
+
+        End Try
+
+        Return bAns
+
+    End Function
+
+    Public Function integerToByteArraySlower(ByVal theInt As Integer) As Byte()
+        Dim theBytes(4) As Byte
+        theBytes(0) = theInt And &HFF
+        theBytes(1) = (theInt And &HFF00) >> 8
+        theBytes(2) = (theInt And &HFF0000) >> 16
+        theBytes(3) = (theInt And &HFF000000L) >> 24
+        Return theBytes
+
+    End Function
+    ''' <summary>Using the Methods that are defined within the  Bitconverter class to convert a integer to a byte array</summary>
+    ''' <remarks>Bitconverter is a quick way to convert a byte array to a integer</remarks>
+    Public Sub integerToByteArray(ByVal theInt As Integer, ByRef theBytes() As Byte)
+        theBytes = BitConverter.GetBytes(theInt)
+    End Sub
+    Public Function byteArrayToString(ByRef theBytes() As Byte) As String
+        Return theBytes.ToString
+    End Function
+    Function readRtfToString(ByVal path As String) As String
+        Try
+            Dim result As String = String.Empty
+            Dim rich As New RichTextBox()
+            Dim content As String = System.IO.File.ReadAllText(path)
+            rich.Rtf = content
+            Return rich.Text
+
+        Catch ex As Exception
+
+        End Try
+        Return Nothing
+    End Function
+
+End Module

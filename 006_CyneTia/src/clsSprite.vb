@@ -1,0 +1,2 @@
+Class clsSprite
+End Class

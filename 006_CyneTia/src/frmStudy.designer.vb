@@ -1,0 +1,51 @@
+Partial Class frmStudy
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnuUpload As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuDownUp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuGenerateHTML As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuGenerateMultiple As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHtml As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMaze As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTrivia As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuDecity As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTunnel As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuPing As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuGuess As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAddition As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSubtraction As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMultiplication As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuDivision As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMixed As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMathPractice As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuYourGame As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuMoreSoon As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuGames As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuQuickStart As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAnimated As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuBasic As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuWebsite As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuOnlineHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuFeedback As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents SupportCyneTiaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents btnAddQuestWelcome As Glass.GlassButton
+    Public WithEvents lblWelcome As System.Windows.Forms.Label
+    Public WithEvents lblFirstStep As System.Windows.Forms.Label
+    Public WithEvents lblCreateStudyFiles As System.Windows.Forms.Label
+    Public WithEvents Image1 As System.Windows.Forms.PictureBox
+    Public WithEvents txtAnswer As System.Windows.Forms.TextBox
+    Public WithEvents tmrAutoSave As System.Windows.Forms.Timer
+    Public WithEvents tmrTimes As System.Windows.Forms.Timer
+    Public WithEvents tmrTip As System.Windows.Forms.Timer
+    Public WithEvents txtQuestion As System.Windows.Forms.TextBox
+    Public WithEvents chkEnableVoice As System.Windows.Forms.CheckBox
+    Public WithEvents btnSkip As Glass.GlassButton
+    Public WithEvents btnNext As Glass.GlassButton
+    Public WithEvents btnVoice As Glass.GlassButton
+    Public WithEvents lblQuestion As System.Windows.Forms.Label
+    Public WithEvents imgStudyXlogo As System.Windows.Forms.PictureBox
+    Public WithEvents prtAveryBackside As System.Drawing.Printing.PrintDocument
+End Class
