@@ -99,8 +99,8 @@ Public Partial Class AutoSizeLabel
                     g.Dispose()
                 End If
             End Try
-            ' Set the calcualted font size!
-            Me.Font = New Font(Me.Font.FontFamily, CSng(miFontSize))
+            ' Set the calcualted font size! (Mono raises FontChanged even for an equal font, so only a new size is set.)
+            If Me.Font.Size <> miFontSize Then Me.Font = New Font(Me.Font.FontFamily, CSng(miFontSize))
         End If
     End Sub
 
