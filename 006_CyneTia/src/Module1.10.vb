@@ -8,11 +8,12 @@ Imports QuestionClass
 
 Partial Module Module1
 
-
-    Enum questionTypeEnum
-        FillInTheBlank = 1
-        MultipleChoice = 2
-    End Enum
+    ' Marks used by the translation script dump: a control whose Tag is cneverTranslate is listed
+    ' as untranslatable, and line breaks inside a text are written as cAttention.
+    Const cneverTranslate As String = "1"
+    Const cAttention As String = "\n"
+    Const cForms As String = "Forms: "
+    Const cTotalControls As String = ", total controls: "
 
     Structure controlTranslations
         Dim controlName As String

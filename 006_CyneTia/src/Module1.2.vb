@@ -10,7 +10,7 @@ Partial Module Module1
         For count As Long = 1 To questionCount
             ' Inside the text, each occurrence of the wrapping token is swapped for its escaped
             ' form before the field is wrapped. The importers turn that escaped form back.
-            Dim tempQuestion As String = Replace(list(count).axq, c.ar(-1384866241), c.ar(-1384866260))
+            Dim tempQuestion As String = Replace(list(count).questionText, c.ar(-1384866241), c.ar(-1384866260))
             Dim tempAnswer As String = Replace(list(count).answer, c.ar(-1384866241), c.ar(-1384866260))
             PrintLine(1, c.ar(-1384866241) & tempQuestion & c.ar(-1384885543) & tempAnswer & c.ar(-1384866241))
         Next count
@@ -22,7 +22,7 @@ Partial Module Module1
         Dim fileContent As String = String.Empty
 
         For count As Long = 1 To questionCount
-            Dim tempQuestion As String = Replace(dirtyString(list(count).axq), c.ar(-1384866241), c.ar(-1384866260))
+            Dim tempQuestion As String = Replace(dirtyString(list(count).questionText), c.ar(-1384866241), c.ar(-1384866260))
             Dim tempAnswer As String = Replace(dirtyString(list(count).answer), c.ar(-1384866241), c.ar(-1384866260))
             ' The whole export is built in memory and written once. Each entry becomes question,
             ' separator, answer and a record terminator.
@@ -424,7 +424,7 @@ Partial Module Module1
 
                     End If
 
-                    tempQuestion.axq = tempString(0)
+                    tempQuestion.questionText = tempString(0)
                     tempQuestion.answer = tempString(1)
 
                     tempQuestion.timesRight = 0
@@ -440,7 +440,7 @@ Partial Module Module1
         FileClose()
         ' The study form shows the first entry only when the import left at least one question.
         If questionCount >= 1 Then
-            OBVATO.[Global].StudyForm.txtQuestion.Text = list(1).axq
+            OBVATO.[Global].StudyForm.txtQuestion.Text = list(1).questionText
             currentPos = 1
         End If
 

@@ -127,7 +127,7 @@ Partial Module Module1
                     For Each tempNode As XmlNode In childnode.ChildNodes
                         Dim name As String = tempNode.Name
                         If name = "axQ" Then
-                            tempQuestion.axq = tempNode.InnerText
+                            tempQuestion.questionText = tempNode.InnerText
                         ElseIf name = "answer" Then
                             tempQuestion.answer = tempNode.InnerText
                         ElseIf name = "timesRight" Then
@@ -193,7 +193,7 @@ Partial Module Module1
                     For Each tempNode As XmlNode In childnode.ChildNodes
                         Dim name As String = tempNode.Name
                         If name = "axQ" Then
-                            tempQuestion.axq = tempNode.InnerText
+                            tempQuestion.questionText = tempNode.InnerText
                         ElseIf name = "answer" Then
                             tempQuestion.answer = tempNode.InnerText
                         ElseIf name = "timesRight" Then
@@ -277,7 +277,7 @@ Partial Module Module1
             pos = posNext
             If posStart > pos Then
                 pos = posStart
-                list(j).axq = extractText(content, searchString, openFile, posStart, pos)
+                list(j).questionText = extractText(content, searchString, openFile, posStart, pos)
                 pos = posStart
 
                 searchString = "<timesRight>"
@@ -384,7 +384,7 @@ Partial Module Module1
                 cleanString(temp1) 'When this application ran lineInput(1) would imput a chr(13) before first letter of the line (chr(10)?) For this reason we need to clean the first line
                 cleanString(temp2) 'the same as the rule on the line above has to be fixed here
 
-                list(I).axq = temp1 'update arrays
+                list(I).questionText = temp1 'update arrays
                 list(I).answer = temp2
                 list(I).timesRight = tempTimesRight
                 list(I).timesWrong = tempTimesWrong
@@ -397,7 +397,7 @@ Partial Module Module1
             FileClose(securityList)
 
             If questionCount >= 1 Then
-                StudyForm.txtQuestion.Text = list(1).axq
+                StudyForm.txtQuestion.Text = list(1).questionText
                 currentPos = 1
 
             End If

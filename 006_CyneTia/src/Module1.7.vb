@@ -48,7 +48,7 @@ Partial Module Module1
         PrintLine(1, CStr(vbTab) + "arrayOfAnswers = [")
         ' Questions are written in the shuffled order held in entries 1..questionCount.
         For timesThroughDeck = 1 To questionCount
-            PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).question) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """,")
+            PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """,")
         Next
         PrintLine(1, "];")
 
@@ -57,7 +57,7 @@ Partial Module Module1
 
         For timesThroughDeck = 1 To questionCount
 
-            PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).question) & """;")
+            PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """;")
             PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck - 1) & "];")
 
 
@@ -110,7 +110,7 @@ Partial Module Module1
                 'Figure out if answers are in right order or not
                 schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intRandomAnswers(timesThroughDeck), 4)
 
-                PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intRandomAnswers(timesThroughDeck)).question) & """, """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).answer) & """,")
+                PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).answer) & """,")
                 For timesThroughDeck2 = 1 To 4
                     PrintLine(1, CStr(vbTab) + CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """,")
                 Next
@@ -139,7 +139,7 @@ Partial Module Module1
 
                 schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intRandomAnswers(timesThroughDeck), 4)
 
-                PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).question) & """;")
+                PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """;")
 
                 For timesThroughDeck2 = 1 To 4
 
@@ -188,7 +188,7 @@ Partial Module Module1
             'Correct Answer.
             schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intCurrentDistractor(timesThroughDeck), 4)
 
-            x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).question) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
+            x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
 
             If timesThroughDeck = questionCount Then x = x.Replace(""";", """,")
             PrintLine(1, x)
@@ -246,7 +246,7 @@ Partial Module Module1
                 'Correct Answer.
                 schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intCurrentDistractor(timesThroughDeck), 4)
 
-                x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).question) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
+                x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
                 ' The closing "; of the final row becomes ", before the array is closed below.
                 If timesThroughDeck = questionCount Then x = x.Replace(""";", """,")
                 PrintLine(1, x)
@@ -312,7 +312,7 @@ Partial Module Module1
         ' Only multiple choice gives the choice form and only fill-in-blank gives the typed form.
         ' Both checked or neither checked fall to the random branch.
         If (multipleChoice And Not fillInBlank) Then
-            ansQuestion = dirtyString(list(currentPos).question, False)
+            ansQuestion = dirtyString(list(currentPos).questionText, False)
             currentAns = dirtyString(list(currentPos).answer, False)
 
             newForm = New frmAskQuestionMultiple(ansQuestion, currentAns, String.Empty, "0", False)
@@ -324,7 +324,7 @@ Partial Module Module1
 
         ElseIf (Not multipleChoice And fillInBlank) Then
 
-            ansQuestion = dirtyString(list(currentPos).question, False)
+            ansQuestion = dirtyString(list(currentPos).questionText, False)
 
             newForm2 = New frmAskQuestion(ansQuestion, String.Empty, "0", False)
 
@@ -338,7 +338,7 @@ Partial Module Module1
 
             If rndNum = 1 Then
 
-                ansQuestion = dirtyString(list(currentPos).question, False)
+                ansQuestion = dirtyString(list(currentPos).questionText, False)
                 currentAns = dirtyString(list(currentPos).answer, False)
 
                 newForm = New frmAskQuestionMultiple(ansQuestion, currentAns, String.Empty, "0", False)
@@ -349,7 +349,7 @@ Partial Module Module1
 
             Else
 
-                ansQuestion = dirtyString(list(currentPos).question, False)
+                ansQuestion = dirtyString(list(currentPos).questionText, False)
 
                 newForm2 = New frmAskQuestion(ansQuestion, String.Empty, "0", False)
 
@@ -367,7 +367,7 @@ Partial Module Module1
             ' Kept in a module field so code outside this call can read the last result.
             globalAskQuestionGotRightStorage = True
 
-            f2 = New frmCorrect(findBestTranslation("Correct", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).question, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False))
+            f2 = New frmCorrect(findBestTranslation("Correct", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False))
             f2.ShowDialog()
 
             list(currentPos).timesRight += 1
@@ -376,7 +376,7 @@ Partial Module Module1
             'incorrect, show both answers
             askAQuestion = False
             globalAskQuestionGotRightStorage = False
-            f2 = New frmCorrect(findBestTranslation("Incorrect", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).question, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False) & vbCrLf & findBestTranslation("Your answer: ", Nothing) & currentAns)
+            f2 = New frmCorrect(findBestTranslation("Incorrect", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False) & vbCrLf & findBestTranslation("Your answer: ", Nothing) & currentAns)
             f2.ShowDialog()
 
 

@@ -18,6 +18,10 @@ Imports System.Security.Principal
 Imports TXTextControl
 
 Partial Module Module1
+    ''' <summary>
+    ''' The extension of a study file.
+    ''' </summary>
+    Public Const Extension As String = ".stx"
 
     ''' <summary>
     ''' Returns the 1-based index of the next question for questionOrder 0 to 3, also storing it in
@@ -137,7 +141,7 @@ Partial Module Module1
     ''' </summary>
     Public Function addQuestion(ByRef axq As String, ByRef answer As String, Optional ByRef timesRight As Integer = Nothing, Optional ByRef timesWrong As Integer = Nothing, Optional ByVal extraSteps As List(Of extraStep) = Nothing, Optional ByVal refreshData As Boolean = True) As Long
         Dim q As question = New question
-        q.axq = axq
+        q.questionText = axq
         q.answer = answer
         q.timesRight = timesRight
         q.timesWrong = timesWrong
@@ -153,10 +157,10 @@ Partial Module Module1
         ' least 3000. Questions past the cap, blank ones after cleanString, and duplicates are
         ' skipped without notice. An unchanged return count is the only sign of a skip.
         If questionCount < 3000 Then
-            If cleanString(q.axq) <> String.Empty And cleanString(q.answer) <> String.Empty Then
-                If Not alreadyInDatabse(q.axq, q.answer) Then
+            If cleanString(q.questionText) <> String.Empty And cleanString(q.answer) <> String.Empty Then
+                If Not alreadyInDatabse(q.questionText, q.answer) Then
                     questionCount = questionCount + 1
-                    list(questionCount).axq = cleanString(q.axq)
+                    list(questionCount).questionText = cleanString(q.questionText)
                     list(questionCount).answer = cleanString(q.answer)
                     list(questionCount).timesRight = q.timesRight
                     list(questionCount).timesWrong = q.timesWrong
@@ -168,7 +172,7 @@ Partial Module Module1
                         ' Columns are number, answer, question.
                         Try
                             'add row
-                            frmViewAll.questionList.Rows.Add(questionCount, q.answer, q.axq)
+                            frmViewAll.questionList.Rows.Add(questionCount, q.answer, q.questionText)
                         Catch
                             frmViewAll.refreshMultipleAnswers()
                         End Try
@@ -350,7 +354,7 @@ Partial Module Module1
         Dim row As Integer
         For row = 1 To questionCount
             ' Both question and answer must match. The loop keeps scanning after a match.
-            If list(row).axq = axq And list(row).answer = answer Then
+            If list(row).questionText = axq And list(row).answer = answer Then
                 alreadyInDatabse = True
             End If
         Next row
@@ -430,7 +434,7 @@ Partial Module Module1
 
             '<axq>
             newT = xmlDoc.CreateElement("axq")
-            newT.AppendChild(xmlDoc.CreateTextNode(dirtyString(list(cell).axq, False)))
+            newT.AppendChild(xmlDoc.CreateTextNode(dirtyString(list(cell).questionText, False)))
             xmlDChild.AppendChild(newT)
 
             '<answer>

@@ -149,14 +149,14 @@ er:
             Try
                 ' Any exception, such as a control with no form, skips only the rest of this
                 ' control.
-                Dim index = getTranslationIndex(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), False)
+                Dim index = WculRow(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), False)
                 If index > -1 Then
                     c.text = languageControlMatrix(index).translated
                 End If
                 ' Direction is taken from the text, so it must run after the text has been
                 ' translated.
                 fixRTL(c)
-                Dim index2 = getTranslationIndex(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), True)
+                Dim index2 = WculRow(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), True)
                 If Not f Is Nothing Then
                     Dim S = f.GetToolTip(c)
                     If index2 > -1 Then
@@ -197,13 +197,13 @@ er:
         Dim q As question
         Try
             For Each q In translationMatrix
-                If Not q.q Is Nothing Then
+                If Not q.questionText Is Nothing Then
                     ' The input is upper-cased first, so "Children" is looked up as "CHILD". When
                     ' entries repeat, the last match in translationMatrix wins.
-                    If q.q.ToUpper = PluralToSingular(s.ToUpper) Then
+                    If q.questionText.ToUpper = PluralToSingular(s.ToUpper) Then
                         pluralTranslation = q.answer
                     End If
-                    If q.q.ToUpper = s.ToUpper() Then
+                    If q.questionText.ToUpper = s.ToUpper() Then
                         singularTranslation = q.answer
                     End If
                 End If
@@ -330,13 +330,13 @@ er:
         Dim replace = String.Empty
         Dim length = 0
         For Each q In translationMatrix
-            If Not q.q Is Nothing Then
-                If s.ToUpper.Contains(q.q.ToUpper) And q.q.Length > length Then
+            If Not q.questionText Is Nothing Then
+                If s.ToUpper.Contains(q.questionText.ToUpper) And q.questionText.Length > length Then
                     replace = q.answer.ToUpper
                     length = q.answer.ToUpper.Length
 
 
-                    search = q.q
+                    search = q.questionText
                 End If
             End If
 

@@ -20,6 +20,7 @@ Partial Module Module1
 	Public programFontSize As Short
 	Public programFont As Font = Control.DefaultFont.Clone()
 	Public printFont As New Font("Consolas", 20)
+	Public gfontName As String = "Arial"
 	Public questionCount As Short
 	Public currentPos As Long
 	Public lastAsked As Short

@@ -652,6 +652,67 @@ Friend Class frmDecity
         gameArea.Invalidate()
         paintBullets(g)
     End Sub
+    Private Sub gameArea_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gameArea.MouseMove
+        jetStream_ = e.Location
+    End Sub
+    ''' <summary>
+    ''' Arms the building type that follows the last one placed: 1, 2, 3 and round again.
+    ''' </summary>
+    Private Sub nextBuilding()
+        makeModeIsActive(buildings(buildingCount - 1).buildingType Mod 3)
+    End Sub
+    ''' <summary>
+    ''' Type 48 is the airstrip; types 1 to 3 use the building frames sc(47) to sc(49).
+    ''' </summary>
+    Private Sub paintBuildings(ByRef g As Graphics)
+        For Each b As buildingClass In buildings
+            If b.status Then
+                If b.buildingType = 48 Then
+                    g.DrawImage(sc(4), b.X, b.Y, 24, 24)
+                Else
+                    g.DrawImage(sc(46 + b.buildingType), b.X, b.Y, 24, 24)
+                End If
+            End If
+        Next
+    End Sub
+    ''' <summary>
+    ''' The jet stream runs across the game area at the cursor's height, with its bullets under it.
+    ''' </summary>
+    Private Sub jetStreamGUI()
+        Dim g As Graphics = Graphics.FromImage(backBuf)
+        g.DrawImage(sc(5), 0, jetStream_.Y)
+        g.DrawImage(sc(6), 0, jetStream_.Y + sc(5).Height)
+    End Sub
+    ''' <summary>
+    ''' Missiles fall 3 pixels a frame. One that meets the jet stream while there is ammo is shot
+    ''' down (a hit, one round used); one that falls past the ground is a miss and costs a life.
+    ''' </summary>
+    Private Sub paintMissiles()
+        Dim g As Graphics = Graphics.FromImage(backBuf)
+        For Each missile As missileClass In missiles
+            If missile.status Then
+                missile.Y += CShort(3)
+                If currentPrbAmmo > 0 And missile.Y + 24 > jetStream_.Y And missile.Y < jetStream_.Y + sc(5).Height + sc(6).Height Then
+                    missile.status = 0
+                    hits += 1
+                    currentPrbAmmo -= 1
+                    Dim boom As New graphicStar
+                    boom.s = sc(1)
+                    boom.location = New Point(missile.X, missile.Y)
+                    boom.sz = New Point(24, 24)
+                    boom.expireFrame = 5
+                    star.Add(boom)
+                ElseIf missile.Y > screenSize.Height Then
+                    missile.status = 0
+                    misses += 1
+                    lives -= 1
+                    If lives < 1 Then gameOver = True
+                Else
+                    g.DrawImage(sc(2), missile.X, missile.Y, 24, 24)
+                End If
+            End If
+        Next
+    End Sub
     Private Sub paintBullets(ByRef g As Graphics)
         'reate a list and a frame delay for this code 
         'to animate and particles on the screen.  Add them

@@ -5,7 +5,7 @@ Friend Class frmEditQuestions
     Private Sub btnClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnClose.Click
         ' On an error the form is not closed, so the dialog stays open.
         On Error GoTo errorS
-        list(tempQuestNumber).question = cleanString(txtQuestion.Text)
+        list(tempQuestNumber).questionText = cleanString(txtQuestion.Text)
         list(tempQuestNumber).answer = cleanString(txtAnswer.Text)
         Me.Close()
 errorS:
@@ -88,7 +88,7 @@ errorS:
         If questionCount > 0 Then
 
 
-            list(tempQuestNumber).question = cleanString(txtQuestion.Text)
+            list(tempQuestNumber).questionText = cleanString(txtQuestion.Text)
 
             list(tempQuestNumber).answer = cleanString(txtAnswer.Text)
 

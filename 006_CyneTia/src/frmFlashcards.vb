@@ -6,7 +6,7 @@ Friend Class frmFlashcards
     End Sub
 	Private Sub btnQuestionShow_Click()
 		If questionCount >= 1 Then
-			txtQuestion.Text = dirtyString(list(currentQuestion).axq)
+			txtQuestion.Text = dirtyString(list(currentQuestion).questionText)
 		End If
 	End Sub
 	Private Sub btnAnswerShow_Click()
@@ -49,7 +49,7 @@ Friend Class frmFlashcards
 		' currentQuestion must follow currentPos, because Show Answer reads the answer through
 		' currentQuestion.
 		currentQuestion = currentPos
-		txtQuestion.Text = dirtyString(list(currentPos).axq)
+		txtQuestion.Text = dirtyString(list(currentPos).questionText)
 		txtAnswer.Text = ""
 	End Sub
 	Private Sub btnAnswerShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowAnswer.Click
@@ -81,7 +81,7 @@ Friend Class frmFlashcards
 
         currentPos = findNextQuestionToStudy()
         currentQuestion = currentPos
-        txtQuestion.Text = dirtyString(list(currentPos).axq)
+        txtQuestion.Text = dirtyString(list(currentPos).questionText)
         txtAnswer.Text = ""
     End Sub
     Private Sub Form_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

@@ -119,7 +119,7 @@ Public Class frmInportColumns
                             ' Order matters: "INCORRECT ANSWER" is tested before "CORRECT ANSWER"
                             ' because Contains("CORRECT ANSWER") also matches it.
                             If DataGridView1(j, 0).Value.ToString.ToUpper.Contains("QUESTION") Then
-                                tmpQuestion.question = arr(j)
+                                tmpQuestion.questionText = arr(j)
                             ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("INCORRECT ANSWER") Then
                                 tmpQuestion.extraSteps.Add(New extraStep(arr(j), extraType.extraWrongAnswer, String.Empty))
                             ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("CORRECT ANSWER") Then
@@ -205,7 +205,7 @@ Public Class frmInportColumns
                     For j = 0 To newArray.Length - 1
 
                         If DataGridView1(j, 0).Value.ToString.ToUpper.Contains("QUESTION") Then
-                            tmpQuestion.question = newArray(j)
+                            tmpQuestion.questionText = newArray(j)
                         ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("INCORRECT ANSWER") Then
                             tmpQuestion.extraSteps.Add(New extraStep(newArray(j), extraType.extraWrongAnswer, String.Empty))
                         ElseIf DataGridView1(j, 0).Value.ToString.ToUpper = "CORRECT ANSWER" Then

@@ -23,6 +23,9 @@ Partial Friend Class frmMaze
     Dim moveCount As Integer
     Dim canMove As Boolean
     Dim hitPoint As Point
+    Dim xJeff As Integer
+    Dim yJeff As Integer
+    Dim ms As String = "maze"
 
     Public Sub New()
         InitializeComponent()
@@ -281,6 +284,9 @@ Partial Friend Class frmMaze
         ElseIf y1 > x1 And y1 > w Then '' ahead
             gameArea_KeyDown(sender, New System.Windows.Forms.KeyEventArgs(Keys.Down))
         End If
+    End Sub
+    Private Sub gameArea_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        hitPoint = e.Location
     End Sub
     Private Sub update()
 

@@ -19,17 +19,17 @@ Friend Class frmQuickStart
                 currentPage = 1
                 displayPage()
             End If
-            With JC.Global
-                .StudyForm.TabControl1.SelectTab(.StudyForm.TabPage1)
+            With JC.Global.StudyForm
+                .TabControl1.SelectTab(.TabPage1)
             End With
         Else
-            With JC.Global
-                .StudyForm.TabControl1.SelectTab(.StudyForm.TabPage2)
+            With JC.Global.StudyForm
+                .TabControl1.SelectTab(.TabPage2)
                 currentPage = 0
                 displayPage()
-                .StudyForm.txtAnswer.Visible = True
-                .StudyForm.txtAnswer.Text = String.Empty
-                .StudyForm.txtQuestion.Text = String.Empty
+                .txtAnswer.Visible = True
+                .txtAnswer.Text = String.Empty
+                .txtQuestion.Text = String.Empty
             End With
         End If
     End Sub

@@ -140,13 +140,13 @@ Partial Friend Class frmStudy
         If questionCount > 0 Then
             resizeMultipleAnswers()
 
-            ' axq must be non-empty, since Or evaluates both sides and the Substring call runs
+            ' questionText must be non-empty, since Or evaluates both sides and the Substring call runs
             ' either way. A question equal to its answer, or to its answer plus one trailing
             ' character, shows a fixed text instead.
-            If list(currentPos).axq = list(currentPos).answer Or list(currentPos).axq.Substring(0, list(currentPos).axq.Length - 1) = list(currentPos).answer Then
+            If list(currentPos).questionText = list(currentPos).answer Or list(currentPos).questionText.Substring(0, list(currentPos).questionText.Length - 1) = list(currentPos).answer Then
                 txtQuestion.Text = ProtectedStrings.Read(-1384900927)
             Else
-                txtQuestion.Text = convertToQuestion(dirtyString(list(currentPos).axq))
+                txtQuestion.Text = convertToQuestion(dirtyString(list(currentPos).questionText))
             End If
         End If
 

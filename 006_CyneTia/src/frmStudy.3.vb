@@ -16,9 +16,9 @@ Partial Friend Class frmStudy
     Sub displayProperAnswerType()
         ' Questions are stored from index 1, so 0 or less means no question is current.
         If currentPos <= 0 Then Exit Sub
-        ' A question whose axq equals its answer is always asked as fill-in-the-blank, whatever
+        ' A question whose questionText equals its answer is always asked as fill-in-the-blank, whatever
         ' the mode settings.
-        If list(currentPos).axq = list(currentPos).answer Then
+        If list(currentPos).questionText = list(currentPos).answer Then
             questionType = questionTypeEnum.FillInTheBlank
             txtAnswer.Visible = True
             ufrMultiChoice.Visible = False
@@ -70,7 +70,7 @@ Partial Friend Class frmStudy
         ElseIf txtAnswer.Text = String.Empty Then
             'check for valid answer
             MsgBox("Please enter an answer before proceeding")
-            txtQuestion.Text = list(currentPos).axq
+            txtQuestion.Text = list(currentPos).questionText
             If txtAnswer.Visible = True Then txtAnswer.Focus()
         Else
             ' Recorded before findNextQuestionToStudy moves currentPos to another question.
@@ -79,7 +79,7 @@ Partial Friend Class frmStudy
             ' Correctness is checked first, so a question whose answer is "Skip" is scored as
             ' correct rather than skipped.
             If isCorrect(txtAnswer.Text, list(currentPos), accentNotRequired) Then 'if answer is right
-                frmCorrect = New frmCorrect("Correct", "The question """ & dirtyString(list(currentPos).axq) & """ has the answer """ & dirtyString(list(currentPos).answer))
+                frmCorrect = New frmCorrect("Correct", "The question """ & dirtyString(list(currentPos).questionText) & """ has the answer """ & dirtyString(list(currentPos).answer))
                 frmCorrect.ShowDialog()
                 list(currentPos).timesRight = list(currentPos).timesRight + 1 ' Mark this as correct
                 list(currentPos).streak = list(currentPos).streak + 1
@@ -88,12 +88,12 @@ Partial Friend Class frmStudy
                 ' leaves the right and wrong counts alone.
                 If txtAnswer.Text = "Skip" Then
                     'here only as a fake way to skip the current question
-                    frmCorrect = New frmCorrect("SKIPPING", "The question """ & dirtyString(list(currentPos).axq) & """ has the answer """ & dirtyString(list(currentPos).answer) & """." & vbCrLf & vbCrLf & "You answered """ & txtAnswer.Text)
+                    frmCorrect = New frmCorrect("SKIPPING", "The question """ & dirtyString(list(currentPos).questionText) & """ has the answer """ & dirtyString(list(currentPos).answer) & """." & vbCrLf & vbCrLf & "You answered """ & txtAnswer.Text)
                     frmCorrect.ShowDialog()
                     list(currentPos).streak = 0
                 Else
                     'answer is wrong
-                    frmcorrect = New frmCorrect("Wrong", "The question """ & dirtyString(list(currentPos).axq) & """ has the answer """ & dirtyString(list(currentPos).answer) & """." & vbCrLf & vbCrLf & "You answered """ & txtAnswer.Text)
+                    frmcorrect = New frmCorrect("Wrong", "The question """ & dirtyString(list(currentPos).questionText) & """ has the answer """ & dirtyString(list(currentPos).answer) & """." & vbCrLf & vbCrLf & "You answered """ & txtAnswer.Text)
                     frmCorrect.ShowDialog()
                     ' Wrong answers stop counting at timesRight + 2, so a question never falls far
                     ' behind: from 0 right and 2 wrong, four right answers reach mastery (4 > 2 +
@@ -254,7 +254,7 @@ Partial Friend Class frmStudy
         ' so the new question is not queued behind it.
         If currentPos > 0 And chkEnableVoice.Checked Then
             If clsSpeech.speech Is Nothing Then Exit Sub
-            Dim tempString As String = (dirtyString(list(currentPos).axq))
+            Dim tempString As String = (dirtyString(list(currentPos).questionText))
             tempString = speechTextCleanup(tempString)
             clsSpeech.stopSpeak()
             clsSpeech.speak(tempString)

@@ -189,7 +189,7 @@ theEnd_mnuSaveAs_Click:
     End Sub
 
     Private Sub jcbOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles jcbOpen.Click
-        mnuOpen_Click(sender, e)
+        mnuFileOpen_Click(sender, e)
     End Sub
 
     ''' <summary>
@@ -296,8 +296,8 @@ theEnd_mnuSaveAs_Click:
                 Dim X As Integer
                 Dim temp As String
                 For X = 1 To questionCount
-                    temp = list(X).question
-                    list(X).question = list(X).answer
+                    temp = list(X).questionText
+                    list(X).questionText = list(X).answer
                     list(X).answer = temp
                 Next X
                 Dim y As Long = findNextQuestionToStudy()
@@ -639,7 +639,7 @@ theEnd_mnuSaveAs_Click:
                 ' Each question is padded to 80 characters, so shorter questions line the answers
                 ' up in column 81. A question of 8 characters gets 72 spaces; a question longer
                 ' than 80 pushes its answer further right.
-                PrintLine(1, dirtyString(list(X).question).PadRight(80) & dirtyString(list(X).answer))
+                PrintLine(1, dirtyString(list(X).questionText).PadRight(80) & dirtyString(list(X).answer))
                 PrintLine(1, c.ar(-1384900101))
             Next X
             PrintLine(1, c.ar(-1384900315))

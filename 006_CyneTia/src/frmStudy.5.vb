@@ -79,7 +79,7 @@ Partial Friend Class frmStudy
             '-------------------------------------Answer Key-----------------------------------------------
             For i = 1 To questionCount
                 PrintLine(1, "      {" & Chr(34) & i & Chr(34) & ":" & Chr(34) & _
-                          dirtyString(list(ranArr2(i)).question, False) & "  ],")
+                          dirtyString(list(ranArr2(i)).questionText, False) & "  ],")
             Next
             PrintLine(1, "  ],")
             PrintLine(1, "  " & "<Key>")
@@ -113,7 +113,7 @@ ErrorHandler:
         oPPD.ShowDialog()
         printDialog(prtQuestAnsSheet, True)
     End Sub
-    Private Sub prtQuestAnsSheet_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Me.KeyDown, Me.FormClosing, btnAddQuestWelcome.Click, ufrMultiChoice.Paint, prtQuestAnsSheet.PrintPage
+    Private Sub prtQuestAnsSheet_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtQuestAnsSheet.PrintPage
         Dim topMargin As Integer = e.MarginBounds.Top
         Dim g As Graphics = e.Graphics
         Dim pFont As Font = New Font(printFont.FontFamily, printFont.Size * 2, FontStyle.Bold, GraphicsUnit.Pixel)
@@ -133,7 +133,7 @@ ErrorHandler:
             Dim splitText2 As lineSplitResult
             ' Both halves are measured from the same origin at half the margin width; only their
             ' heights and wrapped text are used, and drawing happens below.
-            splitText = printMultiline(e, dirtyString(list(aji).question, False), printFont, New Point(e.MarginBounds.Left, topMargin), e.MarginBounds.Width / 2, 0)
+            splitText = printMultiline(e, dirtyString(list(aji).questionText, False), printFont, New Point(e.MarginBounds.Left, topMargin), e.MarginBounds.Width / 2, 0)
             splitText2 = printMultiline(e, dirtyString(list(aji).answer, False), printFont, New Point(e.MarginBounds.Left, topMargin), e.MarginBounds.Width / 2, 0)
             If splitText.splitTextHeight > splitText2.splitTextHeight Then
                 BoxHeight = splitText.splitTextHeight
@@ -167,7 +167,7 @@ ErrorHandler:
 
 #End Region
 #Region "Print card setup code"
-    Private Sub prtNotCards_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles Me.KeyUp, Me.Paint, txtAnswer.KeyPress, prtNotCards.PrintPage, btnPlayAnswers.Click
+    Private Sub prtNotCards_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtNotCards.PrintPage
         Dim g As Graphics
         Dim b As Font
         b = New Font(printFont.FontFamily, printFont.Size * 2, FontStyle.Bold, printFont.Unit)
@@ -229,7 +229,7 @@ ErrorHandler:
 
             ' The wrap width is half the margin width minus the label width, 20 and 50. lineWidth
             ' is passed through, and it also serves below as the minimum row height.
-            splitText = printMultiline(e, Chr(34) & dirtyString(list(aji).question, False) & Chr(34), printFont, New Point(e.MarginBounds.Left, pP.Y), CInt((e.MarginBounds.Width / 2) - (questionHeader.Width + 20) - 50), lineWidth)
+            splitText = printMultiline(e, Chr(34) & dirtyString(list(aji).questionText, False) & Chr(34), printFont, New Point(e.MarginBounds.Left, pP.Y), CInt((e.MarginBounds.Width / 2) - (questionHeader.Width + 20) - 50), lineWidth)
             splitText2 = printMultiline(e, Chr(34) & dirtyString(list(aji).answer, False) & Chr(34), printFont, New Point(e.MarginBounds.Left, pP.Y), CInt((e.MarginBounds.Width / 2) - (answerHeader.Width + 20) - 50), lineWidth)
 
             'If Splittext > splittext2  then SplitHeight = SplitText else Split = Splittext2

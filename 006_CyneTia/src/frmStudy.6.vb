@@ -101,7 +101,7 @@ Partial Friend Class frmStudy
         For printQestionIndex = printQestionIndex To questionCount
             ' The width is narrowed by the label plus 50 pixels for the write-in line drawn before
             ' the text.
-            questionLines = printMultiline(ev, dirtyString(list(qIndex(printQestionIndex)).question, False), printFont, pos, ev.MarginBounds.Width - (textSize.Width + 50), 0)
+            questionLines = printMultiline(ev, dirtyString(list(qIndex(printQestionIndex)).questionText, False), printFont, pos, ev.MarginBounds.Width - (textSize.Width + 50), 0)
             If Not questionLines.NewPageRequired And Not questionLines.RequiresMultiplePages Then
                 g.DrawString(printQestionIndex & c.ar(-1384859718), printFont, Brushes.Black, pos)
                 g.DrawLine(Pens.Black, New Point(pos.X + textSize.Width, pos.Y + textSize.Height), New Point(pos.X + textSize.Width + 50, pos.Y + textSize.Height))
@@ -183,7 +183,7 @@ Partial Friend Class frmStudy
             Dim correctAnswer As String = String.Empty
             Dim testHdr As String
 
-            Dim questionString As String = printQestionIndex & c.ar(-1384904823) & convertToQuestion(dirtyString(list(qIndex(printQestionIndex)).question, False))
+            Dim questionString As String = printQestionIndex & c.ar(-1384904823) & convertToQuestion(dirtyString(list(qIndex(printQestionIndex)).questionText, False))
             Dim result As CyneTia.JC.Printing.lineSplitResult = printMultiline(e, questionString, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width, 0)
 
             correctAnswer = result.text & c.ar(-1384904742)
@@ -287,7 +287,7 @@ Partial Friend Class frmStudy
             Dim questionLines As CyneTia.JC.Printing.lineSplitResult = Nothing
             Dim blankLines As CyneTia.JC.Printing.lineSplitResult = Nothing
 
-            questionLines = printMultiline(ev, dirtyString(list(deck(printQestionIndex)).question, False), printFont, New Point(ev.MarginBounds.Left, pos.Y), ev.MarginBounds.Width - 50, 0)
+            questionLines = printMultiline(ev, dirtyString(list(deck(printQestionIndex)).questionText, False), printFont, New Point(ev.MarginBounds.Left, pos.Y), ev.MarginBounds.Width - 50, 0)
             blankLines = printMultiline(ev, c.ar(-1384906565), printFont, New Point(0, 0), ev.MarginBounds.Width - 100, 0)
             ' The combined question-plus-blank text is measured again at the current position.
             ' That way the fit check covers both parts.

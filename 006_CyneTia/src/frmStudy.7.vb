@@ -13,7 +13,8 @@ Imports CoreClasses
 Partial Class frmStudy
     Inherits System.Windows.Forms.Form
 
-    Dim TheActivation As Activation
+    Dim ActivationSystem As Activation
+    Dim CurrentUpdater As stxUpdater
 
     Public Sub mnuGenerateHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuGenerateHTML.Click
         ' At least 2 cards are needed for fill-in-the-blank. Otherwise the card list is shown
@@ -169,7 +170,7 @@ Partial Class frmStudy
                     'use this to dynamically set the font sixe until the text can all fit on the screen...
 
                     If Not printingPrintedSecond Then
-                        printText = dirtyString(list(printingPrintedCount).question, False)
+                        printText = dirtyString(list(printingPrintedCount).questionText, False)
                     Else
                         printText = dirtyString(list(printingPrintedCount).answer, False)
                     End If
@@ -231,7 +232,7 @@ Partial Class frmStudy
                     'use this to dynamically set the font sixe until the text can all fit on the screen...
 
                     If Not printingPrintedSecond Then
-                        printText = dirtyString(list(printingPrintedCount).question, False)
+                        printText = dirtyString(list(printingPrintedCount).questionText, False)
                     Else
                         printText = dirtyString(list(printingPrintedCount).answer, False)
                     End If
@@ -352,7 +353,7 @@ Partial Class frmStudy
                     myFont = printFont 'set an initial bit of text which we want to print...
                     'use this to dynamically set the font sixe until the text can all fit on the screen...
                     If Not printingPrintedSecond Then
-                        tempText = dirtyString(list(printingPrintedCount).question, False) 'the first page of a card...
+                        tempText = dirtyString(list(printingPrintedCount).questionText, False) 'the first page of a card...
                     Else
                         tempText = dirtyString(list(printingPrintedCount).answer, False) 'the back of the card...
 
@@ -397,7 +398,7 @@ Partial Class frmStudy
                 If printingPrintedCount <= questionCount Then
                     myFont2 = printFont
                     If Not printingPrintedSecond Then
-                        tempText = dirtyString(list(printingPrintedCount).question, False)
+                        tempText = dirtyString(list(printingPrintedCount).questionText, False)
                     Else
                         tempText = dirtyString(list(printingPrintedCount).answer, False)
                     End If
@@ -480,11 +481,11 @@ Partial Class frmStudy
 
 
     Public Sub SupportCyneTiaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupportCyneTiaToolStripMenuItem.Click
-        TheActivation.showContinueTrial()
+        ActivationSystem.showContinueTrial()
     End Sub
 
     Private Sub mnuRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegister.Click
-        TheActivation.showContinueTrial()
+        ActivationSystem.showContinueTrial()
     End Sub
 
     Private Sub rbOption1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbOption1.TextChanged, rbOption4.TextChanged, rbOption3.TextChanged, rbOption2.TextChanged
@@ -640,7 +641,7 @@ Partial Class frmStudy
 
     End Sub
 
-    Private Sub tabHome_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabHome.Load
+    Private Sub tabHome_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
 

@@ -255,17 +255,17 @@ Partial Class frmStudy
     ''' The first member is pinned to 1, so the rest follow as _PDF = 2, _OpenOffice = 3 and
     ''' _printDocument = 4. No member has the value 0.
     ''' </summary>
-    Public Enum printModes
+    Public Enum printOutputModes
         _HTML = 1
         _PDF
         _OpenOffice
         _printDocument
     End Enum
     ''' <summary>
-    ''' Until it is assigned, m_mode holds 0, which matches no printModes member. A Select Case over
+    ''' Until it is assigned, m_mode holds 0, which matches no printOutputModes member. A Select Case over
     ''' it falls through every named case until it is set.
     ''' </summary>
-    Dim m_mode As printModes
+    Dim m_mode As printOutputModes
     Dim isPrinting As Boolean = False
     ''' <summary>
     ''' VB array bounds are upper bounds, so New Integer(3000) holds 3001 slots, indexes 0 to 3000.

@@ -467,8 +467,8 @@ Public Class frmTrivia
         time_left = 5
 
         If currentQuestionID > 0 Then
-            Net.sendText("startgame*" & convertToQuestion(dirtyString(list(currentQuestionID).question, False)) & ";" & list(currentQuestionID).answer)
-            Net.ServerBroadcast("startgame*" & convertToQuestion(dirtyString(list(currentQuestionID).question, False)) & ";" & list(currentQuestionID).answer)
+            Net.sendText("startgame*" & convertToQuestion(dirtyString(list(currentQuestionID).questionText, False)) & ";" & list(currentQuestionID).answer)
+            Net.ServerBroadcast("startgame*" & convertToQuestion(dirtyString(list(currentQuestionID).questionText, False)) & ";" & list(currentQuestionID).answer)
         End If
 
         tmrCountdown.Enabled = False
@@ -502,7 +502,7 @@ Public Class frmTrivia
 
                 currentQuestionID = rand.Next(1, CInt(questionCount))
 
-                Dim question As String = convertToQuestion(dirtyString(list(currentQuestionID).question, False))
+                Dim question As String = convertToQuestion(dirtyString(list(currentQuestionID).questionText, False))
 
                 Net.sendText("startquestion*" & question)
                 Net.ServerBroadcast("startquestion*" & question)
