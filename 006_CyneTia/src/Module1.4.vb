@@ -1,6 +1,14 @@
 Partial Module Module1
 
     ''' <summary>
+    ''' Writes the blank line between the answer list and the questions of a web test, to file
+    ''' number 1 like writeWebTestBottom.
+    ''' </summary>
+    Public Sub writeWebTestMiddle()
+        PrintLine(1, String.Empty)
+    End Sub
+
+    ''' <summary>
     ''' Writes to file number 1, which the caller must already have opened for output. PrintLine
     ''' throws if that number is not open. Each call appends one line in call order, so reordering
     ''' these calls reorders the page.

@@ -108,4 +108,13 @@ Partial Module Module1
         PrintLine(1, String.Empty)
 
     End Sub
+
+    ''' <summary>
+    ''' Closes the script and the page that webHangManTopHTML opened, in file number 1.
+    ''' </summary>
+    Sub webHangManBottomHTML()
+        PrintLine(1, "</script>")
+        PrintLine(1, "</body>")
+        PrintLine(1, "</html>")
+    End Sub
 End Module
