@@ -22,7 +22,7 @@ Friend NotInheritable Class TabPageConverter
     Public Overrides Function ConvertTo(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object, ByVal destinationType As Type) As Object
 
         If destinationType Is GetType(InstanceDescriptor) Then
-            Dim ctor As ConstructorInfo = GetType(pzRibbon.jcTabPage).GetConstructor(Type.EmptyTypes)
+            Dim ctor As ConstructorInfo = GetType(Global.pzRibbon.jcTabPage).GetConstructor(Type.EmptyTypes)
             ' Passing False for isComplete makes the serializer also write the page's properties
             ' after construction.
             Return New InstanceDescriptor(ctor, Nothing, False)

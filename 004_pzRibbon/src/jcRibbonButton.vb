@@ -135,7 +135,7 @@ Imports System.Windows.Forms
 
     <System.ComponentModel.Browsable(True)> _
     <System.ComponentModel.EditorBrowsable(CType(-1, System.ComponentModel.EditorBrowsableState))> _
-    <System.ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible)> _
+    <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)> _
     Public Overrides Property Text As String
 
         Get

@@ -5,13 +5,9 @@
 <System.ComponentModel.Designer(GetType(jcTabPageDesigner))>
 <System.ComponentModel.DesignTimeVisible(False)>
 <System.ComponentModel.Designer("System.Windows.Forms.Design.ParentControlDesigner,System.Design", GetType(System.ComponentModel.Design.IDesigner))>
-<System.ComponentModel.TypeConverter(GetType(TabPageConverter))>
 <System.ComponentModel.ToolboxItem(False)>
-Public Class jcTabPage
+Partial Public Class jcTabPage
     Inherits Control
-
-    '       E V E N T S /////////////////////////////////////
-    Public Event TabTextChanged(sender As Object, e As EventArgs)
 
     '       D E C L A R A T I O N S /////////////////////////////////////
     Private _TabText As String = Strings.am(1980099674)     'text to draw

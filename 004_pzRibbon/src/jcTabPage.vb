@@ -4,30 +4,13 @@ Imports System.ComponentModel
 ''' The converter makes designer code create pages with New jcTabPage().
 ''' </summary>
 <TypeConverter(GetType(TabPageConverter))> _
-    Public Class jcTabPage
+    Partial Public Class jcTabPage
     Inherits Control
 
     ''' <summary>
     ''' jcTabControl listens to this to redraw the page's tab button when Text changes.
     ''' </summary>
     Public Event TabTextChanged(ByVal Sender As Object, ByVal e As EventArgs)
-
-    <Browsable(True)> _
-    <EditorBrowsable(EditorBrowsableState.Always)> _
-    <DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Visible)> _
-    Public Overrides Property Text As String
-
-        Get
-            Return MyBase.Text
-        End Get
-        Set(ByVal value As String)
-
-            MyBase.Text = value
-            RaiseEvent TabTextChanged(Me, New EventArgs)
-
-        End Set
-
-    End Property
 
     ''' <summary>
     ''' Location, Size and Dock are hidden and not serialized, because jcTabControl sets them when
