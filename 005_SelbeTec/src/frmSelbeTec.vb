@@ -14,9 +14,9 @@ Public Class frmSelbeTec
     Private Sub frmSelbeTec_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Keys.Escape) Then
             Me.Close()
-        ElseIf (e.KeyCode = Keys.Right) Then
+        ElseIf (e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down) Then
             flipImage(True)
-        ElseIf (e.KeyCode = Keys.Left) Then
+        ElseIf (e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up) Then
             flipImage(False)
         End If
     End Sub
