@@ -16,40 +16,40 @@ Partial Friend Class frmStudy
     Public WithEvents btnGetAllLanguagesScript As Glass.GlassButton
     Friend WithEvents mnuRegister As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnHint As Glass.GlassButton
-    Friend WithEvents ribbon3 As MeldeTra.EnhancedRibbon
-    Friend WithEvents tabHelp As MeldeTra.RibbonTab
-    Friend WithEvents tabGames As MeldeTra.RibbonTab
-    Friend WithEvents tabPrint As MeldeTra.RibbonTab
-    Friend WithEvents tabStudy As MeldeTra.RibbonTab
-    Friend WithEvents tabHome As MeldeTra.RibbonTab
-    Friend WithEvents JcStudyGames As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcPrintTest As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcStudyAids As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcChangeQuestion As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcScreenStudying As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcChangeQuestionSet As MeldeTra.RibbonGroupBox
-    Friend WithEvents jcbAddedit As MeldeTra.RibbonButton
-    Friend WithEvents jcbReverse As MeldeTra.RibbonButton
-    Friend WithEvents jcbReset As MeldeTra.RibbonButton
-    Friend WithEvents JcgFile As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcOnline As MeldeTra.RibbonGroupBox
-    Friend WithEvents JcHelp As MeldeTra.RibbonGroupBox
+    Friend WithEvents ribbon3 As pzRibbon.jcTabControl
+    Friend WithEvents tabHelp As pzRibbon.jcTabPage
+    Friend WithEvents tabGames As pzRibbon.jcTabPage
+    Friend WithEvents tabPrint As pzRibbon.jcTabPage
+    Friend WithEvents tabStudy As pzRibbon.jcTabPage
+    Friend WithEvents tabHome As pzRibbon.jcTabPage
+    Friend WithEvents JcStudyGames As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcPrintTest As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcStudyAids As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcChangeQuestion As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcScreenStudying As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcChangeQuestionSet As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents jcbAddedit As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbReverse As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbReset As pzRibbon.jcRibbonButton
+    Friend WithEvents JcgFile As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcOnline As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents JcHelp As pzRibbon.jcRibbonGroupBox
     Friend WithEvents cmsSuperButton As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SupportCyneTiaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Share As MeldeTra.RibbonGroupBox
-    Friend WithEvents btnHangman As MeldeTra.RibbonButton
-    Friend WithEvents btnWordSearch As MeldeTra.RibbonButton
+    Friend WithEvents Share As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents btnHangman As pzRibbon.jcRibbonButton
+    Friend WithEvents btnWordSearch As pzRibbon.jcRibbonButton
     Friend WithEvents HangmanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WordSearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents btnSearch As Glass.GlassButton
     Public WithEvents lblSearchContent As System.Windows.Forms.Label
     Public WithEvents txtSearch As System.Windows.Forms.TextBox
-    Friend WithEvents jcbSaveAs As MeldeTra.RibbonButton
+    Friend WithEvents jcbSaveAs As pzRibbon.jcRibbonButton
     Friend WithEvents pnlWelcome As System.Windows.Forms.Panel
     Public WithEvents lblAnswer As System.Windows.Forms.Label
     Public WithEvents btnPlayAnswers As Glass.GlassButton
-    Friend WithEvents jcbNotes As MeldeTra.RibbonButton
+    Friend WithEvents jcbNotes As pzRibbon.jcRibbonButton
 
     ''' <summary>
     ''' Adds the WS_EX_COMPOSITED style only when the OS major version is above 5 (Windows Vista and

@@ -119,41 +119,41 @@ Partial Class frmStudy
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents RibbonButton1 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton2 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton3 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton4 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton5 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton6 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton7 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton8 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton9 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton10 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton11 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton12 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton13 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton14 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton15 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton16 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton17 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton18 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton19 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton20 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton21 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton22 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton23 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton24 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton25 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton26 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton27 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton28 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton29 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton30 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton31 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton32 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton33 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton34 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton35 As MeldeTra.RibbonButton
+    Friend WithEvents RibbonButton1 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton2 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton3 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton4 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton5 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton6 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton7 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton8 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton9 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton10 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton11 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton12 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton13 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton14 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton15 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton16 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton17 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton18 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton19 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton20 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton21 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton22 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton23 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton24 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton25 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton26 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton27 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton28 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton29 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton30 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton31 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton32 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton33 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton34 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton35 As pzRibbon.jcRibbonButton
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Label5 As System.Windows.Forms.Label
@@ -185,47 +185,43 @@ Partial Class frmStudy
     Friend WithEvents GlassButton5 As Glass.GlassButton
     Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GlassButton6 As Glass.GlassButton
-    Friend WithEvents EnhancedRibbon1 As MeldeTra.EnhancedRibbon
-    Friend WithEvents RibbonTab1 As MeldeTra.RibbonTab
-    Friend WithEvents RibbonTab2 As MeldeTra.RibbonTab
-    Friend WithEvents RibbonTab3 As MeldeTra.RibbonTab
-    Friend WithEvents RibbonTab4 As MeldeTra.RibbonTab
-    Friend WithEvents RibbonTab5 As MeldeTra.RibbonTab
-    Friend WithEvents RibbonGroupBox1 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox2 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox3 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox4 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox5 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox6 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonButton36 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton37 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton38 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonGroupBox7 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox8 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonGroupBox9 As MeldeTra.RibbonGroupBox
+    Friend WithEvents EnhancedRibbon1 As pzRibbon.jcTabControl
+    Friend WithEvents RibbonTab1 As pzRibbon.jcTabPage
+    Friend WithEvents RibbonTab2 As pzRibbon.jcTabPage
+    Friend WithEvents RibbonTab3 As pzRibbon.jcTabPage
+    Friend WithEvents RibbonTab4 As pzRibbon.jcTabPage
+    Friend WithEvents RibbonTab5 As pzRibbon.jcTabPage
+    Friend WithEvents RibbonGroupBox1 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox2 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox3 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox4 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox5 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox6 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonButton36 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton37 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton38 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonGroupBox7 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox8 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonGroupBox9 As pzRibbon.jcRibbonGroupBox
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItem31 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents RibbonGroupBox10 As MeldeTra.RibbonGroupBox
-    Friend WithEvents RibbonButton39 As MeldeTra.RibbonButton
-    Friend WithEvents RibbonButton40 As MeldeTra.RibbonButton
+    Friend WithEvents RibbonGroupBox10 As pzRibbon.jcRibbonGroupBox
+    Friend WithEvents RibbonButton39 As pzRibbon.jcRibbonButton
+    Friend WithEvents RibbonButton40 As pzRibbon.jcRibbonButton
     Friend WithEvents ToolStripMenuItem33 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem34 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GlassButton7 As Glass.GlassButton
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
-    Friend WithEvents RibbonButton41 As MeldeTra.RibbonButton
-    ''' <summary>
-    ''' Unlike the other GlassButtons, this one is MeldeTra.GlassButton, not Glass.GlassButton.
-    ''' Code that casts or passes it as Glass.GlassButton will not accept it.
-    ''' </summary>
-    Friend WithEvents GlassButton8 As MeldeTra.GlassButton
+    Friend WithEvents RibbonButton41 As pzRibbon.jcRibbonButton
+    Friend WithEvents GlassButton8 As Glass.GlassButton
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents GlassButton9 As Glass.GlassButton
-    Friend WithEvents RibbonButton42 As MeldeTra.RibbonButton
+    Friend WithEvents RibbonButton42 As pzRibbon.jcRibbonButton
 
     'globally used variables
     Public defaultFilename As String

@@ -2,41 +2,41 @@ Partial Class frmStudy
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ufrMultiChoice As System.Windows.Forms.Panel
-    Friend WithEvents jcbShared As MeldeTra.RibbonButton
-    Friend WithEvents jcbOptions As MeldeTra.RibbonButton
-    Friend WithEvents jcbImport As MeldeTra.RibbonButton
-    Friend WithEvents jcbSave As MeldeTra.RibbonButton
-    Friend WithEvents jcbClose As MeldeTra.RibbonButton
-    Friend WithEvents jcbOpen As MeldeTra.RibbonButton
-    Friend WithEvents jcbNew As MeldeTra.RibbonButton
-    Friend WithEvents jcbFITB As MeldeTra.RibbonButton
-    Friend WithEvents jcbMutipleChoice As MeldeTra.RibbonButton
-    Friend WithEvents jcbStudySheet As MeldeTra.RibbonButton
-    Friend WithEvents jcbMatching As MeldeTra.RibbonButton
-    Friend WithEvents jcbAutopilot As MeldeTra.RibbonButton
-    Friend WithEvents jcbWebFITB As MeldeTra.RibbonButton
-    Friend WithEvents jcbWebMC As MeldeTra.RibbonButton
-    Friend WithEvents jcbFlash As MeldeTra.RibbonButton
-    Friend WithEvents jcbTunnel As MeldeTra.RibbonButton
-    Friend WithEvents jcbDecity As MeldeTra.RibbonButton
-    Friend WithEvents jcbTrivia As MeldeTra.RibbonButton
-    Friend WithEvents jcbMaze As MeldeTra.RibbonButton
-    Friend WithEvents jcbStudyWithYourGames As MeldeTra.RibbonButton
-    Friend WithEvents jcbMathPractice As MeldeTra.RibbonButton
-    Friend WithEvents jcbPingPong As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintMatching As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintFITB As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintMCT As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintAveryFlashCards As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintFlashCards As MeldeTra.RibbonButton
-    Friend WithEvents jcbPrintStudySheet As MeldeTra.RibbonButton
-    Friend WithEvents jcbFeedback As MeldeTra.RibbonButton
-    Friend WithEvents jcbOnline As MeldeTra.RibbonButton
-    Friend WithEvents jcbWebsite As MeldeTra.RibbonButton
-    Friend WithEvents jcbAbout As MeldeTra.RibbonButton
-    Friend WithEvents jcbDemo As MeldeTra.RibbonButton
-    Friend WithEvents jcbQuickStart As MeldeTra.RibbonButton
-    Friend WithEvents jcbHelpSystem As MeldeTra.RibbonButton
+    Friend WithEvents jcbShared As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbOptions As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbImport As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbSave As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbClose As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbOpen As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbNew As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbFITB As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbMutipleChoice As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbStudySheet As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbMatching As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbAutopilot As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbWebFITB As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbWebMC As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbFlash As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbTunnel As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbDecity As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbTrivia As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbMaze As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbStudyWithYourGames As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbMathPractice As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPingPong As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintMatching As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintFITB As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintMCT As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintAveryFlashCards As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintFlashCards As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbPrintStudySheet As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbFeedback As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbOnline As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbWebsite As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbAbout As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbDemo As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbQuickStart As pzRibbon.jcRibbonButton
+    Friend WithEvents jcbHelpSystem As pzRibbon.jcRibbonButton
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
