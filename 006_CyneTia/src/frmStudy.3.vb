@@ -360,10 +360,11 @@ Partial Friend Class frmStudy
         End Try
 
         Try
-            ' The speech COM class is created from its CLSID at run time; any failure leaves
-            ' speech as Nothing.
+            ' The speech COM class is created from its CLSID at run time; any failure, or a system
+            ' without COM (creating it there would abort the runtime), leaves speech as Nothing.
             Dim ComLibrary = New Guid("B2714EB6-1CD0-4271-8AD8-0C639654A373")
             Dim comType As Type = System.Type.GetTypeFromCLSID(ComLibrary)
+            If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Throw New PlatformNotSupportedException("No COM here.")
             clsSpeech.speech = Activator.CreateInstance(comType)
             clsSpeech.stopSpeak()
             Global.CyneTia.JC.Global.ErrLog("Loaded voice.", "CyneTiaLoad")
