@@ -39,6 +39,56 @@ Public Class Activation
 
     End Sub
 
+    ''' <summary>
+    ''' The start-up call of the program: appID is the program's name for the buy-link registry
+    ''' lookup (with isRegNowApp), serverURLs lists the activation servers separated by ";" (a URL
+    ''' without a port stands for ports 80 and 63016 of its host), the key file is keyFileName in
+    ''' keyFileFolder, and useLog False turns the activation log off.
+    ''' </summary>
+    Public Sub New(ByVal appID As String, ByVal TrialProductID As Integer, ByVal FullProductID As Integer, ByVal productName As String, ByVal RegIcon As Icon, ByVal serverURLs As String, ByVal keyFileFolder As String, ByVal keyFileName As String, ByVal splash As Form, ByVal isRegNowApp As Boolean, ByVal useLog As Boolean)
+        Me.New(productName, TrialProductID, FullProductID)
+        AppName = appID
+        _RegIcon = RegIcon
+        SplashScreen = splash
+        KeyFileLocation = keyFileFolder & keyFileName
+        IS_REG_NOW_APP = isRegNowApp
+        If Not useLog Then LogAvailable = False
+
+        ServerList = New List(Of ConnectionInfo)
+        For Each url As String In serverURLs.Split(";"c)
+            Dim server As New Uri(url.Trim())
+            If server.IsDefaultPort Then
+                ServerList.Add(New ConnectionInfo(server.Host, 80))
+                ServerList.Add(New ConnectionInfo(server.Host, 63016))
+            Else
+                ServerList.Add(New ConnectionInfo(server.Host, server.Port))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The page whose HTTP 200 tells that the activation servers can be reached.</summary>
+    Public Property ConnectivityCheckURL() As String
+        Get
+            Return [Global].checkURL
+        End Get
+        Set(ByVal value As String)
+            [Global].checkURL = value
+        End Set
+    End Property
+
+    ''' <summary>True unless a full-licence key file is loaded.</summary>
+    Public ReadOnly Property isTrial() As Boolean
+        Get
+            Return KeyFile Is Nothing OrElse KeyFile.istrial
+        End Get
+    End Property
+
+    ''' <summary>Shows the trial notice (time left, buy, enter a full serial).</summary>
+    Public Sub showContinueTrial()
+        Dim newform As New TrialNoticeForm
+        newform.ShowDialog()
+    End Sub
+
     Public Property ServerList() As List(Of ConnectionInfo)
         Get
             Return [Global].serverList

@@ -15,7 +15,7 @@ Friend NotInheritable Class ActivationClient
         Dim status = False
         'Check if we can connect to the internet
         Try
-            Dim checkRequest = DirectCast(WebRequest.Create("http://connectivity-check.example"), HttpWebRequest)
+            Dim checkRequest = DirectCast(WebRequest.Create(CoreClasses.Global.checkURL), HttpWebRequest)
             Dim checkResponse = DirectCast(checkRequest.GetResponse(), HttpWebResponse)
             checkRequest.Abort()
             If checkResponse.StatusCode = HttpStatusCode.OK Then

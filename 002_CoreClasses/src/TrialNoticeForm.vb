@@ -39,7 +39,7 @@ Friend NotInheritable Class TrialNoticeForm
         Close()
     End Sub
     Private Sub TrialPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        QuestionLoader.ApplyTranslations(Me, _toolTip)
+        Call New clsLanguage().translateLanguage(Me, _toolTip)
         Dim d As Date = KeyFile.trialStartdate.Add(New TimeSpan(30, 0, 0, 0))
         ' TotalDays is fractional, so the label can read "Time left: 12.5 Days", and it goes
         ' negative once the 30 days pass.

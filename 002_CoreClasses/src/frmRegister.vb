@@ -127,7 +127,7 @@ Public Class frmRegister
 
         ' Translation failures are ignored so the dialog still opens with its designer text.
         Try
-            QuestionLoader.ApplyTranslations(Me, ToolTip1)
+            Call New clsLanguage().translateLanguage(Me, ToolTip1)
         Catch ex As Exception
         End Try
 

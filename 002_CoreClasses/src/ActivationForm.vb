@@ -1,18 +1,17 @@
-Imports CyneTia.JC
-Public Class frmManualRegister : Inherits System.Windows.Forms.Form
+Public Class ActivationForm : Inherits System.Windows.Forms.Form
     Private DriveSerial As String
 
 
-    Private Sub frmManualRegister_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        translateControl(translationMatrix, Me, Nothing)
+    Private Sub ActivationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Call New clsLanguage().translateControl(clsLanguage.translationMatrix, Me, Nothing)
 
         If KeyFile IsNot Nothing AndAlso KeyFile.Serial <> String.Empty Then
             txtSerial.Text = KeyFile.Serial
         End If
-        Dim toto As String = Now.DayOfYear & JC.DriveID.getDriveSerial(IO.Path.GetPathRoot(Environment.GetFolderPath(Environment.SpecialFolder.System)))
+        Dim toto As String = Now.DayOfYear & DriveID.getDriveSerial(IO.Path.GetPathRoot(Environment.GetFolderPath(Environment.SpecialFolder.System)))
 
         If toto.Length > 7 Then toto = toto.Substring(0, 7)
-        Dim toto2 As String = JC.Crypto.jc1(toto)
+        Dim toto2 As String = Cipher.jc1(toto)
         DriveSerial = toto
         txtCode.Text = String.Empty
         For i = 0 To toto2.Length - 1
@@ -29,7 +28,7 @@ Public Class frmManualRegister : Inherits System.Windows.Forms.Form
             Exit Sub
         End If
 
-        Dim driveMd5 As String = JC.Crypto.md5(DriveSerial)
+        Dim driveMd5 As String = Cipher.Encrypt(DriveSerial)
         driveMd5 = driveMd5.ToLower
         Dim alderix() As String = {"a", "b", "c", "d", "e", "f", "g", "h", "i", "j", "k", "l", "m", "n", "o", "p", "q", "r", "s", "t", "u", "v", "w", "x", "y", "z", "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"}
         Dim hout As String = String.Empty
@@ -60,7 +59,7 @@ Public Class frmManualRegister : Inherits System.Windows.Forms.Form
 
 
         RegBox.ActivationSuccess()
-        JC.Activate.WriteKeyFile()
+        Activation.WriteKeyFile(KeyFile)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmManualRegister
+Partial Class ActivationForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -111,7 +111,7 @@ Partial Class frmManualRegister
         Me.Label4.Text = "Your program is unlocked by the registration, based on the CD Key of your Distribu" & _
             "tor and the PAIR_UNIQUE_CODE given by your Representative at registration. "
         '
-        'frmManualRegister
+        'ActivationForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -125,7 +125,7 @@ Partial Class frmManualRegister
         Me.Controls.Add(Me.lblActivationCode)
         Me.Controls.Add(Me.txtCode)
         Me.Controls.Add(Me.lblForRep)
-        Me.Name = "frmManualRegister"
+        Me.Name = "ActivationForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Manual Registration"
         Me.ResumeLayout(False)
