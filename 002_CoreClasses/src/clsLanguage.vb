@@ -60,10 +60,10 @@ Public Class clsLanguage
                 If stars > org Then
                     org = stars
                     translationMatrix(begin).Prompt = extractText(langeng, """", """", org, org + 0)
-                    translationMatrix(begin).answer = extractText(langeng, "", ",", org, org + 0)
-                    translationMatrix(begin).timesRight = extractText(langeng, "", ",", org, org + 0)
+                    translationMatrix(begin).answer = extractText(langeng, """", ",", org, org + 1)
+                    translationMatrix(begin).timesRight = extractText(langeng, ",", ",", org, org + 0)
 
-                    translationMatrix(begin).timesWrong = extractText(langeng, "", "}", org, org + 0)
+                    translationMatrix(begin).timesWrong = extractText(langeng, ",", "}", org, org + 1)
 
                     ' extractText overwrites org through positionFound, so the value saved here is
                     ' put back afterwards.
@@ -117,7 +117,7 @@ Public Class clsLanguage
 
             If LanguageFile > 0 Then positionFound = LanguageFile
 
-            If LanguageFile > 0 Then _ToFind = InStr(LanguageFile, TextToSearch, after, CompareMethod.Binary)
+            If LanguageFile > 0 Then _ToFind = InStr(LanguageFile + Len(headerText), TextToSearch, after, CompareMethod.Binary)
 
 
             ' An omitted after is Nothing, which VB treats as equal to String.Empty, so everything
