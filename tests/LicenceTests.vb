@@ -51,8 +51,9 @@ Public Class LicenceTests
             Dim dialogs As Integer = 0
             Using closer As New Timer With {.Interval = 200}
                 AddHandler closer.Tick, Sub()
+                                            ' Mono shows MsgBox as a form nested in MessageBox.
                                             For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                                If open IsNot form And open IsNot CoreClasses.Global.RegBox Then dialogs += 1 : open.Close()
+                                                If open.GetType().DeclaringType Is GetType(MessageBox) Then dialogs += 1 : open.Close()
                                             Next
                                         End Sub
                 closer.Start()
