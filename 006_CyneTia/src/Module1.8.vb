@@ -540,7 +540,8 @@ Partial Module Module1
 
         'Set the Filter, FilterIndex and Title properties
         With fd
-            .Filter = filter
+            ' A filter with no "|" throws: the pattern is taken from its text (".txt", "HTML File (*.html)").
+            .Filter = If(filter.Contains("|"), filter, filter & "|*" & filter.Substring(Math.Max(0, filter.LastIndexOf("."c))).TrimEnd(")"c))
             .FilterIndex = 1
             .Title = title
             'Set the startup directory

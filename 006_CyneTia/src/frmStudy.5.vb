@@ -26,7 +26,7 @@ Partial Friend Class frmStudy
         Dim puzzlePath As String = findBestPath()
         Dim saveName As String = saveDialog(puzzlePath, dbName, "Save Matching Worksheet", ".txt")
         If InStr(1, saveName, ".txt") < 1 Then
-            saveName = insertText(saveName, "/", Len(saveName) - 1)
+            saveName = insertText(saveName, ".txt", Len(saveName))
         End If
         Dim result As Integer = 1
         Dim aFile As System.IO.FileInfo
@@ -102,6 +102,83 @@ ErrorHandler:
         If Not Err.Description = "" Then
             MsgBox(Err.Description)
         End If
+    End Sub
+
+    ' The fill-in-the-blank, multiple-choice and note-card worksheets hold what their PrintPage
+    ' handlers lay out on paper, written to a text file the way the two worksheets above are.
+    Public Sub mnuSaveFillInTheBlank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveFillInTheBlank.Click
+        Dim sheet As List(Of String) = testSheetHeader(c.ar(-1384905904), c.ar(-1384905875))
+        For i As Integer = 1 To questionCount
+            sheet.Add(i & c.ar(-1384859718) & dirtyString(list(qIndexSheet(i)).questionText, False) & c.ar(-1384904742) & c.ar(-1384906565))
+        Next
+        saveWorksheet(sheet, "Save Fill In The Blank Worksheet", True)
+    End Sub
+
+    Public Sub mnuSaveMultipleChoice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveMultipleChoice.Click
+        ' One answer plus three distractors needs at least four questions.
+        If questionCount < 4 Then
+            MsgBox(c.ar(-1384906551) & questionCount, MsgBoxStyle.OkOnly, String.Empty)
+            Exit Sub
+        End If
+        Dim sheet As List(Of String) = testSheetHeader(c.ar(-1384906077), c.ar(-1384905734))
+        For i As Integer = 1 To questionCount
+            sheet.Add(i & c.ar(-1384904823) & convertToQuestion(dirtyString(list(qIndexSheet(i)).questionText, False)))
+            ' The answer takes one of the four slots a to d at random, the distractors the others.
+            Dim options As New List(Of String)(findDistractors(qIndexSheet(i)))
+            options.Insert(rand.Next(0, 4), list(qIndexSheet(i)).answer)
+            For ix As Integer = 1 To 4
+                sheet.Add(c.ar(-1384905926) & Chr(ix + 96) & c.ar(-1384904823) & dirtyString(options(ix - 1), False))
+            Next
+        Next
+        saveWorksheet(sheet, "Save Multiple Choice Worksheet", True)
+    End Sub
+
+    Public Sub mnuSaveNoteCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveNoteCards.Click
+        Dim sheet As New List(Of String)({"Question       Answer", "Cut Alone the dotted line", StrDup(40, "- ")})
+        For i As Integer = 1 To questionCount
+            sheet.Add(("Question: " & Chr(34) & dirtyString(list(i).questionText, False) & Chr(34)).PadRight(40) & "Answer: " & Chr(34) & dirtyString(list(i).answer, False) & Chr(34))
+            sheet.Add(StrDup(40, "- "))
+        Next
+        saveWorksheet(sheet, "Save Note Cards Worksheet", False)
+    End Sub
+
+    ' The header of the printed tests, with a new order and version for each worksheet, as the print
+    ' menu handlers choose them for each job.
+    Private Function testSheetHeader(ByVal title As String, ByVal directions As String) As List(Of String)
+        ReDim qIndexSheet(3000)
+        schuffleDeck(qIndexSheet)
+        globalTestVer = Int(Rnd() * 100000) + 1
+        Return New List(Of String)({title, c.ar(-1384906047), c.ar(-1384906239), c.ar(-1384906211), c.ar(-1384905198) & globalTestVer, directions})
+    End Function
+
+    ' Asks for the file, then writes the sheet and, for a test, the answer key prtAnswers prints.
+    Private Sub saveWorksheet(ByVal sheet As List(Of String), ByVal title As String, ByVal answerKey As Boolean)
+        On Error GoTo ErrorHandler
+        Dim saveName As String = saveDialog(findBestPath(), Replace(filename, Extension, ".txt", 1, -1, CompareMethod.Text), title, ".txt")
+        If saveName = String.Empty Then Exit Sub
+        If InStr(1, saveName, ".txt") < 1 Then saveName = insertText(saveName, ".txt", Len(saveName))
+        Dim result As Integer = 1
+        If New System.IO.FileInfo(saveName).Exists Then result = MsgBox("File Already Exists Do You Want To Overwrite ( " & saveName, MsgBoxStyle.OkCancel)
+        If result = 1 Then
+            FileOpen(1, saveName, OpenMode.Output)
+            For Each line As String In sheet
+                PrintLine(1, line)
+            Next
+            If answerKey Then
+                PrintLine(1, c.ar(-1384906724))
+                PrintLine(1, c.ar(-1384905198) & globalTestVer & c.ar(-1384904742))
+                For n As Integer = 1 To questionCount
+                    PrintLine(1, n & c.ar(-1384904823) & dirtyString(list(qIndexSheet(n)).answer, False) & c.ar(-1384862106))
+                Next
+            End If
+            FileClose(1)
+            ' Opens the saved file with the program associated with its extension.
+            Process.Start(saveName)
+        End If
+        Exit Sub
+ErrorHandler:
+        If Not Err.Description = "" Then MsgBox(Err.Description)
+        FileClose(1)
     End Sub
     Public Sub mnuQuestionSheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuQuestionSheet.Click
         Dim oPPD As PrintPreviewDialog
@@ -204,7 +281,7 @@ ErrorHandler:
         '-------------------------------------------
         'Drawing the picture in the right hand side 
         '-------------------------------------------
-        Dim Avatar As Image = Image.FromFile(Application.StartupPath & "\images\logo.png")
+        Dim Avatar As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "images", "logo.png"))
         ' The logo is right-aligned, and its bottom edge sits on the dashed line.
         g.DrawImage(Avatar, (e.MarginBounds.Right - Avatar.Width), (pP.Y - Avatar.Height), Avatar.Width, Avatar.Height)
         ' topMargin now serves as a y position, starting 8 px above the dashed line.

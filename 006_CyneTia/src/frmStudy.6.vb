@@ -31,7 +31,7 @@ Partial Friend Class frmStudy
     ''' </summary>
     Private Sub prtMatching_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs) Handles prtMatching.PrintPage
         ' Slots 1 to questionCount are used and slot 0 is skipped, so at most 3000 questions fit.
-        Dim qIndex(3000) As Integer ''For printed list index
+        Dim qIndex() As Integer = qIndexSheet ''For printed list index
         Dim printFontBold As New Font(printFont, FontStyle.Bold)
         Dim g As Graphics = ev.Graphics
         Dim pos As New Point(ev.MarginBounds.Left, ev.MarginBounds.Top)
@@ -39,12 +39,11 @@ Partial Friend Class frmStudy
         Dim splitLines As CyneTia.JC.Printing.lineSplitResult
         Dim indexArr(4) As Integer
 
-        ''//mix it up
-        schuffleDeck(qIndex)
+        ''//mixed up once for the whole job by mnuMatching_Click (qIndexSheet for the questions, aIndexSheet for the answers)
 
-        ' The header only prints when the index is 1, which is the first page of a job. The menu
-        ' handlers set it to 1 before printing.
-        If printQestionIndex = 1 Then
+        ' The header only prints when the index is 1 on the answer column, which is the first page
+        ' of a job. The menu handlers set it to 1 before printing.
+        If printQestionIndex = 1 And Not pageSwitchQuestion Then
             splitLines = printMultiline(ev, c.ar(-1384906077), printFontBold, pos, ev.MarginBounds.Width, 0)
             g.DrawString(splitLines.text, printFontBold, Brushes.Black, pos)
             pos.Y += splitLines.splitTextHeight + 20
@@ -76,7 +75,7 @@ Partial Friend Class frmStudy
             ' The field itself is the loop counter. On Exit Sub it still holds the item that did
             ' not fit, so that item opens the next page.
             For printQestionIndex = printQestionIndex To questionCount
-                answerLines = printMultiline(ev, dirtyString(list(qIndex(printQestionIndex)).answer, False), printFont, pos, ev.MarginBounds.Width - textSize.Width, 0)
+                answerLines = printMultiline(ev, dirtyString(list(aIndexSheet(printQestionIndex)).answer, False), printFont, pos, ev.MarginBounds.Width - textSize.Width, 0)
                 ' An item needing a new page is not drawn. The page ends here instead of clipping
                 ' it.
                 If Not answerLines.NewPageRequired And Not answerLines.RequiresMultiplePages Then
@@ -155,7 +154,8 @@ Partial Friend Class frmStudy
         ' 100000.
         globalTestVer = Int(Rnd() * 100000) + 1
 
-        schuffleDeck(qIndex)
+        ' The order is mixed once for the whole job by mnuMultipleChoice_Click.
+        qIndex = qIndexSheet
 
         If printQestionIndex = 1 Then
             splitLines = printMultiline(e, c.ar(-1384906077), printFontBold, pos, e.MarginBounds.Width, 0)
@@ -238,6 +238,8 @@ Partial Friend Class frmStudy
 
             End If
         Next
+        ' Back to 1 after the last page so the next job starts with the header.
+        If Not e.HasMorePages Then printQestionIndex = 1
 
     End Sub
 
@@ -255,7 +257,8 @@ Partial Friend Class frmStudy
 
         Dim textSize As SizeF = TextRenderer.MeasureText(c.ar(-1384905916), printFont)
 
-        schuffleDeck(deck)
+        ' The order is mixed once for the whole job by mnuFillInBlank_Click.
+        deck = qIndexSheet
 
         ' 1 to 100000, on the same reasoning as in the multiple-choice test.
         Dim randVal As Long = Int(Rnd() * 100000) + 1
@@ -302,7 +305,8 @@ Partial Friend Class frmStudy
                 g.DrawLine(Pens.Black, New Point(pos.X + textSize.Width, pos.Y), New Point(ev.MarginBounds.Right, pos.Y))
                 pos.Y += textSize.Height * 3
             Else
-                printQestionIndex += 1
+                ' Only a question taller than a page is skipped; any other opens the next page.
+                If questionLines.RequiresMultiplePages Then printQestionIndex += 1
                 ev.HasMorePages = True
                 Exit Sub
             End If
@@ -329,6 +333,8 @@ Partial Friend Class frmStudy
 
     Public Sub mnuFillInBlank_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFillInBlank.Click
         printQestionIndex = 1
+        ReDim qIndexSheet(3000)
+        schuffleDeck(qIndexSheet)
         Dim printPrevDia As PrintPreviewDialog = New PrintPreviewDialog()
 
         printPrevDia.Document = prtFillInTheBlank
@@ -348,6 +354,9 @@ Partial Friend Class frmStudy
 
         printQestionIndex = 1
 
+        ' schuffleDeck needs slots that hold no card number yet, so each job starts from new arrays.
+        ReDim qIndexSheet(3000)
+        ReDim aIndexSheet(3000)
         schuffleDeck(qIndexSheet)
         schuffleDeck(aIndexSheet)
 
@@ -370,6 +379,9 @@ Partial Friend Class frmStudy
         Dim randVal As Long = Int(Rnd() * 100000) + 1
         globalTestVer = randVal
 
+        ' schuffleDeck needs slots that hold no card number yet, so each job starts from new arrays.
+        ReDim qIndexSheet(3000)
+        ReDim aIndexSheet(3000)
         schuffleDeck(qIndexSheet)
         schuffleDeck(aIndexSheet)
 
@@ -428,7 +440,7 @@ Partial Friend Class frmStudy
         readyPrint(sender, e, position, 0, 0, printFont, c.ar(-1384906724), String.Empty)
         readyPrint(sender, e, position, 1, 0, printFont, c.ar(-1384905198) & globalTestVer & c.ar(-1384904742), String.Empty)
         For n = 1 To questionCount
-            readyPrint(sender, e, position, n + 1, 0, printFont, n & c.ar(-1384904823) & dirtyString(list(n).answer, False) & c.ar(-1384862106), String.Empty)
+            readyPrint(sender, e, position, n + 1, 0, printFont, n & c.ar(-1384904823) & dirtyString(list(qIndexSheet(n)).answer, False) & c.ar(-1384862106), String.Empty)
         Next
 
     End Sub

@@ -439,7 +439,7 @@ Partial Class frmStudy
         End Select
     End Sub
 
-    Private Sub mnuPrint3x5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPrint3x5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuIndividualNotecards.Click
         Dim userChoice As MsgBoxResult
         Dim ppv As PrintPreviewDialog = New PrintPreviewDialog
         printingPrintedCount = 1
