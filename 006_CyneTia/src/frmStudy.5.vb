@@ -134,10 +134,10 @@ ErrorHandler:
     End Sub
 
     Public Sub mnuSaveNoteCards_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveNoteCards.Click
-        Dim sheet As New List(Of String)({"Question       Answer", "Cut Alone the dotted line", StrDup(40, "- ")})
+        Dim sheet As New List(Of String)({"Question       Answer", "Cut Alone the dotted line", StrDup(40, "-")})
         For i As Integer = 1 To questionCount
             sheet.Add(("Question: " & Chr(34) & dirtyString(list(i).questionText, False) & Chr(34)).PadRight(40) & "Answer: " & Chr(34) & dirtyString(list(i).answer, False) & Chr(34))
-            sheet.Add(StrDup(40, "- "))
+            sheet.Add(StrDup(40, "-"))
         Next
         saveWorksheet(sheet, "Save Note Cards Worksheet", False)
     End Sub
