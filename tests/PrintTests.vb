@@ -3,10 +3,9 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-' Printing, worksheets and web tests (J11-J13) on a 10-card set, through frmStudy's own handlers. Mono prints and
-' previews only on an installed printer, so each document's PrintPage handler is raised page by page on a Letter
-' bitmap (1 px = 1/100 inch, 1 inch margins). The save dialogs are answered and the program's messages (the
-' system cannot open the saved file here) closed from a timer.
+ Printing, worksheets and web tests (J11-J13) on a 10-card set through frmStudy's handlers. Mono previews only on an
+' installed printer, so each PrintPage handler is raised page by page on a Letter bitmap (1 px = 1/100 inch). The
+' save dialogs are answered and the program's messages (nothing can open the saved file here) closed from a timer.
 Public Class PrintTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private Shared ReadOnly M As Type = Type.GetType("CyneTia.Module1, CyneTia", True)
@@ -54,7 +53,7 @@ Public Class PrintTests
         Return pages
     End Function
 
-    ' Rows inked from x 400 to the right margin: the rules under question-sheet rows and fill-in-the-blank questions.
+    ' Rows inked from x 400 to the right margin: rules under question-sheet rows and fill-in-the-blank questions.
     Private Shared Function Rules(ByVal pages As List(Of Bitmap)) As Integer
         Return pages.Sum(Function(p) Enumerable.Range(0, p.Height).Count(Function(y) Enumerable.Range(400, 350).All(Function(x) p.GetPixel(x, y).R < 128)))
     End Function
@@ -88,7 +87,7 @@ Public Class PrintTests
         End Using
     End Sub
 
-    ' Runs a handler that asks for a file: the dialog gets the name, other windows are closed.
+    ' Runs a handler that asks for a file: the save dialog gets the name, other windows are closed.
     Private Shared Sub SaveAs(ByVal form As Form, ByVal handler As String, ByVal file As String)
         Using closer As New Timer With {.Interval = 200}
             AddHandler closer.Tick, Sub()
