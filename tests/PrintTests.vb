@@ -60,10 +60,6 @@ Public Class PrintTests
 
     <Fact>
     Public Sub EachPrintLaysOutTheTenCardsAcrossItsPages()
-        ' Note cards read images\logo.png from the program folder, which is the test runner's here.
-        Dim logo = Path.Combine(Application.StartupPath, "images", "logo.png")
-        Directory.CreateDirectory(Path.GetDirectoryName(logo))
-        If Not File.Exists(logo) Then File.Copy(Path.Combine(Path.GetDirectoryName(GetType(PrintTests).Assembly.Location), "images", "logo.png"), logo)
         Using form = NewStudy()
             StartJob(form)
             Dim sheet = Print(form, "prtQuestAnsSheet")
