@@ -113,8 +113,8 @@
         Me.Option2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Option2.Size = New System.Drawing.Size(105, 25)
         Me.Option2.TabIndex = 8
-        Me.Option2.Text = "Trial Only"
-        Me.ToolTip1.SetToolTip(Me.Option2, "Click here if you just want to Try the software.")
+        Me.Option2.Text = "Activate"
+        Me.ToolTip1.SetToolTip(Me.Option2, "If you have a Serial Number, click here to Activate the Software.")
         Me.Option2.UseVisualStyleBackColor = False
         '
         'Option1
@@ -130,8 +130,8 @@
         Me.Option1.Size = New System.Drawing.Size(105, 20)
         Me.Option1.TabIndex = 1
         Me.Option1.TabStop = True
-        Me.Option1.Text = "Activate"
-        Me.ToolTip1.SetToolTip(Me.Option1, "If you have a Serial Number, click here to Activate the Software.")
+        Me.Option1.Text = "Trial Only"
+        Me.ToolTip1.SetToolTip(Me.Option1, "Click here if you just want to Try the software.")
         Me.Option1.UseVisualStyleBackColor = False
         '
         'btnBuy

@@ -408,7 +408,8 @@ Partial Friend Class frmStudy
             Global.CyneTia.JC.Global.ErrLog("Loaded quickstart outside the catch", "CyneTiaLoad")
             Try
                 Global.CyneTia.JC.Global.ErrLog("Loading activation component", "CyneTiaLoad")
-                ActivationSystem = New Activation("YOUR_APP_ID", 1, 2, "CyneTia", Me.Icon, "https://activation.example/", Application.StartupPath & "\", "CYNETIA-ACTIVATION", frmSplash, True, True)
+                ActivationSystem = New Activation("YOUR_APP_ID", 1, 2, "CyneTia", Me.Icon, My.Settings.ActivationServers, Application.StartupPath & "\", "CYNETIA-ACTIVATION", frmSplash, True, True)
+                ActivationSystem.ConnectivityCheckURL = My.Settings.ConnectivityCheckURL
 
                 Global.CyneTia.JC.Global.SplashScreen.Hide()
                 Global.CyneTia.JC.Global.ErrLog("Finished loading activation component.", "CyneTiaLoad")

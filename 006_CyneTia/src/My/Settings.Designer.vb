@@ -39,6 +39,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://activation.example/")>  _
+        Public ReadOnly Property ActivationServers() As String
+            Get
+                Return CType(Me("ActivationServers"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://connectivity-check.example")>  _
+        Public ReadOnly Property ConnectivityCheckURL() As String
+            Get
+                Return CType(Me("ConnectivityCheckURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
