@@ -120,7 +120,7 @@ Public Class stxUpdater
             If textInfo <> String.Empty Then
                 textInfo = textInfo.Replace(vbNullChar, "")
 
-                Dim lines() As String = textInfo.Split(vbCr)
+                Dim lines() As String = textInfo.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                 For Each line As String In lines
                     Dim parts() As String = line.Split("=")
                     Select Case parts(0).ToLower

@@ -7,7 +7,7 @@ Imports System.IO
 
 
 Public Class frmContentSearch
-    Dim baseUrl As Uri = New Uri("http://www.flashcards.example/web/viewContent.php")
+    Dim baseUrl As Uri = New Uri(My.Settings.SharedSetsURL)
 
     'search parameters
     Dim searchText As String = String.Empty 'text to search for

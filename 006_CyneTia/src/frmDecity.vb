@@ -214,7 +214,7 @@ Friend Class frmDecity
         ' The handlers are attached before findServer, so anything it raises reaches them.
         AddHandler net.ServerFound, AddressOf serverfound_
         AddHandler net.DataArrival, AddressOf dataarival_
-        net.findServer(lstServers, "decity")
+        If My.Settings.FindLanGames Then net.findServer(lstServers, "decity")
         SetStyle(DoubleBuffered, True)
         SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
@@ -806,16 +806,16 @@ Friend Class frmDecity
         If net.connected = True Then
             net.close()
         End If
-        ' Handshake: send "Decity". Only if the reply contains "player", in any case, is the
+        ' Handshake: send the word JC.Net's server expects. Only if the reply contains its answer word is the
         ' address sent back and the stream watcher started.
         net.connect(connectTo, port)
         If net.connected = True Then
             Dim bytes_get() As Byte
-            Dim buff() As Byte = System.Text.Encoding.ASCII.GetBytes("Decity")
+            Dim buff() As Byte = System.Text.Encoding.ASCII.GetBytes(c.ar(-1384878232))
             net.sendData(buff, net.stream)
             bytes_get = net.receiveData(net.stream)
 
-            If System.Text.Encoding.ASCII.GetString(bytes_get).ToLower.Contains("player") Then
+            If System.Text.Encoding.ASCII.GetString(bytes_get).ToLower.Contains(c.ar(-1384878212)) Then
                 Dim no As String = (System.Text.Encoding.ASCII.GetString(bytes_get))
                 no.Split(";"c)
                 buff = System.Text.Encoding.ASCII.GetBytes(connectTo)

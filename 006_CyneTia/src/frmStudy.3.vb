@@ -352,7 +352,7 @@ Partial Friend Class frmStudy
         Try
             Global.CyneTia.JC.Global.SplashScreen = New frmSplash
             Global.CyneTia.JC.Global.SplashScreen.Show()
-            CurrentUpdater = New stxUpdater("YOUR_UPDATE_KEY", 25, Path.GetTempPath() & "CyneTiaUpdate.php\", "https://updates.example/update.php", "YOUR_UPDATE_SECRET")
+            CurrentUpdater = New stxUpdater(My.Settings.UpdateURL, 25, Path.GetTempPath() & "CyneTiaUpdate.php\", "A new version of CyneTia is available. Download and install it now?")
             Global.CyneTia.JC.Global.ErrLog("Loaded updater", "CyneTiaLoad")
         Catch ex As Exception
             clsSpeech.speech = Nothing

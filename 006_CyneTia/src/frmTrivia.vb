@@ -34,7 +34,7 @@ Public Class frmTrivia
 
         lblIP.Text = "External Host IP: " & GetIPAddress()
 
-        Net.findServer(lstServers, "CyneTia")
+        If My.Settings.FindLanGames Then Net.findServer(lstServers, "CyneTia")
     End Sub
 
     Public Function GetIPAddress() As String
@@ -110,12 +110,12 @@ Public Class frmTrivia
                         scores.RemoveAt(i)
                     End If
 
-                Case "servertransfer"
+                Case "servertransfer", "alert"
                     txtConsole.Text = txtConsole.Text & data & vbCrLf
 
                     Net.ServerBroadcast("transferConsole*" & txtConsole.Text)
 
-                Case "allconsole"
+                Case "allconsole", "transferconsole"
                     txtConsole.Text = String.Empty
                     txtConsole.Text = data
                 Case "countdown"
@@ -129,7 +129,7 @@ Public Class frmTrivia
                     pnlCountDown.BringToFront()
 
                     Application.DoEvents()
-                Case "startgame"
+                Case "startquestion"
                     If ignoreSignals = True Then
                         Return
                     End If
@@ -201,7 +201,7 @@ Public Class frmTrivia
                         Net.sendText("alert*" & answerData(1) & " got the answer wrong.")
                     End If
 
-                Case "answerpart"
+                Case "answerpart", "startgame"
                     If ignoreSignals = True Then
                         Return
                     End If
@@ -210,6 +210,8 @@ Public Class frmTrivia
 
                     lblLastQuestion.Text = previous(0)
                     lblLastAnswer.Text = previous(1)
+                Case "endgame"
+                    txtQuestion.Text = "Game over! Winner: " & data
                 Case "nopingmsg"
                     If ignoreSignals = True Then
                         Return
@@ -388,13 +390,13 @@ Public Class frmTrivia
         Net.connect(serverIP, port)
 
         If Net.connected = True Then
-            Dim sent() As Byte = Encoding.ASCII.GetBytes("askname*")
+            Dim sent() As Byte = Encoding.ASCII.GetBytes(c.ar(-1384878232))
 
             Net.sendData(sent, Net.stream)
 
             Dim response() As Byte = Net.receiveData(Net.stream)
 
-            If (Encoding.ASCII.GetString(response).ToLower.Contains("mysaynameis;")) Then
+            If (Encoding.ASCII.GetString(response).ToLower.Contains(c.ar(-1384878212))) Then
                 Dim parts As String() = Encoding.ASCII.GetString(response).Split(";"c)
 
                 sent = Encoding.ASCII.GetBytes(serverIP)
@@ -476,7 +478,7 @@ Public Class frmTrivia
     End Sub
 
     Private Sub showEndScores()
-        Dim winnerName As String = lstScores.Items(0).ToString
+        Dim winnerName As String = scores(0).name & ": " & scores(0).score
 
         Net.ServerBroadcast("endgame*" & winnerName)
         Net.sendText("endgame*" & winnerName)
@@ -500,7 +502,7 @@ Public Class frmTrivia
 
             If questionCount > 0 Then
 
-                currentQuestionID = rand.Next(1, CInt(questionCount))
+                currentQuestionID = rand.Next(1, CInt(questionCount) + 1)
 
                 Dim question As String = convertToQuestion(dirtyString(list(currentQuestionID).questionText, False))
 

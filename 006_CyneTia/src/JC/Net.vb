@@ -172,6 +172,9 @@ Public Class Net
         If Me.myAdapters.Count > 0 Then
             Me.listener = New TcpListener(IPAddress.Parse(myAdapters.Item(0).address), 1244)
             Me.listener.Start()
+        Else
+            Me.listener = New TcpListener(IPAddress.Loopback, 1244)
+            Me.listener.Start()
         End If
         serverForName = N
         serverThread = New Thread(AddressOf getClientConnection)
