@@ -19,6 +19,7 @@ Public Class NetworkTests
     End Function
 
     Private Shared Sub SetCards(ParamArray cards As String())
+        M.GetMethod("resetAll").Invoke(Nothing, Nothing)
         Dim list As Array = M.GetField("list").GetValue(Nothing)
         For i = 1 To cards.Length \ 2
             Dim q As Object = Activator.CreateInstance(Type.GetType("CyneTia.question, CyneTia", True))
@@ -75,8 +76,8 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub TriviaHostAndPlayerExchangeAQuestionAnAnswerAndChat()
-        SetCards("Capital of France", "Paris", "Capital of Italy", "Rome")
         Using study = StudyWindow(), host As New CyneTia.frmTrivia, player As New CyneTia.frmTrivia
+            SetCards("Capital of France", "Paris", "Capital of Italy", "Rome")
             host.Show()
             player.Show()
             Typing(Sub() Run(host, "btnHost_Click", Nothing, EventArgs.Empty), "Quiz")
@@ -103,6 +104,104 @@ Public Class NetworkTests
             Assert.Equal("Game over! Winner: Ada: 1", Ctl(Of TextBox)(host, "txtQuestion").Text)
             player.Close()
             host.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Serves body (text) to every request on a free loopback port; returns the address.</summary>
+    Private Shared Function Serve(ByVal web As HttpListener, ByVal body As String) As String
+        Dim url As String = "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"
+        web.Prefixes.Add(url)
+        web.Start()
+        Dim answer As AsyncCallback = Nothing
+        answer = Sub(ar)
+                     Try
+                         Dim ctx = web.EndGetContext(ar)
+                         web.BeginGetContext(answer, Nothing)
+                         Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(body)
+                         ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                         ctx.Response.Close()
+                     Catch
+                     End Try
+                 End Sub
+        web.BeginGetContext(answer, Nothing)
+        Return url
+    End Function
+
+    <Fact>
+    Public Sub FactFinderAddsThePairsOfALocalPage()
+        Using study = StudyWindow(), web As New HttpListener
+            SetCards()
+            Dim finder = CType(Activator.CreateInstance(Type.GetType("CyneTia.frmFactFinder, CyneTia", True)), Form)
+            finder.Show()
+            Ctl(Of TextBox)(finder, "txtUrl").Text = Serve(web, "<html><body><h1>Facts</h1><ul class=""facts""><li><b>Capital of France</b> <i>Paris</i></li>" &
+                                                              "<li><b>Capital of Italy</b> <i>Rome</i></li></ul></body></html>")
+            For Each marker In {"BeginSection=<ul class=""facts"">", "EndSection=</ul>", "BeginQuestion=<b>", "EndQuestion=</b>", "BeginAnswer=<i>", "EndAnswer=</i>"}
+                Ctl(Of TextBox)(finder, "txt" & marker.Split("="c)(0)).Text = marker.Substring(marker.IndexOf("="c) + 1)
+            Next
+            Ctl(Of CheckBox)(finder, "chkAddQuestions").Checked = True
+            Run(finder, "btnProcess_Click", Nothing, EventArgs.Empty)
+            Assert.StartsWith("<Q>Capital of France</Q><ANSWER>Paris</ANSWER><Q>Capital of Italy</Q><ANSWER>Rome</ANSWER>", Ctl(Of TextBox)(finder, "txtQuestions").Text)
+            Assert.Equal(2S, M.GetField("questionCount").GetValue(Nothing))
+            Assert.Equal({"Capital of France", "Paris", "Capital of Italy", "Rome"}, {Card(1).questionText, Card(1).answer, Card(2).questionText, Card(2).answer})
+            finder.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SharedSetsAreSearchedPagedPreviewedAndAdded()
+        Dim settings = CType(Type.GetType("CyneTia.My.MySettings, CyneTia", True).GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
+        Dim port As Integer = CoreClassesTests.FreePort()
+        Dim service As HttpListener = SetsService.Start(Path.Combine(Path.GetDirectoryName(GetType(SetsService).Assembly.Location), "sets"), port)
+        settings("SharedSetsURL") = "http://127.0.0.1:" & port & "/web/viewContent.php"
+        Using study = StudyWindow(), search As New CyneTia.frmContentSearch
+            SetCards("Old question", "Old answer")
+            search.Show()
+            Dim sets = Ctl(Of DataGridView)(search, "searchResultsDataGrid"), terms = Ctl(Of DataGridView)(search, "questionPreviewDataGrid")
+            search.searchSets("zzz")
+            Pump(Function() Ctl(Of Label)(search, "lblSetsFound").Text = "Sets: 0")
+            Assert.Equal(0, sets.Rows.Count)
+
+            search.searchSets("a")
+            Pump(Function() Ctl(Of Label)(search, "lblPages").Text = "Page 1 of 2")
+            Assert.Equal(5, sets.Rows.Count)
+            Run(search, "nextPageBtn_Click", Nothing, EventArgs.Empty)
+            Pump(Function() Ctl(Of Label)(search, "lblPages").Text = "Page 2 of 2" AndAlso sets.Rows.Count = 2 AndAlso Ctl(Of Label)(search, "lblTermsFound").Text = "Terms: 3")
+
+            search.searchSets("planet")
+            Pump(Function() sets.Rows.Count = 1 AndAlso terms.Rows.Count = 3 AndAlso search.Controls.Find("btnAdd", True)(0).Enabled)
+            Assert.Equal("Mercury", terms.Rows(0).Cells(0).Value.ToString)
+            Ctl(Of CheckBox)(search, "chkOverwriteData").Checked = True
+            Dim asked As Integer = 0
+            Using yes As New Timer With {.Interval = 200}
+                AddHandler yes.Tick, Sub()
+                                         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                             If box.GetType().DeclaringType Is GetType(MessageBox) Then asked += 1 : box.DialogResult = DialogResult.Yes
+                                         Next
+                                     End Sub
+                yes.Start()
+                Run(search, "btnAdd_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.Equal(1, asked)
+            Assert.Equal(3S, M.GetField("questionCount").GetValue(Nothing))
+            Assert.Equal("Closest planet to the sun", Card(1).questionText)
+            Assert.Equal("Mercury", Card(1).answer)
+        End Using
+        service.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub UpdateFileAsksOnlyForANewerVersion()
+        Using newer As New HttpListener, same As New HttpListener
+            Dim newerUrl As String = Serve(newer, "version=26" & vbCrLf & "forced=False" & vbCrLf & "updateurl=http://127.0.0.1/setup.exe" & vbCrLf)
+            Dim info = CoreClasses.stxUpdater.getUpdateInfo(25, newerUrl)
+            Assert.Equal(26, info.version)
+            Assert.Equal("http://127.0.0.1/setup.exe", info.updateURL)
+            ' A newer, the same and an unreachable version; only the first asks.
+            Dim asked As New Concurrent.ConcurrentQueue(Of String)
+            Dim updaters = {newerUrl, Serve(same, "version=25" & vbCrLf), "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"}.Select(
+                Function(url) New CoreClasses.stxUpdater(url, 25, Path.GetTempPath(), Sub() asked.Enqueue(url))).ToList()
+            Threading.Thread.Sleep(12000)
+            Assert.Equal({newerUrl}, asked)
         End Using
     End Sub
 End Class

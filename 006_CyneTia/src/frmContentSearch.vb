@@ -180,6 +180,8 @@ Public Class frmContentSearch
                 itemObj.Item("count"), _
                 itemObj.Item("source"))
         Next
+        ' Mono's grid selects the first row before it fills the row's cells; the selection is read again now.
+        searchResultsDataGrid_SelectionChanged(Nothing, Nothing)
         'validation
         If errMsg Is Nothing Then
             ' This counts only the sets on the current page.
@@ -200,7 +202,7 @@ Public Class frmContentSearch
     'WHEN THE USER SELECTS A DIFFERENT SET OR DESELECTS A SET
     Private Sub searchResultsDataGrid_SelectionChanged(sender As Object, e As EventArgs) Handles searchResultsDataGrid.SelectionChanged
         'check if a new set is selected
-        If searchResultsDataGrid.SelectedRows.Count = 1 Then
+        If searchResultsDataGrid.SelectedRows.Count = 1 AndAlso searchResultsDataGrid.SelectedRows(0).Cells(0).Value IsNot Nothing Then
             'get data for the set so that the question view can be displayed
             questionPreviewDataGrid.Rows.Clear()
             lblTermsFound.Text = "Loading..."

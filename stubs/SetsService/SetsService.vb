@@ -26,10 +26,16 @@ Public Module SetsService
         Dim serveLoop As New Threading.Thread(
             Sub()
                 While listener.IsListening
-                    Dim context As HttpListenerContext = listener.GetContext()
+                    Dim context As HttpListenerContext
+                    Try
+                        context = listener.GetContext()
+                    Catch ex As HttpListenerException
+                        Exit While
+                    End Try
                     Dim body As String
                     Try
-                        body = Answer(folder, context.Request.QueryString).ToString(Newtonsoft.Json.Formatting.None)
+                                Console.WriteLine(context.Request.Url.Query)
+                body = Answer(folder, context.Request.QueryString).ToString(Newtonsoft.Json.Formatting.None)
                     Catch ex As Exception
                         context.Response.StatusCode = 400
                         body = ex.Message
