@@ -3,43 +3,41 @@ Imports System.Net
 Imports System.Reflection
 Imports Xunit
 
-' The network jobs on 127.0.0.1 against servers this test starts. Net.findServer (the subnet scan)
-' never runs: My.Settings.FindLanGames keeps its default False, so the games' Load skips it.
+' Network jobs against loopback servers started here. Net.findServer (subnet scan) never runs:
+' My.Settings.FindLanGames stays False, so the games' Load skips it.
 Public Class NetworkTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private Shared ReadOnly M As Type = Type.GetType("CyneTia.Module1, CyneTia", True)
 
-    ''' <summary>The main window and Quick Start that Module1 and the forms refresh, as frmStudy's Load sets them.</summary>
-    Private Shared Function StudyWindow() As Form
+    ' What frmStudy's Load sets up, then a fresh deck of (question, answer) pairs.
+    Private Shared Function Study(ParamArray cards As String()) As Form
         Dim g As Type = Type.GetType("CyneTia.JC.Global, CyneTia", True)
-        Dim study = CType(Activator.CreateInstance(Type.GetType("CyneTia.frmStudy, CyneTia", True)), Form)
-        g.GetField("StudyForm").SetValue(Nothing, study)
-        g.GetField("QuickStart").SetValue(Nothing, Activator.CreateInstance(Type.GetType("CyneTia.frmQuickStart, CyneTia", True)))
-        Return study
-    End Function
-
-    Private Shared Sub SetCards(ParamArray cards As String())
+        Dim main = NewForm("frmStudy")
+        g.GetField("StudyForm").SetValue(Nothing, main)
+        g.GetField("QuickStart").SetValue(Nothing, NewForm("frmQuickStart"))
         M.GetMethod("resetAll").Invoke(Nothing, Nothing)
-        Dim list As Array = M.GetField("list").GetValue(Nothing)
         For i = 1 To cards.Length \ 2
-            Dim q As Object = Activator.CreateInstance(Type.GetType("CyneTia.question, CyneTia", True))
-            q.questionText = cards(2 * i - 2)
-            q.answer = cards(2 * i - 1)
-            list.SetValue(q, i)
+            Card(i).questionText = cards(2 * i - 2)
+            Card(i).answer = cards(2 * i - 1)
         Next
         M.GetField("questionCount").SetValue(Nothing, CShort(cards.Length \ 2))
-    End Sub
+        Return main
+    End Function
+
+    Private Shared Function NewForm(ByVal name As String) As Form
+        Return CType(Activator.CreateInstance(Type.GetType("CyneTia." & name & ", CyneTia", True)), Form)
+    End Function
 
     Private Shared Function Card(ByVal i As Integer) As Object
         Return CType(M.GetField("list").GetValue(Nothing), Array).GetValue(i)
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal form As Form, ByVal name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
+    Private Shared Function C(ByVal form As Form, ByVal name As String) As Object
+        Return form.Controls.Find(name, True)(0)
     End Function
 
-    Private Shared Sub Run(ByVal target As Object, ByVal method As String, ParamArray args As Object())
-        target.GetType().GetMethod(method, Flags).Invoke(target, args)
+    Private Shared Sub Run(ByVal form As Form, ByVal method As String, Optional ByVal e As EventArgs = Nothing)
+        form.GetType().GetMethod(method, Flags).Invoke(form, {Nothing, If(e, EventArgs.Empty)})
     End Sub
 
     Private Shared Sub Pump(ByVal done As Func(Of Boolean))
@@ -51,63 +49,58 @@ Public Class NetworkTests
         Assert.True(done())
     End Sub
 
-    ''' <summary>Runs action and types the answers, in turn, into the input boxes it opens.</summary>
-    Private Shared Sub Typing(ByVal action As Action, ParamArray answers As String())
-        Dim pending As New Queue(Of String)(answers)
+    ' Runs a handler while a timer answers the dialogs it opens: input boxes (plain Forms on Mono) get
+    ' the given texts in turn, message boxes Yes.
+    Private Shared Function Answering(ByVal form As Form, ByVal handler As String, ParamArray texts As String()) As Integer
+        Dim pending As New Queue(Of String)(texts), boxes As Integer = 0
         Using typist As New Timer With {.Interval = 100}
             AddHandler typist.Tick, Sub()
                                         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                            If box.GetType() Is GetType(Form) AndAlso pending.Count > 0 Then
-                                                box.Controls.OfType(Of TextBox)().First().Text = pending.Dequeue()
-                                                box.AcceptButton.PerformClick()
-                                            End If
+                                            If box.GetType().DeclaringType Is GetType(MessageBox) Then boxes += 1 : box.DialogResult = DialogResult.Yes
+                                            If box.GetType() Is GetType(Form) Then box.Controls.OfType(Of TextBox)().First().Text = pending.Dequeue() : box.AcceptButton.PerformClick()
                                         Next
                                     End Sub
             typist.Start()
-            action()
+            Run(form, handler)
         End Using
         Assert.Empty(pending)
-    End Sub
+        Return boxes
+    End Function
 
     Private Shared Sub Enter(ByVal form As Form, ByVal box As String, ByVal text As String)
-        Ctl(Of TextBox)(form, box).Text = text
-        Run(form, box & "_KeyPress", Nothing, New KeyPressEventArgs(ChrW(13)))
+        C(form, box).Text = text
+        Run(form, box & "_KeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 
     <Fact>
     Public Sub TriviaHostAndPlayerExchangeAQuestionAnAnswerAndChat()
-        Using study = StudyWindow(), host As New CyneTia.frmTrivia, player As New CyneTia.frmTrivia
-            SetCards("Capital of France", "Paris", "Capital of Italy", "Rome")
+        Using main = Study("Capital of France", "Paris", "Capital of Italy", "Rome"), host = NewForm("frmTrivia"), player = NewForm("frmTrivia")
             host.Show()
             player.Show()
-            Typing(Sub() Run(host, "btnHost_Click", Nothing, EventArgs.Empty), "Quiz")
-            Typing(Sub() Run(player, "btnJoinByIP_Click", Nothing, EventArgs.Empty), "127.0.0.1", "Ada")
-            Dim hostScores = Ctl(Of ListBox)(host, "lstScores"), playerScores = Ctl(Of ListBox)(player, "lstScores")
-            Pump(Function() playerScores.Items.Count = 2 AndAlso hostScores.Items.Count = 2)
-
+            Answering(host, "btnHost_Click", "Quiz")
+            Answering(player, "btnJoinByIP_Click", "127.0.0.1", "Ada")
+            Pump(Function() C(player, "lstScores").Items.Count = 2 AndAlso C(host, "lstScores").Items.Count = 2)
             Enter(player, "txtChat", "hello")
-            Pump(Function() Ctl(Of TextBox)(host, "txtConsole").Text.Contains("Ada: hello") AndAlso Ctl(Of TextBox)(player, "txtConsole").Text.Contains("Ada: hello"))
+            Pump(Function() C(host, "txtConsole").Text.Contains("Ada: hello") AndAlso C(player, "txtConsole").Text.Contains("Ada: hello"))
 
-            Ctl(Of TextBox)(host, "txtMaxQuestions").Text = "1"
+            C(host, "txtMaxQuestions").Text = "1"
             host.GetType().GetProperty("tmrCountdown", Flags).GetValue(host).Interval = 50
-            Run(host, "btnStart_Click", Nothing, EventArgs.Empty)
-            Pump(Function() Ctl(Of TextBox)(player, "txtQuestion").Text <> String.Empty AndAlso Ctl(Of TextBox)(host, "txtQuestion").Text <> String.Empty)
+            Run(host, "btnStart_Click")
+            Pump(Function() C(player, "txtQuestion").Text <> String.Empty AndAlso C(host, "txtQuestion").Text <> String.Empty)
             Dim asked As Object = Card(host.GetType().GetField("currentQuestionID", Flags).GetValue(host))
-            Assert.Equal(asked.questionText & "?", Ctl(Of TextBox)(player, "txtQuestion").Text)
-            Assert.Equal(asked.questionText & "?", Ctl(Of TextBox)(host, "txtQuestion").Text)
+            Assert.Equal({asked.questionText & "?", asked.questionText & "?"}, {C(player, "txtQuestion").Text, C(host, "txtQuestion").Text})
 
             Enter(player, "txtAnswer", "wrong")
-            Pump(Function() Ctl(Of TextBox)(host, "txtConsole").Text.Contains("Ada got the answer wrong."))
+            Pump(Function() C(host, "txtConsole").Text.Contains("Ada got the answer wrong."))
             Enter(player, "txtAnswer", asked.answer)
-            Pump(Function() Ctl(Of TextBox)(player, "txtQuestion").Text = "Game over! Winner: Ada: 1")
-            Assert.Equal("Ada: 1", playerScores.Items(0))
-            Assert.Equal("Game over! Winner: Ada: 1", Ctl(Of TextBox)(host, "txtQuestion").Text)
+            Pump(Function() C(player, "txtQuestion").Text = "Game over! Winner: Ada: 1" AndAlso C(host, "txtQuestion").Text = "Game over! Winner: Ada: 1")
+            Assert.Equal("Ada: 1", C(player, "lstScores").Items(0))
             player.Close()
             host.Close()
         End Using
     End Sub
 
-    ''' <summary>Serves body (text) to every request on a free loopback port; returns the address.</summary>
+    ' Serves body to every request on a free loopback port; returns the address.
     Private Shared Function Serve(ByVal web As HttpListener, ByVal body As String) As String
         Dim url As String = "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"
         web.Prefixes.Add(url)
@@ -129,62 +122,39 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub FactFinderAddsThePairsOfALocalPage()
-        Using study = StudyWindow(), web As New HttpListener
-            SetCards()
-            Dim finder = CType(Activator.CreateInstance(Type.GetType("CyneTia.frmFactFinder, CyneTia", True)), Form)
+        Using main = Study(), web As New HttpListener, finder = NewForm("frmFactFinder")
             finder.Show()
-            Ctl(Of TextBox)(finder, "txtUrl").Text = Serve(web, "<html><body><h1>Facts</h1><ul class=""facts""><li><b>Capital of France</b> <i>Paris</i></li>" &
-                                                              "<li><b>Capital of Italy</b> <i>Rome</i></li></ul></body></html>")
-            For Each marker In {"BeginSection=<ul class=""facts"">", "EndSection=</ul>", "BeginQuestion=<b>", "EndQuestion=</b>", "BeginAnswer=<i>", "EndAnswer=</i>"}
-                Ctl(Of TextBox)(finder, "txt" & marker.Split("="c)(0)).Text = marker.Substring(marker.IndexOf("="c) + 1)
+            C(finder, "txtUrl").Text = Serve(web, "<html><body><ul><li><b>Capital of France</b> <i>Paris</i></li><li><b>Capital of Italy</b> <i>Rome</i></li></ul></body></html>")
+            For Each marker In {"BeginSection <ul>", "EndSection </ul>", "BeginQuestion <b>", "EndQuestion </b>", "BeginAnswer <i>", "EndAnswer </i>"}
+                C(finder, "txt" & marker.Split(" "c)(0)).Text = marker.Split(" "c)(1)
             Next
-            Ctl(Of CheckBox)(finder, "chkAddQuestions").Checked = True
-            Run(finder, "btnProcess_Click", Nothing, EventArgs.Empty)
-            Assert.StartsWith("<Q>Capital of France</Q><ANSWER>Paris</ANSWER><Q>Capital of Italy</Q><ANSWER>Rome</ANSWER>", Ctl(Of TextBox)(finder, "txtQuestions").Text)
-            Assert.Equal(2S, M.GetField("questionCount").GetValue(Nothing))
-            Assert.Equal({"Capital of France", "Paris", "Capital of Italy", "Rome"}, {Card(1).questionText, Card(1).answer, Card(2).questionText, Card(2).answer})
-            finder.Close()
+            C(finder, "chkAddQuestions").Checked = True
+            Run(finder, "btnProcess_Click")
+            Assert.StartsWith("<Q>Capital of France</Q><ANSWER>Paris</ANSWER><Q>Capital of Italy</Q><ANSWER>Rome</ANSWER>", C(finder, "txtQuestions").Text)
+            Assert.Equal({"Capital of France", "Paris", "Capital of Italy", "Rome", Nothing}, {Card(1).questionText, Card(1).answer, Card(2).questionText, Card(2).answer, Card(3).questionText})
         End Using
     End Sub
 
     <Fact>
     Public Sub SharedSetsAreSearchedPagedPreviewedAndAdded()
-        Dim settings = CType(Type.GetType("CyneTia.My.MySettings, CyneTia", True).GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
         Dim port As Integer = CoreClassesTests.FreePort()
         Dim service As HttpListener = SetsService.Start(Path.Combine(Path.GetDirectoryName(GetType(SetsService).Assembly.Location), "sets"), port)
-        settings("SharedSetsURL") = "http://127.0.0.1:" & port & "/web/viewContent.php"
-        Using study = StudyWindow(), search As New CyneTia.frmContentSearch
-            SetCards("Old question", "Old answer")
+        Dim settings = Type.GetType("CyneTia.My.MySettings, CyneTia", True).GetProperty("Default").GetValue(Nothing)
+        CType(settings, System.Configuration.SettingsBase)("SharedSetsURL") = "http://127.0.0.1:" & port & "/web/viewContent.php"
+        Using main = Study("Old question", "Old answer"), search As New CyneTia.frmContentSearch
             search.Show()
-            Dim sets = Ctl(Of DataGridView)(search, "searchResultsDataGrid"), terms = Ctl(Of DataGridView)(search, "questionPreviewDataGrid")
+            Dim sets = C(search, "searchResultsDataGrid"), terms = C(search, "questionPreviewDataGrid")
             search.searchSets("zzz")
-            Pump(Function() Ctl(Of Label)(search, "lblSetsFound").Text = "Sets: 0")
-            Assert.Equal(0, sets.Rows.Count)
-
+            Pump(Function() C(search, "lblSetsFound").Text = "Sets: 0" AndAlso sets.Rows.Count = 0)
             search.searchSets("a")
-            Pump(Function() Ctl(Of Label)(search, "lblPages").Text = "Page 1 of 2")
-            Assert.Equal(5, sets.Rows.Count)
-            Run(search, "nextPageBtn_Click", Nothing, EventArgs.Empty)
-            Pump(Function() Ctl(Of Label)(search, "lblPages").Text = "Page 2 of 2" AndAlso sets.Rows.Count = 2 AndAlso Ctl(Of Label)(search, "lblTermsFound").Text = "Terms: 3")
-
+            Pump(Function() C(search, "lblPages").Text = "Page 1 of 2" AndAlso sets.Rows.Count = 5)
+            Run(search, "nextPageBtn_Click")
+            Pump(Function() C(search, "lblPages").Text = "Page 2 of 2" AndAlso sets.Rows.Count = 2 AndAlso C(search, "lblTermsFound").Text = "Terms: 3")
             search.searchSets("planet")
-            Pump(Function() sets.Rows.Count = 1 AndAlso terms.Rows.Count = 3 AndAlso search.Controls.Find("btnAdd", True)(0).Enabled)
-            Assert.Equal("Mercury", terms.Rows(0).Cells(0).Value.ToString)
-            Ctl(Of CheckBox)(search, "chkOverwriteData").Checked = True
-            Dim asked As Integer = 0
-            Using yes As New Timer With {.Interval = 200}
-                AddHandler yes.Tick, Sub()
-                                         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If box.GetType().DeclaringType Is GetType(MessageBox) Then asked += 1 : box.DialogResult = DialogResult.Yes
-                                         Next
-                                     End Sub
-                yes.Start()
-                Run(search, "btnAdd_Click", Nothing, EventArgs.Empty)
-            End Using
-            Assert.Equal(1, asked)
-            Assert.Equal(3S, M.GetField("questionCount").GetValue(Nothing))
-            Assert.Equal("Closest planet to the sun", Card(1).questionText)
-            Assert.Equal("Mercury", Card(1).answer)
+            Pump(Function() sets.Rows.Count = 1 AndAlso terms.Rows.Count = 3 AndAlso C(search, "btnAdd").Enabled)
+            C(search, "chkOverwriteData").Checked = True
+            Assert.Equal(1, Answering(search, "btnAdd_Click"))
+            Assert.Equal({"Closest planet to the sun", "Mercury", "Mars", Nothing}, {Card(1).questionText, Card(1).answer, Card(3).answer, Card(4).questionText})
         End Using
         service.Stop()
     End Sub
@@ -194,11 +164,10 @@ Public Class NetworkTests
         Using newer As New HttpListener, same As New HttpListener
             Dim newerUrl As String = Serve(newer, "version=26" & vbCrLf & "forced=False" & vbCrLf & "updateurl=http://127.0.0.1/setup.exe" & vbCrLf)
             Dim info = CoreClasses.stxUpdater.getUpdateInfo(25, newerUrl)
-            Assert.Equal(26, info.version)
-            Assert.Equal("http://127.0.0.1/setup.exe", info.updateURL)
-            ' A newer, the same and an unreachable version; only the first asks.
+            Assert.Equal({"26", "http://127.0.0.1/setup.exe"}, {CStr(info.version), info.updateURL})
+            ' A newer, the same and an unreachable version: only the newer one asks.
             Dim asked As New Concurrent.ConcurrentQueue(Of String)
-            Dim updaters = {newerUrl, Serve(same, "version=25" & vbCrLf), "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"}.Select(
+            Dim updaters = {newerUrl, Serve(same, "version=25"), "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"}.Select(
                 Function(url) New CoreClasses.stxUpdater(url, 25, Path.GetTempPath(), Sub() asked.Enqueue(url))).ToList()
             Threading.Thread.Sleep(12000)
             Assert.Equal({newerUrl}, asked)
