@@ -146,12 +146,14 @@ Public Class NetworkTests
             Dim sets = C(search, "searchResultsDataGrid"), terms = C(search, "questionPreviewDataGrid")
             search.searchSets("zzz")
             Pump(Function() C(search, "lblSetsFound").Text = "Sets: 0" AndAlso sets.Rows.Count = 0)
+            ' Each step waits for its preview, so no answer is still on its way.
+            Dim shows = Function(rows As Integer, term As String) sets.Rows.Count = rows AndAlso terms.Rows.Count > 0 AndAlso terms.Rows(0).Cells(0).Value = term
             search.searchSets("a")
-            Pump(Function() C(search, "lblPages").Text = "Page 1 of 2" AndAlso sets.Rows.Count = 5)
+            Pump(Function() C(search, "lblPages").Text = "Page 1 of 2" AndAlso shows(5, "Paris"))
             Run(search, "nextPageBtn_Click")
-            Pump(Function() C(search, "lblPages").Text = "Page 2 of 2" AndAlso sets.Rows.Count = 2 AndAlso C(search, "lblTermsFound").Text = "Terms: 3")
+            Pump(Function() C(search, "lblPages").Text = "Page 2 of 2" AndAlso shows(2, "Hello"))
             search.searchSets("planet")
-            Pump(Function() sets.Rows.Count = 1 AndAlso terms.Rows.Count = 3 AndAlso C(search, "btnAdd").Enabled)
+            Pump(Function() shows(1, "Mercury") AndAlso C(search, "btnAdd").Enabled)
             C(search, "chkOverwriteData").Checked = True
             Assert.Equal(1, Answering(search, "btnAdd_Click"))
             Assert.Equal({"Closest planet to the sun", "Mercury", "Mars", Nothing}, {Card(1).questionText, Card(1).answer, Card(3).answer, Card(4).questionText})

@@ -40,40 +40,31 @@ Namespace My
             End Get
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("https://updates.example/update.php")>  _
-        Public Property UpdateURL() As String
+        Public ReadOnly Property UpdateURL() As String
             Get
                 Return CType(Me("UpdateURL"),String)
             End Get
-            Set
-                Me("UpdateURL") = value
-            End Set
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://www.flashcards.example/web/viewContent.php")>  _
-        Public Property SharedSetsURL() As String
+        Public ReadOnly Property SharedSetsURL() As String
             Get
                 Return CType(Me("SharedSetsURL"),String)
             End Get
-            Set
-                Me("SharedSetsURL") = value
-            End Set
         End Property
         
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
-        Public Property FindLanGames() As Boolean
+        Public ReadOnly Property FindLanGames() As Boolean
             Get
                 Return CType(Me("FindLanGames"),Boolean)
             End Get
-            Set
-                Me("FindLanGames") = value
-            End Set
         End Property
     End Class
 End Namespace
