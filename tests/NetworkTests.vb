@@ -105,18 +105,14 @@ Public Class NetworkTests
         Dim url As String = "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"
         web.Prefixes.Add(url)
         web.Start()
-        Dim answer As AsyncCallback = Nothing
-        answer = Sub(ar)
-                     Try
-                         Dim ctx = web.EndGetContext(ar)
-                         web.BeginGetContext(answer, Nothing)
+        Task.Run(Sub()
+                     Do  ' Ends with an exception once the listener is disposed.
+                         Dim ctx = web.GetContext()
                          Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(body)
                          ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
                          ctx.Response.Close()
-                     Catch
-                     End Try
-                 End Sub
-        web.BeginGetContext(answer, Nothing)
+                     Loop
+                 End Sub)
         Return url
     End Function
 
