@@ -214,7 +214,7 @@ Friend Class frmDecity
         ' The handlers are attached before findServer, so anything it raises reaches them.
         AddHandler net.ServerFound, AddressOf serverfound_
         AddHandler net.DataArrival, AddressOf dataarival_
-        net.findServer(lstServers, "decity")
+        If My.Settings.FindLanGames Then net.findServer(lstServers, "decity")
         SetStyle(DoubleBuffered, True)
         SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
