@@ -225,8 +225,8 @@ Partial Module Module1
 		Catch
 		End Try
 
-		cBox.DisplayMember = "Text"
-		cBox.ValueMember = "Value"
+		cBox.DisplayMember = "Value"
+		cBox.ValueMember = "Key"
 		cBox.DataSource = New BindingSource(dTextList, Nothing)
 
 	End Sub
@@ -448,10 +448,8 @@ errHandler:
 		For Each tempButton In availableTol
 
 			If tempButton.Checked = True And tempButton.ToString <> String.Empty Then
-				' The tolerance comes from the button's caption digits, so a caption like "15%"
-				' gives 15. A caption without digits yields an empty string that cannot convert to
-				' Short.
-				gradingStrictness = StripNonNumbers(tempButton.Text)
+				' The tolerance of each button is the one setControls checks it for.
+				gradingStrictness = Choose(Array.IndexOf(availableTol, tempButton) + 1, 0, 10, 15, 20, 25, 30, 40)
 			End If
 
 		Next

@@ -4,14 +4,15 @@ Option Explicit On
 Module clsTips
     Public tips As New Collection
     Public CurrentTip As Integer
-    Public tip_file As String = "c:\WINDOWS\Application Data\TroubleShooter\data\SiteTips.txt"
+    Public tip_file As String = "SiteTips.txt"
     Public previoustip As String
 
     Function GetNextTip() As String
         Dim TempTip As String
 
         ' Collection is 1-based and Rnd() is in [0,1), so this gives 1 to Count. With no tips
-        ' loaded, index 1 throws.
+        ' loaded there is no tip to give.
+        If tips.Count = 0 Then Return String.Empty
         CurrentTip = CInt(Int(tips.Count * Rnd() + 1))
         TempTip = CStr(tips(CurrentTip))
         'return the new tip

@@ -45,8 +45,8 @@ Friend Class frmAskQuestionMultiple
 	Private Sub Form_Initialize_Renamed()
         Dim ansletterLC As Long
 
-        ' Next excludes its upper bound, so correctAnswer is 0, 1 or 2.
-        correctAnswer = CShort(rand.Next(0, 3))
+        ' Next excludes its upper bound, so correctAnswer is 0 to 3, one of the four slots.
+        correctAnswer = CShort(rand.Next(0, 4))
 
         ansletterLC = 0
 
@@ -65,9 +65,9 @@ Friend Class frmAskQuestionMultiple
         Next
 
         ' This check runs before dirtyString below, so it compares against the raw distractor
-        ' text.
+        ' text: "null" is what findDistractor returns when it has no more choices.
         For Each optAnswer As WrappingRadioButton In New WrappingRadioButton() {Me._optAnswer_0, Me._optAnswer_1, Me._optAnswer_2, Me._optAnswer_3}
-            If optAnswer.Text = "NO MORE CHOICES" Then
+            If optAnswer.Text = "null" Then
                 optAnswer.Visible = False
                 optAnswer.Visible = False
             Else

@@ -75,6 +75,8 @@ Partial Friend Class frmStudy
         Else
             ' Recorded before findNextQuestionToStudy moves currentPos to another question.
             lastAsked = currentPos
+            ' A local: the default instance My.Forms.frmCorrect takes only Nothing.
+            Dim frmCorrect As frmCorrect
 
             ' Correctness is checked first, so a question whose answer is "Skip" is scored as
             ' correct rather than skipped.
