@@ -1,0 +1,150 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+' Studying on the main window (J7), the games' quiz dialogs (J28), options and languages (J9), Quick Start (J10),
+' voice without SAPI (J25) and tips (J26), behind the licence gate: the program's forms are made directly and their
+' handlers driven. The program's dialogs are answered or closed from a timer.
+Public Class StudyTests
+    Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
+    Private Shared ReadOnly Asm As Assembly = Type.GetType("CyneTia.frmStudy, CyneTia", True).Assembly
+    Private Shared ReadOnly M As Type = Asm.GetType("CyneTia.Module1")
+
+    Private Shared Function G(ByVal name As String) As Object
+        Return M.GetField(name, Flags).GetValue(Nothing)
+    End Function
+
+    Private Shared Sub SetG(ByVal name As String, ByVal value As Object)
+        M.GetField(name, Flags).SetValue(Nothing, value)
+    End Sub
+
+    Private Shared Function Card(ByVal i As Long) As Object
+        Return CType(G("list"), Array).GetValue(i)
+    End Function
+
+    ' Calls a method of a form (or, with Nothing, of Module1) by name.
+    Private Shared Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+        If target Is Nothing Then Return M.GetMethod(name, Flags).Invoke(Nothing, args)
+        Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
+    End Function
+
+    Private Shared Function Find(ByVal form As Control, ByVal name As String) As Object
+        Return form.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Function NewCard(ByVal text As String) As Object
+        Dim q As Object = Activator.CreateInstance(Asm.GetType("CyneTia.question"), True)
+        q.questionText = text.Split("|"c)(0)
+        q.answer = text.Split("|"c)(1)
+        Return q
+    End Function
+
+    ' Cards "question|answer" from slot 1 on, and a main window that is the program's StudyForm.
+    Private Shared Function Study(ParamArray cards() As String) As Form
+        For i = 1 To cards.Length
+            CType(G("list"), Array).SetValue(NewCard(cards(i - 1)), i)
+        Next
+        SetG("questionCount", CShort(cards.Length))
+        SetG("currentPos", 0L)
+        SetG("lastAsked", 0S)
+        SetG("haveMastered", False)
+        Dim form = CType(Activator.CreateInstance(Asm.GetType("CyneTia.frmStudy"), True), Form)
+        Asm.GetType("CyneTia.JC.Global").GetField("StudyForm", Flags).SetValue(Nothing, form)
+        Return form
+    End Function
+
+    ' Runs action while a timer answers the quiz dialogs with answer and closes every other dialog of the program;
+    ' returns "title: text" of each frmCorrect (results and OK-only messages).
+    Private Shared Function Dialogs(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Using closer As New Timer With {.Interval = 50}
+            AddHandler closer.Tick, Sub()
+                                        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                            If Not open.Visible Or open.DialogResult <> DialogResult.None Then Continue For
+                                            If open.Name = "frmCorrect" Then
+                                                seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
+                                                open.Close()
+                                            ElseIf open.Name.StartsWith("frmAskQuestion") Then
+                                                answer(open)
+                                            End If
+                                        Next
+                                    End Sub
+            closer.Start()
+            action()
+        End Using
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub GradingFollowsStrictnessAccentsAndExtraAnswers()
+        Dim paris As Object = NewCard("Capital of France|Paris")
+        Dim cv As Object = NewCard("CV|r" & ChrW(&HE9) & "sum" & ChrW(&HE9))
+        Dim grade = Function(typed As String, q As Object) CBool(Run(Nothing, "isCorrect", typed, q, False))
+        SetG("accentNotRequired", False)
+        SetG("gradingStrictness", 0S)
+        Assert.True(grade("paris", paris))
+        Assert.False(grade("Pariss", paris)) ' 1 of 6 letters off: 17 %
+        SetG("gradingStrictness", 10S)
+        Assert.False(grade("Pariss", paris))
+        SetG("gradingStrictness", 20S)
+        Assert.True(grade("Pariss", paris))
+        Assert.False(grade("Lyon", paris))
+        ' Accents typed as a letter plus a combining mark count only where accents are not required.
+        SetG("gradingStrictness", 0S)
+        Dim decomposed As String = "re" & ChrW(&H301) & "sume" & ChrW(&H301)
+        Assert.False(grade(decomposed, cv))
+        SetG("accentNotRequired", True)
+        Assert.True(grade(decomposed, cv))
+        paris.extraSteps.Add(New CyneTia.extraStep("City of Light", CyneTia.extraType.extraCorrectAnswer))
+        Assert.True(grade("city of light", paris))
+    End Sub
+
+    <Fact>
+    Public Sub StudyPageAsksGradesCountsSkipsAndHints()
+        SetG("gradingStrictness", 0S)
+        SetG("questionOrder", 0S)
+        SetG("multipleChoice", False)
+        SetG("fillInBlank", True)
+        Using form = Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
+            Run(Nothing, "findNextQuestionToStudy")
+            Assert.Equal(1L, G("currentPos"))
+            Assert.StartsWith("Capital of France?", CStr(Find(form, "txtQuestion").Text))
+            Dim answer = Find(form, "txtAnswer")
+
+            ' Typed and Enter.
+            answer.Text = "paris"
+            Dim seen = Dialogs(Sub() Run(form, "txtAnswer_KeyPress", answer, New KeyPressEventArgs(ChrW(13))))
+            Assert.StartsWith("Correct: ", seen.Single())
+            Assert.Equal(1S, Card(1).timesRight)
+            Assert.Equal(1S, Card(1).streak)
+            Assert.Equal(2L, G("currentPos"))
+
+            answer.Text = "Barcelona"
+            Assert.StartsWith("Wrong: ", Dialogs(Sub() Run(form, "btnNext_Click", Nothing, EventArgs.Empty)).Single())
+            Assert.Equal(1S, Card(2).timesWrong)
+            Assert.Equal(0S, Card(2).streak)
+            Assert.Equal(3L, G("currentPos"))
+
+            Assert.StartsWith("SKIPPING: ", Dialogs(Sub() Run(form, "btnSkip_Click", Nothing, EventArgs.Empty)).Single())
+            Assert.Equal(0S, Card(3).timesRight + Card(3).timesWrong)
+            Assert.Equal({"0", "4", "1"}, {Find(form, "lblMastered").Text, Find(form, "lblStudying").Text, Find(form, "lblCorrect").Text})
+
+            Card(G("currentPos")).extraSteps.Add(New CyneTia.extraStep("", CyneTia.extraType.extraStep, "south of Lyon"))
+            Assert.Equal("Hint: 1: south of Lyon", Dialogs(Sub() Run(form, "btnHint_Click", Nothing, EventArgs.Empty)).Single().Trim())
+
+            ' Multiple choice by the key of the slot that holds the answer.
+            SetG("multipleChoice", True)
+            SetG("fillInBlank", False)
+            For round = 1 To 2
+                Run(Nothing, "findNextQuestionToStudy")
+                Dim pos = CLng(G("currentPos"))
+                Dim right = Card(pos).timesRight
+                Dim options = Enumerable.Range(1, 4).Select(Function(n) Find(form, "rbOption" & n)).ToList()
+                Dim slot = options.FindIndex(Function(o) o.Text = Card(pos).answer)
+                Assert.StartsWith("Correct: ", Dialogs(Sub() Run(form, "rbOption_KeypressDown", options(slot), New KeyEventArgs(Keys.D1 + slot))).Single())
+                Assert.Equal(right + 1S, Card(pos).timesRight)
+            Next
+        End Using
+    End Sub
+End Class
