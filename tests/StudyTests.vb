@@ -58,14 +58,15 @@ Public Class StudyTests
     ' returns "title: text" of each frmCorrect (results and OK-only messages).
     Private Shared Function Dialogs(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
+        Dim handled As New HashSet(Of Form)
         Using closer As New Timer With {.Interval = 50}
             AddHandler closer.Tick, Sub()
                                         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                            If Not open.Visible Or open.DialogResult <> DialogResult.None Then Continue For
+                                            If Not open.Visible OrElse open.DialogResult <> DialogResult.None OrElse Not handled.Add(open) Then Continue For
                                             If open.Name = "frmCorrect" Then
                                                 seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
                                                 open.Close()
-                                            ElseIf open.Name.StartsWith("frmAskQuestion") Then
+                                            ElseIf open.Name.StartsWith("frmAskQuestion") And answer IsNot Nothing Then
                                                 answer(open)
                                             End If
                                         Next
@@ -145,6 +146,53 @@ Public Class StudyTests
                 Assert.StartsWith("Correct: ", Dialogs(Sub() Run(form, "rbOption_KeypressDown", options(slot), New KeyEventArgs(Keys.D1 + slot))).Single())
                 Assert.Equal(right + 1S, Card(pos).timesRight)
             Next
+        End Using
+    End Sub
+    <Fact>
+    Public Sub QuizDialogsAskWithTheAnswerInEachSlotAndGrade()
+        SetG("gradingStrictness", 0S)
+        SetG("questionOrder", 2S)
+        SetG("multipleChoice", True)
+        SetG("fillInBlank", False)
+        Dim slots As New HashSet(Of Integer)
+        Dim shown As New List(Of Integer)
+        Dim choose = Sub(dialog As Form)
+                         Dim options = Enumerable.Range(0, 4).Select(Function(n) Find(dialog, "_optAnswer_" & n)).ToList()
+                         Dim slot = options.FindIndex(Function(o) o.Text = Card(G("currentPos")).answer)
+                         slots.Add(slot)
+                         shown.Add(options.Where(Function(o) o.Visible).Count())
+                         options(slot).Checked = True
+                         Find(dialog, "btnClose").PerformClick()
+                     End Sub
+        Using Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
+            Do While slots.Count < 4 And shown.Count < 100
+                Dim right As Boolean
+                Assert.StartsWith("Correct: ", Dialogs(Sub() right = Run(Nothing, "askAQuestion"), choose).Single())
+                Assert.True(right)
+            Loop
+            Assert.Equal(4, slots.Count)
+            Assert.All(shown, Sub(n) Assert.Equal(4, n))
+
+            SetG("multipleChoice", False)
+            SetG("fillInBlank", True)
+            Dim pos As Long
+            Dim seen = Dialogs(Sub() Assert.False(Run(Nothing, "askAQuestion")), Sub(dialog)
+                                                                                   pos = G("currentPos")
+                                                                                   ' This dialog names its box and button "nswer" and "close".
+                                                                                   Find(dialog, "nswer").Text = "Lyon"
+                                                                                   Find(dialog, "close").PerformClick()
+                                                                               End Sub)
+            Assert.Contains("Lyon", seen.Single())
+            Assert.Equal(0S, Card(pos).streak)
+        End Using
+
+        ' Two cards give one wrong choice: the two slots without a choice are hidden.
+        SetG("multipleChoice", True)
+        SetG("fillInBlank", False)
+        shown.Clear()
+        Using Study("Capital of France|Paris", "Capital of Spain|Madrid")
+            Dialogs(Sub() Run(Nothing, "askAQuestion"), choose)
+            Assert.Equal(2, shown.Single())
         End Using
     End Sub
 End Class
