@@ -195,4 +195,51 @@ Public Class StudyTests
             Assert.Equal(2, shown.Single())
         End Using
     End Sub
+    ' The program's own instance of a form (My.Forms), which Module1's option code reads and writes.
+    Private Shared Function DefaultForm(ByVal name As String) As Form
+        Dim forms As Object = Asm.GetType("CyneTia.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing)
+        Return forms.GetType().GetProperty(name, Flags).GetValue(forms)
+    End Function
+
+    <Fact>
+    Public Sub OptionsAreSavedToSettingsDatAndReadBack()
+        SetG("gradingStrictness", 20S)
+        SetG("language", "ENGLISH")
+        Using Study("Capital of France|Paris")
+            Dim options = DefaultForm("frmOptions")
+            options.Show()
+            Assert.True(Find(options, "_optTolerance_3").Checked)
+            Find(options, "_optTolerance_1").Checked = True
+            Find(options, "chkQuick").Checked = False
+            Find(options, "rbForward").Checked = True
+            Find(options, "cmdOK").PerformClick()
+            Assert.Equal(10S, G("gradingStrictness"))
+        End Using
+        SetG("gradingStrictness", 40S)
+        SetG("showQuickStart", True)
+        SetG("questionOrder", 1S)
+        Run(Nothing, "loadSettings")
+        Assert.Equal({10S, False, 0S}, {G("gradingStrictness"), G("showQuickStart"), G("questionOrder")})
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub ChosenLanguageFileTranslatesCaptions()
+        SetG("language", "ENGLISH")
+        Using chooser As New CyneTia.frmLanguageChooser
+            chooser.Show()
+            Dim languages As ListBox = Find(chooser, "lstLanguages")
+            languages.SelectedIndex = languages.FindString("Deutsch")
+            Assert.Equal("Deutsch.LANGUAGE", languages.GetItemText(languages.SelectedItem))
+            Find(chooser, "btnOK").PerformClick()
+        End Using
+        Assert.EndsWith("Deutsch.LANGUAGE.rtf", CStr(G("language")))
+        Using form = Study("Capital of France|Paris")
+            Run(Nothing, "translateLanguage", form, Nothing)
+            Assert.Equal({"Weiter", ChrW(&HDC) & "berspringen"}, {Find(form, "btnNext").Text, Find(form, "btnSkip").Text})
+        End Using
+        SetG("language", "ENGLISH")
+        CType(G("languageControlMatrix"), IList).Clear()
+        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"))
+    End Sub
 End Class
