@@ -242,4 +242,40 @@ Public Class StudyTests
         CType(G("languageControlMatrix"), IList).Clear()
         File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"))
     End Sub
+    <Fact>
+    Public Sub QuickStartPagesAndButtonsReachTheirCommands()
+        Using form = Study()
+            ' Each menu command of the main window records its name instead of running (Mono keeps a
+            ' ToolStripItem's Click handlers under ToolStripItem.ClickEvent).
+            Dim reached As New List(Of String)
+            Dim key = GetType(ToolStripItem).GetField("ClickEvent", Flags).GetValue(Nothing)
+            For Each item In form.GetType().GetProperties(Flags).Where(Function(p) p.PropertyType Is GetType(ToolStripMenuItem) AndAlso p.GetValue(form) IsNot Nothing)
+                Dim events = CType(GetType(Component).GetProperty("Events", Flags).GetValue(item.GetValue(form)), EventHandlerList)
+                events(key) = New EventHandler(Sub() reached.Add(item.Name))
+            Next
+            Using quick = CType(Activator.CreateInstance(Asm.GetType("CyneTia.frmQuickStart"), True), Form)
+                Asm.GetType("CyneTia.JC.Global").GetField("QuickStart", Flags).SetValue(Nothing, quick)
+                quick.Show()
+                Dim front = Function() Enumerable.Range(0, 3).Single(Function(n) quick.Controls.GetChildIndex(Find(quick, "_unfPage_" & n)) = 0)
+                Find(quick, "btnNext").PerformClick()
+                Assert.Equal(1, front())
+                Find(quick, "btnNext2").PerformClick()
+                Assert.Equal(2, front())
+                Find(quick, "btnBack2").PerformClick()
+                Find(quick, "btnBack").PerformClick()
+                Assert.Equal(0, front())
+                For Each pair In {"btnOpen mnuOpen", "btnAdd mnuViewAll", "btnDownload mnuDownload", "btnDemo mnuOnlineHelp",
+                                  "btnDigital mnuFlashCard", "btnMatching mnuSaveMatching", "btnMultipleChoice mnuSaveMultipleChoice",
+                                  "btnStudySheet mnuSaveStudySheet", "btnShare mnuGenerateMultiple", "btnHelp mnuBasic", "btnGuides mnuOnlineHelp",
+                                  "btnMaze mnuMaze", "btnDecity mnuDecity", "btnTunnel mnuTunnel", "btnPingPong mnuPing",
+                                  "btnMathPractice mnuMixed", "btnYourGames mnuYourGame"}
+                    reached.Clear()
+                    Find(quick, pair.Split(" "c)(0)).PerformClick()
+                    Assert.Equal({pair.Split(" "c)(1)}, reached)
+                Next
+                Find(quick, "btnOk4").PerformClick()
+                Assert.True(quick.IsDisposed)
+            End Using
+        End Using
+    End Sub
 End Class
