@@ -278,4 +278,33 @@ Public Class StudyTests
             End Using
         End Using
     End Sub
+    <Fact>
+    Public Sub VoiceWithoutSapiAndTipsFromTheProgramFolder()
+        Dim tips = Asm.GetType("CyneTia.clsTips")
+        SetG("gradingStrictness", 0S)
+        SetG("questionOrder", 0S)
+        SetG("multipleChoice", False)
+        SetG("fillInBlank", True)
+        Using form = Study("Capital of France|Paris", "Capital of Spain|Madrid")
+            ' No SAPI here: the voice stays Nothing, and turning it on, reading aloud and answering fail nothing.
+            Assert.Null(Asm.GetType("CyneTia.clsSpeech").GetField("speech").GetValue(Nothing))
+            Find(form, "chkEnableVoice").Checked = True
+            Assert.True(G("enableVoice"))
+            Run(Nothing, "findNextQuestionToStudy")
+            Run(form, "btnVoice_Click", Nothing, EventArgs.Empty)
+            Run(form, "btnPlayAnswers_Click", Nothing, EventArgs.Empty)
+            Find(form, "txtAnswer").Text = "Paris"
+            Assert.StartsWith("Correct: ", Dialogs(Sub() Run(form, "btnNext_Click", Nothing, EventArgs.Empty)).Single())
+
+            ' No tips: a click shows none. The tips file next to the program: a click shows one of its lines.
+            CType(tips.GetField("tips").GetValue(Nothing), Microsoft.VisualBasic.Collection).Clear()
+            Run(form, "txtTip_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Random Tips:", Find(form, "txtTip").Text)
+            Dim folder = Path.GetDirectoryName(Asm.Location)
+            Assert.True(tips.GetMethod("loadTipsFile").Invoke(Nothing, {folder & "\" & tips.GetField("tip_file").GetValue(Nothing)}))
+            Run(form, "txtTip_Click", Nothing, EventArgs.Empty)
+            Dim shown As String = Find(form, "txtTip").Text
+            Assert.Contains(File.ReadAllLines(Path.Combine(folder, "SiteTips.txt")), Function(tip) shown.EndsWith(tip, StringComparison.OrdinalIgnoreCase))
+        End Using
+    End Sub
 End Class
