@@ -11,29 +11,36 @@ Public Class StudyTests
     Private Shared ReadOnly Asm As Assembly = Type.GetType("CyneTia.frmStudy, CyneTia", True).Assembly
     Private Shared ReadOnly M As Type = Asm.GetType("CyneTia.Module1")
 
-    Private Shared Function G(ByVal name As String) As Object
+    Private Shared Function G(name As String) As Object
         Return M.GetField(name, Flags).GetValue(Nothing)
     End Function
 
-    Private Shared Sub SetG(ByVal name As String, ByVal value As Object)
+    Private Shared Sub SetG(name As String, value As Object)
         M.GetField(name, Flags).SetValue(Nothing, value)
     End Sub
 
-    Private Shared Function Card(ByVal i As Long) As Object
+    Private Shared Sub Mode(order As Short, choice As Boolean)
+        SetG("gradingStrictness", 0S)
+        SetG("questionOrder", order)
+        SetG("multipleChoice", choice)
+        SetG("fillInBlank", Not choice)
+    End Sub
+
+    Private Shared Function Card(i As Long) As Object
         Return CType(G("list"), Array).GetValue(i)
     End Function
 
     ' Calls a method of a form (or, with Nothing, of Module1) by name.
-    Private Shared Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
+    Private Shared Function Run(target As Object, name As String, ParamArray args() As Object) As Object
         If target Is Nothing Then Return M.GetMethod(name, Flags).Invoke(Nothing, args)
         Return target.GetType().GetMethod(name, Flags).Invoke(target, args)
     End Function
 
-    Private Shared Function Find(ByVal form As Control, ByVal name As String) As Object
+    Private Shared Function Find(form As Control, name As String) As Object
         Return form.Controls.Find(name, True)(0)
     End Function
 
-    Private Shared Function NewCard(ByVal text As String) As Object
+    Private Shared Function NewCard(text As String) As Object
         Dim q As Object = Activator.CreateInstance(Asm.GetType("CyneTia.question"), True)
         q.questionText = text.Split("|"c)(0)
         q.answer = text.Split("|"c)(1)
@@ -56,21 +63,22 @@ Public Class StudyTests
 
     ' Runs action while a timer answers the quiz dialogs with answer and closes every other dialog of the program;
     ' returns "title: text" of each frmCorrect (results and OK-only messages).
-    Private Shared Function Dialogs(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+    Private Shared Function Dialogs(action As Action, Optional answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
         Using closer As New Timer With {.Interval = 50}
-            AddHandler closer.Tick, Sub()
-                                        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                            If Not open.Visible OrElse open.DialogResult <> DialogResult.None OrElse Not handled.Add(open) Then Continue For
-                                            If open.Name = "frmCorrect" Then
-                                                seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
-                                                open.Close()
-                                            ElseIf open.Name.StartsWith("frmAskQuestion") And answer IsNot Nothing Then
-                                                answer(open)
-                                            End If
-                                        Next
-                                    End Sub
+            AddHandler closer.Tick,
+                Sub()
+                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                        If Not open.Visible OrElse open.DialogResult <> DialogResult.None OrElse Not handled.Add(open) Then Continue For
+                        If open.Name = "frmCorrect" Then
+                            seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
+                            open.Close()
+                        ElseIf open.Name.StartsWith("frmAskQuestion") And answer IsNot Nothing Then
+                            answer(open)
+                        End If
+                    Next
+                End Sub
             closer.Start()
             action()
         End Using
@@ -103,10 +111,7 @@ Public Class StudyTests
 
     <Fact>
     Public Sub StudyPageAsksGradesCountsSkipsAndHints()
-        SetG("gradingStrictness", 0S)
-        SetG("questionOrder", 0S)
-        SetG("multipleChoice", False)
-        SetG("fillInBlank", True)
+        Mode(0, False)
         Using form = Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
             Run(Nothing, "findNextQuestionToStudy")
             Assert.Equal(1L, G("currentPos"))
@@ -135,8 +140,7 @@ Public Class StudyTests
             Assert.Equal("Hint: 1: south of Lyon", Dialogs(Sub() Run(form, "btnHint_Click", Nothing, EventArgs.Empty)).Single().Trim())
 
             ' Multiple choice by the key of the slot that holds the answer.
-            SetG("multipleChoice", True)
-            SetG("fillInBlank", False)
+            Mode(0, True)
             For round = 1 To 2
                 Run(Nothing, "findNextQuestionToStudy")
                 Dim pos = CLng(G("currentPos"))
@@ -148,22 +152,21 @@ Public Class StudyTests
             Next
         End Using
     End Sub
+
     <Fact>
     Public Sub QuizDialogsAskWithTheAnswerInEachSlotAndGrade()
-        SetG("gradingStrictness", 0S)
-        SetG("questionOrder", 2S)
-        SetG("multipleChoice", True)
-        SetG("fillInBlank", False)
+        Mode(2, True)
         Dim slots As New HashSet(Of Integer)
         Dim shown As New List(Of Integer)
-        Dim choose = Sub(dialog As Form)
-                         Dim options = Enumerable.Range(0, 4).Select(Function(n) Find(dialog, "_optAnswer_" & n)).ToList()
-                         Dim slot = options.FindIndex(Function(o) o.Text = Card(G("currentPos")).answer)
-                         slots.Add(slot)
-                         shown.Add(options.Where(Function(o) o.Visible).Count())
-                         options(slot).Checked = True
-                         Find(dialog, "btnClose").PerformClick()
-                     End Sub
+        Dim choose =
+            Sub(dialog As Form)
+                Dim options = Enumerable.Range(0, 4).Select(Function(n) Find(dialog, "_optAnswer_" & n)).ToList()
+                Dim slot = options.FindIndex(Function(o) o.Text = Card(G("currentPos")).answer)
+                slots.Add(slot)
+                shown.Add(options.Where(Function(o) o.Visible).Count())
+                options(slot).Checked = True
+                Find(dialog, "btnClose").PerformClick()
+            End Sub
         Using Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
             Do While slots.Count < 4 And shown.Count < 100
                 Dim right As Boolean
@@ -173,30 +176,30 @@ Public Class StudyTests
             Assert.Equal(4, slots.Count)
             Assert.All(shown, Sub(n) Assert.Equal(4, n))
 
-            SetG("multipleChoice", False)
-            SetG("fillInBlank", True)
+            Mode(2, False)
             Dim pos As Long
-            Dim seen = Dialogs(Sub() Assert.False(Run(Nothing, "askAQuestion")), Sub(dialog)
-                                                                                   pos = G("currentPos")
-                                                                                   ' This dialog names its box and button "nswer" and "close".
-                                                                                   Find(dialog, "nswer").Text = "Lyon"
-                                                                                   Find(dialog, "close").PerformClick()
-                                                                               End Sub)
+            ' This dialog names its answer box and OK button "nswer" and "close".
+            Dim seen = Dialogs(Sub() Assert.False(Run(Nothing, "askAQuestion")),
+                               Sub(dialog)
+                                   pos = G("currentPos")
+                                   Find(dialog, "nswer").Text = "Lyon"
+                                   Find(dialog, "close").PerformClick()
+                               End Sub)
             Assert.Contains("Lyon", seen.Single())
             Assert.Equal(0S, Card(pos).streak)
         End Using
 
         ' Two cards give one wrong choice: the two slots without a choice are hidden.
-        SetG("multipleChoice", True)
-        SetG("fillInBlank", False)
+        Mode(2, True)
         shown.Clear()
         Using Study("Capital of France|Paris", "Capital of Spain|Madrid")
             Dialogs(Sub() Run(Nothing, "askAQuestion"), choose)
             Assert.Equal(2, shown.Single())
         End Using
     End Sub
+
     ' The program's own instance of a form (My.Forms), which Module1's option code reads and writes.
-    Private Shared Function DefaultForm(ByVal name As String) As Form
+    Private Shared Function DefaultForm(name As String) As Form
         Dim forms As Object = Asm.GetType("CyneTia.My.MyProject").GetProperty("Forms", Flags).GetValue(Nothing)
         Return forms.GetType().GetProperty(name, Flags).GetValue(forms)
     End Function
@@ -242,6 +245,7 @@ Public Class StudyTests
         CType(G("languageControlMatrix"), IList).Clear()
         File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "settings.dat"))
     End Sub
+
     <Fact>
     Public Sub QuickStartPagesAndButtonsReachTheirCommands()
         Using form = Study()
@@ -265,10 +269,10 @@ Public Class StudyTests
                 Find(quick, "btnBack").PerformClick()
                 Assert.Equal(0, front())
                 For Each pair In {"btnOpen mnuOpen", "btnAdd mnuViewAll", "btnDownload mnuDownload", "btnDemo mnuOnlineHelp",
-                                  "btnDigital mnuFlashCard", "btnMatching mnuSaveMatching", "btnMultipleChoice mnuSaveMultipleChoice",
-                                  "btnStudySheet mnuSaveStudySheet", "btnShare mnuGenerateMultiple", "btnHelp mnuBasic", "btnGuides mnuOnlineHelp",
-                                  "btnMaze mnuMaze", "btnDecity mnuDecity", "btnTunnel mnuTunnel", "btnPingPong mnuPing",
-                                  "btnMathPractice mnuMixed", "btnYourGames mnuYourGame"}
+                    "btnDigital mnuFlashCard", "btnMatching mnuSaveMatching", "btnMultipleChoice mnuSaveMultipleChoice",
+                    "btnStudySheet mnuSaveStudySheet", "btnShare mnuGenerateMultiple", "btnHelp mnuBasic", "btnGuides mnuOnlineHelp",
+                    "btnMaze mnuMaze", "btnDecity mnuDecity", "btnTunnel mnuTunnel", "btnPingPong mnuPing",
+                    "btnMathPractice mnuMixed", "btnYourGames mnuYourGame"}
                     reached.Clear()
                     Find(quick, pair.Split(" "c)(0)).PerformClick()
                     Assert.Equal({pair.Split(" "c)(1)}, reached)
@@ -278,13 +282,11 @@ Public Class StudyTests
             End Using
         End Using
     End Sub
+
     <Fact>
     Public Sub VoiceWithoutSapiAndTipsFromTheProgramFolder()
         Dim tips = Asm.GetType("CyneTia.clsTips")
-        SetG("gradingStrictness", 0S)
-        SetG("questionOrder", 0S)
-        SetG("multipleChoice", False)
-        SetG("fillInBlank", True)
+        Mode(0, False)
         Using form = Study("Capital of France|Paris", "Capital of Spain|Madrid")
             ' No SAPI here: the voice stays Nothing, and turning it on, reading aloud and answering fail nothing.
             Assert.Null(Asm.GetType("CyneTia.clsSpeech").GetField("speech").GetValue(Nothing))
