@@ -201,6 +201,8 @@ Partial Module Module1
         list(i) = list(questionCount)
 
         questionCount = questionCount - 1
+        ' The freed slot gets a new question, so the next card added does not overwrite slot i.
+        list(questionCount + 1) = New question
         If refresh Then frmViewAll.refreshViewAll()
     End Sub
 
@@ -382,7 +384,7 @@ Partial Module Module1
             If frmStudy.fullPath <> String.Empty Then
                 saveUnicodeNew(frmStudy.fullPath)
             Else
-                saveUnicodeNew(path & "DatabaseBackup.cynetia")
+                saveUnicodeNew(path & "\DatabaseBackup.cynetia")
 
             End If
 
@@ -400,7 +402,7 @@ Partial Module Module1
         Dim row As Integer
 
         '<?xml version="1.0" encoding="UTF-8" access"public"/>
-        Dim [declare] As XmlNode = xmlDoc.CreateXmlDeclaration("1.0", "UTF-8", "unicode")
+        Dim [declare] As XmlNode = xmlDoc.CreateXmlDeclaration("1.0", "UTF-8", Nothing)
         xmlDoc.AppendChild([declare])
 
         '<!-- Comment -->
@@ -412,7 +414,7 @@ Partial Module Module1
         xmlDoc.InsertAfter(comment, [declare])
 
         'new element
-        twig = xmlDoc.CreateElement("cynetia")
+        twig = xmlDoc.CreateElement("studyDeck")
         xmlDoc.AppendChild(twig)
 
         'new element attribute 
@@ -420,8 +422,8 @@ Partial Module Module1
         Dim newAttrib As XmlNode
         Dim parentAttrib As XmlNode
 
-        ' The root is cynetia with version 5.0, holding one question per entry and a final
-        ' studyNotes/parentData node.
+        ' The root is studyDeck with version 5.0, holding one studyQuestion per entry and a final
+        ' studyNotes/studyNotesXML node, the names openUnicode reads.
         Dim attribValue As String = "5.0"
         att = xmlDoc.CreateAttribute(String.Empty, "version", String.Empty)
         att.Value = attribValue
@@ -429,11 +431,11 @@ Partial Module Module1
 
         For cell = 1 To questionCount
 
-            '<question>
-            xmlDChild = xmlDoc.CreateElement("question")
+            '<studyQuestion>
+            xmlDChild = xmlDoc.CreateElement("studyQuestion")
 
-            '<axq>
-            newT = xmlDoc.CreateElement("axq")
+            '<axQ>
+            newT = xmlDoc.CreateElement("axQ")
             newT.AppendChild(xmlDoc.CreateTextNode(dirtyString(list(cell).questionText, False)))
             xmlDChild.AppendChild(newT)
 
@@ -479,13 +481,13 @@ Partial Module Module1
                 Next
             End If
 
-            '</question>
+            '</studyQuestion>
             xmlDChild.AppendChild(newT)
             twig.AppendChild(xmlDChild)
         Next
 
         newAttrib = xmlDoc.CreateElement("studyNotes")
-        parentAttrib = xmlDoc.CreateElement("parentData")
+        parentAttrib = xmlDoc.CreateElement("studyNotesXML")
 
         'child data node
         parentAttrib.AppendChild(xmlDoc.CreateTextNode(studyNotes))
@@ -509,7 +511,8 @@ Partial Module Module1
 
         'Set the Filter, FilterIndex, and Title properties
         With fd
-            .Filter = filter
+            ' A filter with no "|" throws: the pattern is taken from its text (".txt", "HTML File (*.html)").
+            .Filter = If(filter.Contains("|"), filter, filter & "|*" & filter.Substring(Math.Max(0, filter.LastIndexOf("."c))).TrimEnd(")"c))
             .FilterIndex = 1
             .Title = title
             'Set the startup directory
@@ -540,7 +543,8 @@ Partial Module Module1
 
         'Set the Filter, FilterIndex and Title properties
         With fd
-            .Filter = filter
+            ' A filter with no "|" throws: the pattern is taken from its text (".txt", "HTML File (*.html)").
+            .Filter = If(filter.Contains("|"), filter, filter & "|*" & filter.Substring(Math.Max(0, filter.LastIndexOf("."c))).TrimEnd(")"c))
             .FilterIndex = 1
             .Title = title
             'Set the startup directory

@@ -32,10 +32,9 @@ Public Class frmInportColumns
                 If fileName = String.Empty Then
                 Else
                     resetAll()
-                    ' The import parser is picked by "CUSTOM" anywhere in the path. This is
-                    ' separate from the "TSV" test that picked the preview parser in
-                    ' refreshDataGrid.
-                    If (InStr(UCase(fileName), "CUSTOM") <> 0) Then
+                    ' The import parser is picked by "TSV" anywhere in the path, the same test
+                    ' that picked the preview parser in refreshDataGrid.
+                    If (InStr(UCase(fileName), "TSV") <> 0) Then
                         importTabDelimitedCustom()
                         ' Drops the last three characters and appends "spr6_tab", e.g. "deck.tsv"
                         ' -> "deck." + "spr6_tab" = "deck.spr6_tab". Names of three characters or
@@ -116,13 +115,13 @@ Public Class frmInportColumns
 
                             arr(j) = arr(j).Replace(Chr(5), """"c)
 
-                            ' Order matters: "INCORRECT ANSWER" is tested before "CORRECT ANSWER"
-                            ' because Contains("CORRECT ANSWER") also matches it.
+                            ' "CORRECT ANSWER" must match exactly: "INCORRECT ANSWER" and "EXTRA
+                            ' CORRECT ANSWER" contain it.
                             If DataGridView1(j, 0).Value.ToString.ToUpper.Contains("QUESTION") Then
                                 tmpQuestion.questionText = arr(j)
                             ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("INCORRECT ANSWER") Then
                                 tmpQuestion.extraSteps.Add(New extraStep(arr(j), extraType.extraWrongAnswer, String.Empty))
-                            ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("CORRECT ANSWER") Then
+                            ElseIf DataGridView1(j, 0).Value.ToString.ToUpper = "CORRECT ANSWER" Then
                                 tmpQuestion.answer = arr(j)
                             ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("EXTRA CORRECT ANSWER") Then
                                 tmpQuestion.extraSteps.Add(New extraStep(arr(j), extraType.extraCorrectAnswer, String.Empty))
@@ -307,21 +306,20 @@ Public Class frmInportColumns
             c = New DataGridViewComboBoxCell
             c.MaxDropDownItems = 8
             c.Items.Add("[blank]")
+            c.Items.Add("Question")
+            c.Items.Add("Correct Answer")
+            c.Items.Add("Incorrect Answer")
+            c.Items.Add("Extra Correct Answer")
+            c.Items.Add("Extra Step(s)")
             c.Items.Add("Path")
-            c.Items.Add("True")
-            c.Items.Add("False")
-            c.Items.Add("Free Text...")
             c.ToolTipText = "These are the questions and answers for this column ..."
-            ' Defaults: column 0 "[blank]", column 1 "Path", columns 2 to 7 "True", column 8
-            ' onward "Free Text...".
+            ' Defaults: column 0 "Question", column 1 "Correct Answer", the others "[blank]".
             If i = 0 Then
-                c.Value = "[blank]"
+                c.Value = "Question"
             ElseIf i = 1 Then
-                c.Value = "Path"
-            ElseIf i < 8 Then
-                c.Value = "True"
+                c.Value = "Correct Answer"
             Else
-                c.Value = "Free Text..."
+                c.Value = "[blank]"
             End If
 
             DataGridView1(i, 0) = c
