@@ -454,9 +454,9 @@ Partial Module Module1
             newT.AppendChild(xmlDoc.CreateTextNode(list(cell).timesWrong))
             xmlDChild.AppendChild(newT)
 
-            ' Steps are written as flat text and hint siblings inside question, after timesWrong.
-            ' A hint follows its own text and is left out when empty. A reader must pair each hint
-            ' with the text before it.
+            ' Steps are written as flat siblings inside studyQuestion, after timesWrong, each named
+            ' by its kind (extraWrongAnswer, extraCorrectAnswer, extraStep) as openUnicode reads them.
+            ' A hint follows its own step and is left out when empty; the readers skip it.
             If Not list(cell).extraSteps Is Nothing Then
 
                 'Go through and save the extra steps
@@ -464,8 +464,8 @@ Partial Module Module1
                     'here save the individual row
 
                     'create extraSteps
-                    '<text>
-                    newT = xmlDoc.CreateElement("text")
+                    '<extraWrongAnswer>, <extraCorrectAnswer> or <extraStep>
+                    newT = xmlDoc.CreateElement(list(cell).extraSteps(row).extraType.ToString())
                     newT.AppendChild(xmlDoc.CreateTextNode(list(cell).extraSteps(row).text))
                     xmlDChild.AppendChild(newT)
 
