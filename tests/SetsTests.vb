@@ -44,6 +44,7 @@ Public Class SetsTests
         If Not form.Visible Then
             form.GetType().GetEvent("Load").RemoveEventHandler(form, [Delegate].CreateDelegate(GetType(EventHandler), form, form.GetType().GetMethod("frmStudy_Load", F)))
             form.Show()
+            CType(Member(form, "tmrAutoSave"), Timer).Enabled = False ' the test ticks it itself
         End If
         M.GetField("fillInBlank", F).SetValue(Nothing, True)
         M.GetField("multipleChoice", F).SetValue(Nothing, False)
