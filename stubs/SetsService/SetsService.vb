@@ -77,14 +77,14 @@ Public Module SetsService
         Throw New ArgumentException("unknown action")
     End Function
 
-    ''' <summary>The cards of a set as (question, answer): a .stx file's question/axq and answer, a .csv file's two columns.</summary>
+    ''' <summary>The cards of a set as (question, answer): a .stx file's studyQuestion/axQ and answer, a .csv file's two columns.</summary>
     Public Function ReadSet(ByVal file As String) As List(Of String())
         Dim cards As New List(Of String())
         If file.EndsWith(".stx", StringComparison.OrdinalIgnoreCase) Then
             Dim doc As New XmlDocument
             doc.Load(file)
-            For Each q As XmlNode In doc.SelectNodes("//question")
-                cards.Add({q("axq")?.InnerText, q("answer")?.InnerText})
+            For Each q As XmlNode In doc.SelectNodes("//studyQuestion")
+                cards.Add({q("axQ")?.InnerText, q("answer")?.InnerText})
             Next
         Else
             Using parser As New FileIO.TextFieldParser(file)
