@@ -51,7 +51,7 @@ Public Class HelpTests
     <Fact>
     Public Sub TranslationDumpListsEachFormsControlTexts()
         ' No set left by another test: the forms the dump opens and disposes start empty.
-        Type.GetType("CyneTia.Module1, CyneTia", True).GetMethod("resetAll").Invoke(Nothing, Nothing)
+        Type.GetType("CyneTia.Module1, CyneTia", True).GetField("questionCount").SetValue(Nothing, CShort(0))
         Using study = CType(Activator.CreateInstance(Type.GetType("CyneTia.frmStudy, CyneTia", True)), Form)
             Dim boxes As New List(Of String)
             WhileShown("CyneTia.frmCorrect", Sub(f)

@@ -170,7 +170,7 @@ Public Class StudyTests
         Using Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
             Do While slots.Count < 4 And shown.Count < 100
                 Dim right As Boolean
-                Assert.StartsWith("Correct: ", Dialogs(Sub() right = Run(Nothing, "askAQuestion"), choose).Single())
+                Assert.StartsWith("Correct: ", Assert.Single(Dialogs(Sub() right = Run(Nothing, "askAQuestion"), choose)))
                 Assert.True(right)
             Loop
             Assert.Equal(4, slots.Count)
