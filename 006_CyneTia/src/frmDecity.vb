@@ -227,22 +227,22 @@ Friend Class frmDecity
         money = 3000
         ' Image.FromFile raises if a file is missing, and nothing here catches it. Slots that are
         ' not loaded stay Nothing.
-        sc(1) = Image.FromFile(Application.StartupPath & "\decity\star.jpg")
-        sc(2) = Image.FromFile(Application.StartupPath & "\decity\ship.gif")
-        sc(3) = Image.FromFile(Application.StartupPath & "\decity\moonbase.gif")
-        sc(4) = Image.FromFile(Application.StartupPath & "\decity\airstrip.gif")
-        sc(5) = Image.FromFile(Application.StartupPath & "\decity\jet.gif")
-        sc(6) = Image.FromFile(Application.StartupPath & "\decity\bullet.gif")
-        sc(47) = Image.FromFile(Application.StartupPath & "\decity\buildingFrame1.gif")
-        sc(48) = Image.FromFile(Application.StartupPath & "\decity\buildingFrame2.gif")
-        sc(49) = Image.FromFile(Application.StartupPath & "\decity\buildingFrame3.gif")
-        sc(50) = Image.FromFile(Application.StartupPath & "\decity\buildingFrame4.gif")
-        sc(94) = Image.FromFile(Application.StartupPath & "\decity\scoresPanel1.gif")
-        sc(95) = Image.FromFile(Application.StartupPath & "\decity\powerUpFrame3.gif")
-        sc(96) = Image.FromFile(Application.StartupPath & "\decity\powerUpFrame1.gif")
-        sc(97) = Image.FromFile(Application.StartupPath & "\decity\powerUpFrame2.gif")
-        sc(98) = Image.FromFile(Application.StartupPath & "\decity\scoreboardBody.gif")
-        sc(99) = Image.FromFile(Application.StartupPath & "\decity\powerUpFrame4.gif")
+        sc(1) = Image.FromFile(Application.StartupPath & "/decity/star.jpg")
+        sc(2) = Image.FromFile(Application.StartupPath & "/decity/ship.gif")
+        sc(3) = Image.FromFile(Application.StartupPath & "/decity/moonbase.gif")
+        sc(4) = Image.FromFile(Application.StartupPath & "/decity/airstrip.gif")
+        sc(5) = Image.FromFile(Application.StartupPath & "/decity/jet.gif")
+        sc(6) = Image.FromFile(Application.StartupPath & "/decity/bullet.gif")
+        sc(47) = Image.FromFile(Application.StartupPath & "/decity/buildingFrame1.gif")
+        sc(48) = Image.FromFile(Application.StartupPath & "/decity/buildingFrame2.gif")
+        sc(49) = Image.FromFile(Application.StartupPath & "/decity/buildingFrame3.gif")
+        sc(50) = Image.FromFile(Application.StartupPath & "/decity/buildingFrame4.gif")
+        sc(94) = Image.FromFile(Application.StartupPath & "/decity/scoresPanel1.gif")
+        sc(95) = Image.FromFile(Application.StartupPath & "/decity/powerUpFrame3.gif")
+        sc(96) = Image.FromFile(Application.StartupPath & "/decity/powerUpFrame1.gif")
+        sc(97) = Image.FromFile(Application.StartupPath & "/decity/powerUpFrame2.gif")
+        sc(98) = Image.FromFile(Application.StartupPath & "/decity/scoreboardBody.gif")
+        sc(99) = Image.FromFile(Application.StartupPath & "/decity/powerUpFrame4.gif")
         Height = 361
         Width = 813
 

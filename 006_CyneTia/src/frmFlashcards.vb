@@ -44,7 +44,8 @@ Friend Class frmFlashcards
 			OBVATO.[Global].StudyForm.mnuViewAll.PerformClick()
 			Exit Sub
 		End If
-		list(currentPos).timesRight = list(currentPos).timesRight + 1
+		list(currentQuestion).timesRight = list(currentQuestion).timesRight + 1
+		list(currentQuestion).streak = list(currentQuestion).streak + 1
 		currentPos = findNextQuestionToStudy
 		' currentQuestion must follow currentPos, because Show Answer reads the answer through
 		' currentQuestion.
@@ -74,10 +75,10 @@ Friend Class frmFlashcards
 
         ' timesWrong only grows while it is no more than timesRight, so it never goes past
         ' timesRight + 1.
-        If list(currentPos).timesWrong < list(currentPos).timesRight + 1 Then
-            list(currentPos).timesWrong = list(currentPos).timesWrong + 1
+        If list(currentQuestion).timesWrong < list(currentQuestion).timesRight + 1 Then
+            list(currentQuestion).timesWrong = list(currentQuestion).timesWrong + 1
         End If
-        list(currentPos).streak = 0
+        list(currentQuestion).streak = 0
 
         currentPos = findNextQuestionToStudy()
         currentQuestion = currentPos

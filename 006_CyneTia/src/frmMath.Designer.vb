@@ -63,7 +63,7 @@ Partial Class frmMath
         Me.btnStart.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.btnStart.Size = New System.Drawing.Size(121, 73)
         Me.btnStart.TabIndex = 0
-        Me.btnStart.Text = ""
+        Me.btnStart.Text = "Start"
         Me.ToolTip1.SetToolTip(Me.btnStart, "")
         '
         'gbNumbers
@@ -91,7 +91,7 @@ Partial Class frmMath
         Me.gbNumbers.Size = New System.Drawing.Size(353, 65)
         Me.gbNumbers.TabIndex = 14
         Me.gbNumbers.TabStop = False
-        Me.gbNumbers.Text = ""
+        Me.gbNumbers.Text = "Times table"
         Me.ToolTip1.SetToolTip(Me.gbNumbers, "")
         '
         'rb12s
@@ -107,8 +107,8 @@ Partial Class frmMath
         Me.rb12s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb12s.Size = New System.Drawing.Size(49, 14)
         Me.rb12s.TabIndex = 26
-        Me.rb12s.Tag = ""
-        Me.rb12s.Text = ""
+        Me.rb12s.Tag = "12"
+        Me.rb12s.Text = "12s"
         Me.ToolTip1.SetToolTip(Me.rb12s, "")
         Me.rb12s.UseVisualStyleBackColor = False
         '
@@ -125,8 +125,8 @@ Partial Class frmMath
         Me.rb11s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb11s.Size = New System.Drawing.Size(49, 14)
         Me.rb11s.TabIndex = 25
-        Me.rb11s.Tag = ""
-        Me.rb11s.Text = ""
+        Me.rb11s.Tag = "11"
+        Me.rb11s.Text = "11s"
         Me.ToolTip1.SetToolTip(Me.rb11s, "")
         Me.rb11s.UseVisualStyleBackColor = False
         '
@@ -143,8 +143,8 @@ Partial Class frmMath
         Me.rb10s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb10s.Size = New System.Drawing.Size(49, 14)
         Me.rb10s.TabIndex = 24
-        Me.rb10s.Tag = ""
-        Me.rb10s.Text = ""
+        Me.rb10s.Tag = "10"
+        Me.rb10s.Text = "10s"
         Me.ToolTip1.SetToolTip(Me.rb10s, "")
         Me.rb10s.UseVisualStyleBackColor = False
         '
@@ -161,8 +161,8 @@ Partial Class frmMath
         Me.rb9s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb9s.Size = New System.Drawing.Size(49, 14)
         Me.rb9s.TabIndex = 23
-        Me.rb9s.Tag = ""
-        Me.rb9s.Text = ""
+        Me.rb9s.Tag = "9"
+        Me.rb9s.Text = "9s"
         Me.ToolTip1.SetToolTip(Me.rb9s, "")
         Me.rb9s.UseVisualStyleBackColor = False
         '
@@ -179,8 +179,8 @@ Partial Class frmMath
         Me.rb8s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb8s.Size = New System.Drawing.Size(49, 14)
         Me.rb8s.TabIndex = 22
-        Me.rb8s.Tag = ""
-        Me.rb8s.Text = ""
+        Me.rb8s.Tag = "8"
+        Me.rb8s.Text = "8s"
         Me.ToolTip1.SetToolTip(Me.rb8s, "")
         Me.rb8s.UseVisualStyleBackColor = False
         '
@@ -197,8 +197,8 @@ Partial Class frmMath
         Me.rb7s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb7s.Size = New System.Drawing.Size(41, 14)
         Me.rb7s.TabIndex = 21
-        Me.rb7s.Tag = ""
-        Me.rb7s.Text = ""
+        Me.rb7s.Tag = "7"
+        Me.rb7s.Text = "7s"
         Me.ToolTip1.SetToolTip(Me.rb7s, "")
         Me.rb7s.UseVisualStyleBackColor = False
         '
@@ -215,8 +215,8 @@ Partial Class frmMath
         Me.rb6s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb6s.Size = New System.Drawing.Size(49, 14)
         Me.rb6s.TabIndex = 20
-        Me.rb6s.Tag = ""
-        Me.rb6s.Text = ""
+        Me.rb6s.Tag = "6"
+        Me.rb6s.Text = "6s"
         Me.ToolTip1.SetToolTip(Me.rb6s, "")
         Me.rb6s.UseVisualStyleBackColor = False
         '
@@ -233,8 +233,8 @@ Partial Class frmMath
         Me.rb5s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb5s.Size = New System.Drawing.Size(49, 14)
         Me.rb5s.TabIndex = 19
-        Me.rb5s.Tag = ""
-        Me.rb5s.Text = ""
+        Me.rb5s.Tag = "5"
+        Me.rb5s.Text = "5s"
         Me.ToolTip1.SetToolTip(Me.rb5s, "")
         Me.rb5s.UseVisualStyleBackColor = False
         '
@@ -251,8 +251,8 @@ Partial Class frmMath
         Me.rb4s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb4s.Size = New System.Drawing.Size(49, 14)
         Me.rb4s.TabIndex = 18
-        Me.rb4s.Tag = ""
-        Me.rb4s.Text = ""
+        Me.rb4s.Tag = "4"
+        Me.rb4s.Text = "4s"
         Me.ToolTip1.SetToolTip(Me.rb4s, "")
         Me.rb4s.UseVisualStyleBackColor = False
         '
@@ -269,8 +269,8 @@ Partial Class frmMath
         Me.rb3s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb3s.Size = New System.Drawing.Size(49, 14)
         Me.rb3s.TabIndex = 17
-        Me.rb3s.Tag = ""
-        Me.rb3s.Text = ""
+        Me.rb3s.Tag = "3"
+        Me.rb3s.Text = "3s"
         Me.ToolTip1.SetToolTip(Me.rb3s, "")
         Me.rb3s.UseVisualStyleBackColor = False
         '
@@ -287,8 +287,8 @@ Partial Class frmMath
         Me.rb2s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb2s.Size = New System.Drawing.Size(49, 14)
         Me.rb2s.TabIndex = 16
-        Me.rb2s.Tag = ""
-        Me.rb2s.Text = ""
+        Me.rb2s.Tag = "2"
+        Me.rb2s.Text = "2s"
         Me.ToolTip1.SetToolTip(Me.rb2s, "")
         Me.rb2s.UseVisualStyleBackColor = False
         '
@@ -305,8 +305,8 @@ Partial Class frmMath
         Me.rb1s.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rb1s.Size = New System.Drawing.Size(49, 14)
         Me.rb1s.TabIndex = 15
-        Me.rb1s.Tag = ""
-        Me.rb1s.Text = ""
+        Me.rb1s.Tag = "1"
+        Me.rb1s.Text = "1s"
         Me.ToolTip1.SetToolTip(Me.rb1s, "")
         Me.rb1s.UseVisualStyleBackColor = False
         '
@@ -323,8 +323,8 @@ Partial Class frmMath
         Me.rbAll.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.rbAll.Size = New System.Drawing.Size(113, 14)
         Me.rbAll.TabIndex = 1
-        Me.rbAll.Tag = ""
-        Me.rbAll.Text = ""
+        Me.rbAll.Tag = "0"
+        Me.rbAll.Text = "All"
         Me.ToolTip1.SetToolTip(Me.rbAll, "")
         Me.rbAll.UseVisualStyleBackColor = False
         '
@@ -342,7 +342,7 @@ Partial Class frmMath
         Me.optMixed.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optMixed.Size = New System.Drawing.Size(215, 14)
         Me.optMixed.TabIndex = 2
-        Me.optMixed.Text = ""
+        Me.optMixed.Text = "Mixed"
         Me.ToolTip1.SetToolTip(Me.optMixed, "")
         Me.optMixed.UseVisualStyleBackColor = False
         '
@@ -360,7 +360,7 @@ Partial Class frmMath
         Me.optDivsion.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optDivsion.Size = New System.Drawing.Size(215, 14)
         Me.optDivsion.TabIndex = 12
-        Me.optDivsion.Text = ""
+        Me.optDivsion.Text = "Division"
         Me.ToolTip1.SetToolTip(Me.optDivsion, "")
         Me.optDivsion.UseVisualStyleBackColor = False
         '
@@ -378,7 +378,7 @@ Partial Class frmMath
         Me.optMultiplication.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optMultiplication.Size = New System.Drawing.Size(215, 14)
         Me.optMultiplication.TabIndex = 11
-        Me.optMultiplication.Text = ""
+        Me.optMultiplication.Text = "Multiplication"
         Me.ToolTip1.SetToolTip(Me.optMultiplication, "")
         Me.optMultiplication.UseVisualStyleBackColor = False
         '
@@ -396,7 +396,7 @@ Partial Class frmMath
         Me.optSubtraction.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optSubtraction.Size = New System.Drawing.Size(215, 14)
         Me.optSubtraction.TabIndex = 10
-        Me.optSubtraction.Text = ""
+        Me.optSubtraction.Text = "Subtraction"
         Me.ToolTip1.SetToolTip(Me.optSubtraction, "")
         Me.optSubtraction.UseVisualStyleBackColor = False
         '
@@ -414,7 +414,7 @@ Partial Class frmMath
         Me.optAddition.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optAddition.Size = New System.Drawing.Size(215, 14)
         Me.optAddition.TabIndex = 9
-        Me.optAddition.Text = ""
+        Me.optAddition.Text = "Addition"
         Me.ToolTip1.SetToolTip(Me.optAddition, "")
         Me.optAddition.UseVisualStyleBackColor = False
         '

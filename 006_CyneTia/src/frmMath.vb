@@ -35,7 +35,7 @@ Friend Class frmMath
         ' Seeds Rnd so each run gives different questions.
         Randomize()
         ' Only slot 1 of pimgs is filled or read.
-        pimgs(1) = Bitmap.FromFile(Application.StartupPath & "\Images\maths.bmp")
+        pimgs(1) = Bitmap.FromFile(Application.StartupPath & "/Images/maths.bmp")
         re_draw()
     End Sub
     'see which radio option

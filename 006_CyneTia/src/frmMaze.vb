@@ -37,35 +37,35 @@ Partial Friend Class frmMaze
 	''' Res is missing, and the form's Load then fails.
 	''' </summary>
 	Sub loadPics()
-        pic(1) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "Free_Game_Ideas.jpg")
-        pic(2) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "Mad_Gabz.jpg")
-        pic(3) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "Help_Info.jpg")
-        pic(4) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "Buy_Upgrade_Stuff.jpg")
-        pic(5) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "Bars_PlayerInfo.jpg")
-        pic(6) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "ExitToMidgardWall.jpg")
+        pic(1) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "Free_Game_Ideas.jpg")
+        pic(2) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "Mad_Gabz.jpg")
+        pic(3) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "Help_Info.jpg")
+        pic(4) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "Buy_Upgrade_Stuff.jpg")
+        pic(5) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "Bars_PlayerInfo.jpg")
+        pic(6) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "ExitToMidgardWall.jpg")
 
-        pic(7) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WayToArmy1.jpg")
-        pic(8) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "RoadcurveD-U.bmp")
-        pic(9) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "RoadcurveD-L.bmp")
-        pic(10) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "RoadcurveL-U.bmp")
-        pic(11) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "RoadcurveR-U.bmp")
-        pic(12) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "RoadcurveD-R.bmp")
-        pic(13) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "FenceBrown.bmp")
-        pic(14) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallBrickUp.jpg")
-        pic(15) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallBrickDown.jpg")
-        pic(16) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallBrickLeft.jpg")
-        pic(17) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallBrickRight.jpg")
-        pic(18) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothUp.jpg")
-        pic(19) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothDown.jpg")
-        pic(20) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothLeft.jpg")
-        pic(21) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothRight.jpg")
-        pic(22) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothCornerUR.bmp")
-        pic(23) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothCornerUL.bmp")
-        pic(24) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothCornerDR.bmp")
-        pic(25) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "WallSmoothCornerDL.bmp")
-        pic(26) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "DoorBrown.jpg")
-        pic(27) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "fence.bmp")
-        pic(99) = Image.FromFile(My.Application.Info.DirectoryPath & "\Res\" & "MinusSign.jpg")
+        pic(7) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WayToArmy1.jpg")
+        pic(8) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "RoadcurveD-U.bmp")
+        pic(9) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "RoadcurveD-L.bmp")
+        pic(10) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "RoadcurveL-U.bmp")
+        pic(11) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "RoadcurveR-U.bmp")
+        pic(12) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "RoadcurveD-R.bmp")
+        pic(13) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "FenceBrown.bmp")
+        pic(14) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallBrickUp.jpg")
+        pic(15) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallBrickDown.jpg")
+        pic(16) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallBrickLeft.jpg")
+        pic(17) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallBrickRight.jpg")
+        pic(18) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothUp.jpg")
+        pic(19) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothDown.jpg")
+        pic(20) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothLeft.jpg")
+        pic(21) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothRight.jpg")
+        pic(22) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothCornerUR.bmp")
+        pic(23) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothCornerUL.bmp")
+        pic(24) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothCornerDR.bmp")
+        pic(25) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "WallSmoothCornerDL.bmp")
+        pic(26) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "DoorBrown.jpg")
+        pic(27) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "fence.bmp")
+        pic(99) = Image.FromFile(My.Application.Info.DirectoryPath & "/Res/" & "MinusSign.jpg")
 	End Sub
     ''' <summary>
     ''' Redraws the tile window around the player into one bitmap that is reused across calls. With
@@ -180,7 +180,7 @@ Partial Friend Class frmMaze
     ''' The player moves first and the target tile decides the outcome: 9 blocks, 25 asks a
     ''' question, 26 advances the level, 10 resets.
     ''' </summary>
-    Private Sub gameArea_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+    Private Sub gameArea_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim oldX As Integer = xJeff
         Dim oldY As Integer = yJeff
 

@@ -39,11 +39,11 @@ Friend Class frmTunnel
         totalGameDone = 0
         hitCount = 0
         shieldPower = 100
-        championImage(1) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\1.gif")
-        championImage(2) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\2.gif")
-        championImage(3) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\3.gif")
-        championImage(4) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Club.bmp")
-        championImage(5) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Diamond.bmp")
+        championImage(1) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/1.gif")
+        championImage(2) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/2.gif")
+        championImage(3) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/3.gif")
+        championImage(4) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Club.bmp")
+        championImage(5) = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Diamond.bmp")
         gameArea.Location = New System.Drawing.Point(0, 0)
         ' The picture box covers the whole form, so stats drawn near y 580 are visible; the
         ' designer height of 345 would cut them off.

@@ -33,7 +33,7 @@ Class mapClass
     Public Sub saveMap()
 
         Dim X As Short, Y As Short, s As String = String.Empty, offset As Integer = 1024
-        FileOpen(1, My.Application.Info.DirectoryPath & "\level.blf", OpenMode.Binary)
+        FileOpen(1, My.Application.Info.DirectoryPath & "\" & CStr(level) & ".blf", OpenMode.Binary)
         Seek(1, 1)
         For X = &H1 To &H1F4
             For Y = &H1 To &H1F4
