@@ -10,7 +10,7 @@ Public Class GamesTests
     Private Shared Function Game(ByVal name As String) As Form
         ' The main window that Module1 refreshes, as frmStudy's Load sets it.
         Dim main = Type.GetType("CyneTia.JC.Global, CyneTia", True).GetField("StudyForm")
-        If main.GetValue(Nothing) Is Nothing Then main.SetValue(Nothing, Activator.CreateInstance(Type.GetType("CyneTia.frmStudy, CyneTia", True)))
+        If main.GetValue(Nothing) Is Nothing OrElse CType(main.GetValue(Nothing), Form).IsDisposed Then main.SetValue(Nothing, Activator.CreateInstance(Type.GetType("CyneTia.frmStudy, CyneTia", True)))
         M.GetField("fillInBlank").SetValue(Nothing, True)
         M.GetField("multipleChoice").SetValue(Nothing, False)
         Dim list = CType(M.GetField("list").GetValue(Nothing), Array)
