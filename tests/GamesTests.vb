@@ -49,8 +49,10 @@ Public Class GamesTests
         Return CType(form.GetType().GetProperty(name, Flags).GetValue(form), Control)
     End Function
 
-    ' Runs play while a timer types the asked card's answer (or a wrong one) and closes frmCorrect and message boxes.
-    Private Shared Sub Answering(ByVal right As Boolean, ByVal play As Action)
+    ' Runs play while a timer types the asked card's answer (or a wrong one) and closes frmCorrect and message boxes;
+    ' returns the texts of the frmCorrect boxes.
+    Private Shared Function Answering(ByVal right As Boolean, ByVal play As Action) As List(Of String)
+        Dim seen As New List(Of String)
         Using closer As New Timer With {.Interval = 50}
             AddHandler closer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -58,6 +60,7 @@ Public Class GamesTests
                                                 Ctl(f, "txtAnswer").Text = If(right, Card(CInt(M.GetField("currentPos").GetValue(Nothing))).answer, "no idea")
                                                 CType(Ctl(f, "btnClose"), Button).PerformClick()
                                             ElseIf f.GetType().Name = "frmCorrect" OrElse f.GetType().DeclaringType Is GetType(MessageBox) Then
+                                                If f.GetType().Name = "frmCorrect" And f.Visible Then seen.Add(Ctl(f, "lblQuestion").Text)
                                                 f.Close()
                                             End If
                                         Next
@@ -65,7 +68,8 @@ Public Class GamesTests
             closer.Start()
             play()
         End Using
-    End Sub
+        Return seen
+    End Function
 
     <Fact>
     Public Sub FlashCardsGradeTheShownCardAndOpenTheViewer()
@@ -142,6 +146,10 @@ Public Class GamesTests
             Answering(False, Sub() Run(form, "timer2_tick_", form, EventArgs.Empty))
             Assert.Equal(1000, CInt(form.money))
             Assert.Equal(5000 + 1000 + 2 * 800, CInt(form.getScore()))
+            ' Over the LAN a player joins at 0 and its score line updates its entry.
+            Run(form, "dataProcessor", "switchModeBob")
+            Run(form, "dataProcessor", "score;1200;player;Bob")
+            Assert.Equal("Bob is commanding at a level of 1200" & vbCrLf, Ctl(form, "txtScore").Text)
             SetField(form, "net", Nothing)
         End Using
     End Sub
@@ -152,8 +160,9 @@ Public Class GamesTests
             form.Show()
             SetField(form, "shipX", -5)
             SetField(form, "tunnelLoop", 1001)
-            Answering(True, Sub() Run(form, "Timer1_Tick", form, EventArgs.Empty))
+            Dim shown = Answering(True, Sub() Run(form, "Timer1_Tick", form, EventArgs.Empty))
             Assert.True(Field(form, "hitCount") >= 1)
+            Assert.EndsWith("Shield Power: " & CStr(Field(form, "shieldPower")), shown.Last())
             Assert.Equal({78, 1}, Ints(Field(form, "tunnelSizeY"), Field(form, "totalGameDone")))
             Assert.Equal(1, CInt(Card(M.GetField("currentPos").GetValue(Nothing)).timesRight))
         End Using

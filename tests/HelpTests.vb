@@ -60,6 +60,9 @@ Public Class HelpTests
                                              End Sub, Sub() study.GetType().GetMethod("btnGetAllLanguagesScript_Click", Members).Invoke(study, {study, EventArgs.Empty}))
             Assert.Equal(2, boxes.Count)
             Assert.StartsWith("Forms: ", boxes(0))
+            ' Each heading stands on its own line.
+            Assert.StartsWith("Enu\English" & vbCrLf, boxes(1))
+            Assert.Contains(vbCrLf & "Copy in SpreadSheet" & vbCrLf & "frm", boxes(1))
             Assert.Contains("frmAbout" & vbTab & "btnClose" & vbTab & "OK" & vbCrLf, boxes(1))
             ' The main window is not among the forms the dump opened and disposed.
             Assert.False(study.IsDisposed)

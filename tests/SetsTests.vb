@@ -99,7 +99,7 @@ Public Class SetsTests
     End Function
 
     Private Shared Function TempFile(ByVal name As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName().Replace(".", "")) ' no dot: Save As checks the whole path for one
         Directory.CreateDirectory(folder)
         Return Path.Combine(folder, name)
     End Function
@@ -109,8 +109,9 @@ Public Class SetsTests
         Dim form = Study()
         AddCards(form)
         CType(Var("list"), Array).GetValue(2).timesRight = 3S
+        ' A name typed without an extension gets .stx appended.
         Dim setFile = TempFile("set.stx")
-        Answered(Sub() Handler(form, "mnuSaveAs_Click"), setFile)
+        Answered(Sub() Handler(form, "mnuSaveAs_Click"), setFile.Replace(".stx", ""))
         Assert.Equal(setFile, Member(form, "fullPath"))
         ' Every sixth tick of the autosave timer saves to the open setFile.
         Type2(form, "Smallest planet", "Mercury")

@@ -161,11 +161,20 @@ Public Class StudyTests
         Dim choose =
             Sub(dialog As Form)
                 Dim options = Enumerable.Range(0, 4).Select(Function(n) Find(dialog, "_optAnswer_" & n)).ToList()
-                Dim slot = options.FindIndex(Function(o) o.Text = Card(G("currentPos")).answer)
-                slots.Add(slot)
-                shown.Add(options.Where(Function(o) o.Visible).Count())
-                options(slot).Checked = True
-                Find(dialog, "btnClose").PerformClick()
+                ' Answered once the choices settle: a dialog that keeps resizing them never paints and shows none.
+                Dim resizes = 0
+                AddHandler CType(options(0), Control).Resize, Sub() resizes += 1
+                Dim settle As New Timer With {.Interval = 300}
+                AddHandler settle.Tick,
+                    Sub()
+                        settle.Dispose()
+                        Dim slot = options.FindIndex(Function(o) o.Text = Card(G("currentPos")).answer)
+                        slots.Add(slot)
+                        shown.Add(If(resizes < 10, options.Where(Function(o) o.Visible).Count(), 0))
+                        options(slot).Checked = True
+                        Find(dialog, "btnClose").PerformClick()
+                    End Sub
+                settle.Start()
             End Sub
         Using Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
             Do While slots.Count < 4 And shown.Count < 100

@@ -42,8 +42,8 @@ Partial Module Module1
     ''' </summary>
     Function getAllControlsForTranslation() As String
 
-        Dim resultTranslation As String = "Copy in SpreadSheet"
-        Dim resultEnglish As String = "Enu\English"
+        Dim resultTranslation As String = "Copy in SpreadSheet" & ControlChars.NewLine
+        Dim resultEnglish As String = "Enu\English" & ControlChars.NewLine
         Dim myForm As Form
         Dim allControls As List(Of Control) = New List(Of Control)
         Dim allForms As List(Of Form) = getAllForms()

@@ -584,7 +584,7 @@ Partial Module Module1
         origName = frmStudy.filename.Replace(CyneTia.Extension, ".html")
         filename = saveDialog(path, origName, "Save HTML File As", "HTML File (*.html)")
 
-        If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename) - 1)
+        If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename))
         userChoice = 1
         If filename <> String.Empty Then
 
@@ -639,7 +639,7 @@ errorIn:
         path = frmStudy.findBestPath()
         filename = saveDialog(path, origName, "Save HTML File As", "HTML File (*.html)")
 
-        If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename) - 1)
+        If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename))
 
         userChoice = 1
 
@@ -692,7 +692,7 @@ errorIn:
         filename = saveDialog(path, origName, "Save RTF File As", "Wordsearch Generator RTF File (*.rtf)")
 
         ' .rtf is not among the extensions replaced below, so the chosen .rtf name is kept.
-        If InStr(1, filename, ".rtf") < 1 Then filename = insertText(filename, ".rtf", Len(filename) - 1)
+        If InStr(1, filename, ".rtf") < 1 Then filename = insertText(filename, ".rtf", Len(filename))
 
         userChoice = 1
 

@@ -27,7 +27,7 @@ Partial Module Module1
         Dim filename As String = frmStudy.filename.Replace(".html", ".vb")
         Dim sFullPath As String = saveDialog(strPath, filename, "visual basic file|*" & ".vb", ".txt")
         If InStr(1, sFullPath, ".", CompareMethod.Binary) < 1 Then
-            sFullPath = insertText(sFullPath, ".vb", Len(sFullPath) - 1)
+            sFullPath = insertText(sFullPath, ".vb", Len(sFullPath))
         End If
         ' x starts at 1 so a new file is written without asking. MsgBox returns 1 only for OK, so
         ' Cancel skips the write.

@@ -116,7 +116,6 @@ Partial Class frmAskQuestionMultiple
         '
         Me._optAnswer_3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._optAnswer_3.AutoSize = True
         Me._optAnswer_3.BackColor = System.Drawing.Color.Transparent
         Me._optAnswer_3.Checked = False
         Me._optAnswer_3.Cursor = System.Windows.Forms.Cursors.Default
@@ -133,7 +132,6 @@ Partial Class frmAskQuestionMultiple
         '
         Me._optAnswer_2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._optAnswer_2.AutoSize = True
         Me._optAnswer_2.BackColor = System.Drawing.Color.Transparent
         Me._optAnswer_2.Checked = False
         Me._optAnswer_2.Cursor = System.Windows.Forms.Cursors.Default
@@ -150,7 +148,6 @@ Partial Class frmAskQuestionMultiple
         '
         Me._optAnswer_1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._optAnswer_1.AutoSize = True
         Me._optAnswer_1.BackColor = System.Drawing.Color.Transparent
         Me._optAnswer_1.Checked = False
         Me._optAnswer_1.Cursor = System.Windows.Forms.Cursors.Default
@@ -167,7 +164,6 @@ Partial Class frmAskQuestionMultiple
         '
         Me._optAnswer_0.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me._optAnswer_0.AutoSize = True
         Me._optAnswer_0.BackColor = System.Drawing.Color.Transparent
         Me._optAnswer_0.Checked = False
         Me._optAnswer_0.Cursor = System.Windows.Forms.Cursors.Default

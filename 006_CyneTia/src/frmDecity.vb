@@ -540,9 +540,9 @@ Friend Class frmDecity
         If InStr(str, "score;") Then
             numbers = extractText(str, "score;", "", 0, 0).Split(";"c)
             For i = 0 To scoreList.Count - 1
-                If scoreList(i).strPlayer.ToLower() = numbers(1).ToLower().Trim() Then
+                If scoreList(i).strPlayer.ToLower() = numbers(2).ToLower().Trim() Then
                     Dim tem As New Scores
-                    tem.strPlayer = numbers(1).Trim
+                    tem.strPlayer = numbers(2).Trim
                     tem.intScore = CInt(numbers(0))
                     scoreList(i) = tem
                     Exit For

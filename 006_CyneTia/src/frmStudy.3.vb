@@ -354,7 +354,7 @@ Partial Friend Class frmStudy
         Try
             Global.CyneTia.JC.Global.SplashScreen = New frmSplash
             Global.CyneTia.JC.Global.SplashScreen.Show()
-            CurrentUpdater = New stxUpdater(My.Settings.UpdateURL, 25, Path.GetTempPath() & "CyneTiaUpdate.php\", "A new version of CyneTia is available. Download and install it now?")
+            CurrentUpdater = New stxUpdater(My.Settings.UpdateURL, 25, Path.GetTempPath() & "CyneTiaUpdate.php", "A new version of CyneTia is available. Download and install it now?")
             Global.CyneTia.JC.Global.ErrLog("Loaded updater", "CyneTiaLoad")
         Catch ex As Exception
             clsSpeech.speech = Nothing

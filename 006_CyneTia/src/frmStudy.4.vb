@@ -132,7 +132,7 @@ Partial Friend Class frmStudy
         If saveName <> "" Then
             ' Only a name with no dot at all gets .stx added. "my.list" keeps its own extension
             ' and is saved as given.
-            If InStr(1, saveName, ".") < 1 Then saveName = insertText(saveName, ".stx", Len(saveName) - 1)    ' if there is no dot add .stx extension.
+            If InStr(1, saveName, ".") < 1 Then saveName = insertText(saveName, ".stx", Len(saveName))    ' if there is no dot add .stx extension.
             answer = 1
             Dim file As New System.IO.FileInfo(saveName)
             If file.Exists = True Then answer = MsgBox("File exists" & vbCrLf & saveName & " ... overwrite?", MsgBoxStyle.OkCancel)
@@ -562,7 +562,7 @@ theEnd_mnuSaveAs_Click:
                 Dim defaultExportName As String = filename.Replace(c.ar(-1384899179), c.ar(-1384899821))
                 Dim exportName As String = saveDialog(startPath, defaultExportName, c.ar(-1384899812), c.ar(-1384865857))
                 If exportName <> "" Then
-                    If InStr(1, exportName, c.ar(-1384859718)) < 1 Then exportName = insertText(exportName, c.ar(-1384899787), Len(exportName) - 1)    ' if there is no dot add the extension.
+                    If InStr(1, exportName, c.ar(-1384859718)) < 1 Then exportName = insertText(exportName, c.ar(-1384899787), Len(exportName))    ' if there is no dot add the extension.
                     Dim answer As Integer = 1
                     Dim file As New System.IO.FileInfo(exportName)
                     If file.Exists = True Then answer = MsgBox(c.ar(-1384899778), MsgBoxStyle.OkCancel)
@@ -613,7 +613,7 @@ theEnd_mnuSaveAs_Click:
         Dim sheetName As String = Replace(filename, c.ar(-1384899179), c.ar(-1384899821), 1, -1, CompareMethod.Text)              ' convert from STXT to csv
         Dim startPath As String = findBestPath()
         forDisplay = saveDialog(startPath, sheetName, c.ar(-1384900201), c.ar(-1384900181))                      ' get file name.
-        If InStr(1, forDisplay, c.ar(-1384859718)) < 1 Then forDisplay = insertText(forDisplay, c.ar(-1384899821), Len(forDisplay) - 1)    ' if there is no dot add the extension.
+        If InStr(1, forDisplay, c.ar(-1384859718)) < 1 Then forDisplay = insertText(forDisplay, c.ar(-1384899821), Len(forDisplay))    ' if there is no dot add the extension.
         answer = 1
         Dim file As New System.IO.FileInfo(forDisplay)
         If file.Exists = True Then answer = MsgBox("File exists" & vbCrLf & forDisplay & " ... overwrite?", MsgBoxStyle.OkCancel)

@@ -26,7 +26,7 @@ Partial Friend Class frmStudy
         Dim puzzlePath As String = findBestPath()
         Dim saveName As String = saveDialog(puzzlePath, dbName, "Save Matching Worksheet", ".txt")
         If InStr(1, saveName, ".txt") < 1 Then
-            saveName = insertText(saveName, ".txt", Len(saveName) - 1)
+            saveName = insertText(saveName, ".txt", Len(saveName))
         End If
         Dim result As Integer = 1
         Dim aFile As System.IO.FileInfo

@@ -232,7 +232,7 @@ skipResizing2:
         '
         MsgBox("Current Game: " & totalGameDone + 1 & vbLf & _
         "Hit Count: " & hitCount & vbLf & _
-        "Shield Power: ", MsgBoxStyle.OkOnly, String.Empty)
+        "Shield Power: " & shieldPower, MsgBoxStyle.OkOnly, String.Empty)
         '
     End Sub
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
