@@ -81,6 +81,10 @@ Public Class NetworkTests
             Answering(host, "btnHost_Click", "Quiz")
             Using probe As New Sockets.TcpClient("127.0.0.1", 1244)
                 Assert.True(probe.Connected)
+                ' One framed word that is not the handshake ends the host's reader; a bare close leaves it reading the
+                ' closed stream, which fails on its thread half a minute later and stops the run.
+                Dim net As Object = Activator.CreateInstance(Type.GetType("CyneTia.JC.Net, CyneTia", True))
+                net.sendData(Text.Encoding.ASCII.GetBytes("probe"), probe.GetStream())
             End Using
             Dim arrive = Sub(message As String) host.GetType().GetMethod("RD", Flags).Invoke(host, {message})
             arrive("newplayer*Ada;g1")

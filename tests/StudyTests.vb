@@ -70,11 +70,13 @@ Public Class StudyTests
             AddHandler closer.Tick,
                 Sub()
                     For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                        If Not open.Visible OrElse open.DialogResult <> DialogResult.None OrElse Not handled.Add(open) Then Continue For
+                        If Not open.Visible OrElse open.DialogResult <> DialogResult.None Then Continue For
+                        ' Mono can drop a Close or a click that comes while it is still showing a dialog, so both are repeated on
+                        ' each tick; a multiple-choice answer, from its own timer, is given once.
                         If open.Name = "frmCorrect" Then
-                            seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
+                            If handled.Add(open) Then seen.Add(open.Text & ": " & CStr(Find(open, "lblQuestion").Text))
                             open.Close()
-                        ElseIf open.Name.StartsWith("frmAskQuestion") And answer IsNot Nothing Then
+                        ElseIf open.Name.StartsWith("frmAskQuestion") And answer IsNot Nothing AndAlso (handled.Add(open) Or open.Name = "frmAskQuestion") Then
                             answer(open)
                         End If
                     Next
@@ -177,10 +179,11 @@ Public Class StudyTests
                 settle.Start()
             End Sub
         Using Study("Capital of France|Paris", "Capital of Spain|Madrid", "Capital of Italy|Rome", "Capital of Peru|Lima")
+            ' The study page's timer congratulates, at any moment, once every card is mastered; marked as done, it stays away.
+            SetG("haveMastered", True)
             Do While slots.Count < 4 And shown.Count < 100
                 Dim right As Boolean
-                ' Once every card is mastered a congratulation comes first.
-                Assert.StartsWith("Correct: ", Dialogs(Sub() right = Run(Nothing, "askAQuestion"), choose).Last())
+                Assert.StartsWith("Correct: ", Dialogs(Sub() right = Run(Nothing, "askAQuestion"), choose).Single())
                 Assert.True(right)
             Loop
             Assert.Equal(4, slots.Count)
