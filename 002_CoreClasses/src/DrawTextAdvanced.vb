@@ -117,14 +117,14 @@ Public Class DrawTextAdvanced
                         ' Each character gets 2*pi/Length radians, so the text fills the whole
                         ' circle whatever its width. Eight characters sit 45 degrees apart.
                         g.TranslateTransform(CSng(Radius * (1 - Math.Cos(2 * Math.PI / text.Length * k2 + rotationAngle / 180 * Math.PI))) + cx, CSng(Radius * (1 - Math.Sin(2 * Math.PI / text.Length * k2 + rotationAngle / 180 * Math.PI))) + cy)
-                        g.RotateTransform(-90 + CSng(rotationAngle) + (360 \ text.Length) * k2)
+                        g.RotateTransform(-90 + CSng(rotationAngle) + CSng((360 / text.Length) * k2))
                         g.DrawString(text.Chars(k2).ToString, font, brush, 0, 0)
                         g.ResetTransform()
                     Next
                 Else ' AntiClockwise
                     For k2 As Integer = 0 To text.Length - 1
                         g.TranslateTransform(CSng(Radius * (1 - Math.Cos(2 * Math.PI / text.Length * k2 + rotationAngle / 180 * Math.PI))) + cx, CSng(Radius * (1 + Math.Sin(2 * Math.PI / text.Length * k2 + rotationAngle / 180 * Math.PI))) + cy)
-                        g.RotateTransform(-90 - CSng(rotationAngle) - (360 \ text.Length) * k2)
+                        g.RotateTransform(-90 - CSng(rotationAngle) - CSng((360 / text.Length) * k2))
                         g.DrawString(text.Chars(k2).ToString, font, brush, 0, 0)
                         g.ResetTransform()
                     Next
@@ -145,6 +145,8 @@ Public Class DrawTextAdvanced
                 g.DrawString(text, font, brush, 0, 0)
                 g.ResetTransform()
         End Select
+        brush.Dispose()
+        s.Dispose()
     End Sub
 
     ''' <summary>
