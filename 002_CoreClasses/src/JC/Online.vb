@@ -92,7 +92,14 @@ Public Class Online
             Dim bytesread As Integer = 0
             Dim theData As New MemoryStream
             ReDim data(16)
-            Stream.Read(data, 0, data.Length)
+            Dim headerRead As Integer = 0
+            While headerRead < data.Length
+                bytesread = Stream.Read(data, headerRead, data.Length - headerRead)
+                If bytesread <= 0 Then
+                    Throw New EndOfStreamException()
+                End If
+                headerRead += bytesread
+            End While
             ' get the session key-value pair
             Dim bufferSize(12) As Byte
             Dim pktsize(3) As Byte
