@@ -12,7 +12,7 @@ Public Class Update
                 str = str.Replace("#--------------------", String.Empty) 'strip commented portion 
                 Dim serverData() As String = str.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
                 For Each line In serverData
-                    Dim details() As String = line.Split("="c)
+                    Dim details() As String = line.Split(New Char() {"="c}, 2)
                     Select Case details(0).ToLower
                         Case "version"
                             ret.version = CInt(details(1))
@@ -36,7 +36,7 @@ Public Class Update
         Dim status As String = String.Empty
         Dim ret As Boolean
         Try
-            CreateMultiDirs(Path.GetDirectoryName(dest)) 'ensure destination folder exists
+            If Path.GetDirectoryName(dest) <> String.Empty Then CreateMultiDirs(Path.GetDirectoryName(dest)) 'ensure destination folder exists
             Dim client As New Net.WebClient
             client.DownloadFile(url, dest)
             ret = True
