@@ -46,6 +46,7 @@ Public Class clsJoystickSlim
             End Try
 
         Next
+        input.Dispose()
         Return theJoystickList
     End Function
     ''' <summary>
@@ -59,8 +60,10 @@ Public Class clsJoystickSlim
 
             Try
                 theJoystickList.Add(instance.InstanceGuid, instance.ProductName)
-                joystickInner = New Joystick(input, instance.InstanceGuid)
-                joystickInner.SetCooperativeLevel(handle, CooperativeLevel.Exclusive Or CooperativeLevel.Foreground Or CooperativeLevel.Background)
+                Dim openedJoystick As New Joystick(input, instance.InstanceGuid)
+                If joystickInner IsNot Nothing Then joystickInner.Dispose()
+                joystickInner = openedJoystick
+                joystickInner.SetCooperativeLevel(handle, CooperativeLevel.Exclusive Or CooperativeLevel.Background)
             Catch ex As Exception
 
             End Try
@@ -100,7 +103,9 @@ Public Class clsJoystickSlim
                 ' controller that opens is the one kept. name is set only on this path.
                 For Each instance As DeviceInstance In input.GetDevices(DeviceClass.GameController, DeviceEnumerationFlags.AttachedOnly)
                     Try
-                        joystickInner = New Joystick(input, instance.InstanceGuid)
+                        Dim openedJoystick As New Joystick(input, instance.InstanceGuid)
+                        If joystickInner IsNot Nothing Then joystickInner.Dispose()
+                        joystickInner = openedJoystick
                         deviceGuid = instance.InstanceGuid
                         joystickInner.SetCooperativeLevel(handle, CooperativeLevel.Nonexclusive Or CooperativeLevel.Background)
                         name = joystickInner.Properties.PortDisplayName
@@ -741,9 +746,12 @@ Public Class clsJoystickSlim
 
         If File.Exists(sFile) = False Then
             MsgBox("XML File was not found at path:" & sFile)
+            Exit Sub
         End If
 
-        xReader.Load(New StreamReader(sFile, System.Text.Encoding.GetEncoding(StringTable.Lookup(82488140))))
+        Using sReader As New StreamReader(sFile, System.Text.Encoding.GetEncoding(StringTable.Lookup(82488140)))
+            xReader.Load(sReader)
+        End Using
         Dim topicNodes As System.Xml.XmlNodeList
         ' Only the first topic element is read. Several mainJoystick children are applied in
         ' order, with later values winning.
@@ -782,7 +790,7 @@ Public Class clsJoystickSlim
         theReturnString &= "<mainJoystick>" & vbNewLine
 
 
-        theReturnString &= "<name " & "attrType=""string"" attrValue=""" & Me.name & """ />" & vbNewLine
+        theReturnString &= "<name " & "attrType=""string"" attrValue=""" & System.Security.SecurityElement.Escape(Me.name) & """ />" & vbNewLine
         Try
             theReturnString &= "<GUID " & "attrType=""string"" attrValue=""" & Me.getGUID & """ />" & vbNewLine
         Catch ex As Exception
