@@ -11,7 +11,7 @@ Public Module fileManipulation
                Optional ByRef ErrInfo As String = Nothing) As String
 
         Dim strContents As String
-        Dim objReader As StreamReader
+        Dim objReader As StreamReader = Nothing
         strContents = String.Empty
         Try
 
@@ -20,6 +20,8 @@ Public Module fileManipulation
             objReader.Close()
         Catch ex As Exception
             Throw New ApplicationException(ex.Message)
+        Finally
+            If objReader IsNot Nothing Then objReader.Close()
         End Try
         Return strContents
     End Function
@@ -35,9 +37,9 @@ Public Module fileManipulation
 
         Try
             ' False means an existing file is overwritten, not appended to.
-            Dim objWriter As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.GetEncoding(StringTable.Lookup(82488140)))
-            objWriter.Write(strData)
-            objWriter.Close()
+            Using objWriter As New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.GetEncoding(StringTable.Lookup(82488140)))
+                objWriter.Write(strData)
+            End Using
             bAns = True
         Catch Ex As Exception
             ErrInfo = Ex.Message
