@@ -31,7 +31,7 @@ Public Module modStringManipulation
 
         Dim bAns As Boolean = False
 
-        Dim objReader As System.IO.StreamWriter
+        Dim objReader As System.IO.StreamWriter = Nothing
 
         Try
 
@@ -47,6 +47,10 @@ Public Module modStringManipulation
 
             ErrInfo = Ex.Message
 
+        Finally
+
+            If objReader IsNot Nothing Then objReader.Dispose()
+
         End Try
 
         Return bAns
@@ -54,7 +58,7 @@ Public Module modStringManipulation
     End Function
 
     Public Function integerToByteArraySlower(ByVal theInt As Integer) As Byte()
-        Dim theBytes(4) As Byte
+        Dim theBytes(3) As Byte
         theBytes(0) = theInt And &HFF
         theBytes(1) = (theInt And &HFF00) >> 8
         theBytes(2) = (theInt And &HFF0000) >> 16
@@ -68,7 +72,7 @@ Public Module modStringManipulation
         theBytes = BitConverter.GetBytes(theInt)
     End Sub
     Public Function byteArrayToString(ByRef theBytes() As Byte) As String
-        Return theBytes.ToString
+        Return Encoding.UTF8.GetString(theBytes)
     End Function
     Function readRtfToString(ByVal path As String) As String
         Try
