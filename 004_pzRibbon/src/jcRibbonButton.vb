@@ -169,7 +169,10 @@ Imports System.Windows.Forms
                 graph.PixelOffsetMode = PixelOffsetMode.HighQuality
 
                 'generate background
-                leftEdge = New Bitmap(leftEdge.Width, leftEdge.Height)
+                Dim oldLeft As Image = leftEdge
+                Dim oldRight As Image = rightEdge
+                Dim oldBackground As Image = background
+                leftEdge = New Bitmap(oldLeft.Width, oldLeft.Height)
                 ' All three pieces share one blank bitmap the size of the edge, so the up state
                 ' shows only the image and text. The hover and down states replace the pieces
                 ' below.
@@ -179,6 +182,7 @@ Imports System.Windows.Forms
                 'mouse over settings and background image
                 If _mouseOver = mouseStatus.over Then
 
+                    leftEdge.Dispose()
                     leftEdge = CreateButtonLeft()
                     rightEdge = CreateButtonLeft()
                     background = CreateButtonCenter()
@@ -189,6 +193,7 @@ Imports System.Windows.Forms
                     'Mouse down variables and images
                 ElseIf _mouseOver = mouseStatus.down Then
 
+                    leftEdge.Dispose()
                     leftEdge = CreateLeftButtonDown()
                     rightEdge = CreateLeftButtonDown()
                     background = CreateButtonCenterDown()
@@ -218,10 +223,19 @@ Imports System.Windows.Forms
 
                 ' The text is centred, and its bottom sits on the control's bottom because y is
                 ' Height minus the measured text height.
-                graph.DrawString(MyBase.Text, Me.Font, New SolidBrush(Me.ForeColor), New Point(CInt(Me.Width / 2 - stringSize.Width / 2), CInt(Me.Height - stringSize.Height)))
+                Using textBrush As New SolidBrush(Me.ForeColor)
+                    graph.DrawString(MyBase.Text, Me.Font, textBrush, New Point(CInt(Me.Width / 2 - stringSize.Width / 2), CInt(Me.Height - stringSize.Height)))
+                End Using
+                graph.Dispose()
+
+                oldLeft.Dispose()
+                If oldRight IsNot oldLeft Then oldRight.Dispose()
+                If oldBackground IsNot oldLeft AndAlso oldBackground IsNot oldRight Then oldBackground.Dispose()
 
                 ' The composed bitmap becomes BackgroundImage, so the base class paints it.
+                Dim oldImage As Image = Me.BackgroundImage
                 Me.BackgroundImage = button
+                If oldImage IsNot Nothing Then oldImage.Dispose()
 
             End If
 
