@@ -123,6 +123,9 @@ Imports System.Windows.Forms.Design
         'if it is moused over, change the images accordingly
         If MouseOver = True Then
 
+            leftStrip.Dispose()
+            rightStrip.Dispose()
+            backgroundStrip.Dispose()
             leftStrip = CreateGroupBoxLeftStripOver()
             rightStrip = CreateGroupBoxLeftStripOver()
             backgroundStrip = CreateGroupBoxStripOver()
@@ -135,12 +138,22 @@ Imports System.Windows.Forms.Design
         graph.DrawImage(rightStrip, New Point(Me.Width - rightStrip.Width, 0))
         ' The middle strip fills the gap between the edge strips; e.g. width 100 with 5-pixel
         ' edges gives 90 pixels starting at x 5.
-        graph.DrawImage(backgroundStrip, New Rectangle(CreateGroupBoxLeftStrip.Width, 0, Me.Width - (CreateGroupBoxLeftStrip.Width * 2), CreateGroupBoxLeftStrip.Height))
+        Dim edgeStrip As Image = CreateGroupBoxLeftStrip()
+        graph.DrawImage(backgroundStrip, New Rectangle(edgeStrip.Width, 0, Me.Width - (edgeStrip.Width * 2), edgeStrip.Height))
+        edgeStrip.Dispose()
+        leftStrip.Dispose()
+        rightStrip.Dispose()
+        backgroundStrip.Dispose()
         Dim stringSize As SizeF = graph.MeasureString(MyBase.Text, Me.Font)
 
         ' The text is centred horizontally and bottom-aligned with the control.
-        graph.DrawString(MyBase.Text, Me.Font, New SolidBrush(Me.ForeColor), New Point(Me.Width / 2 - stringSize.Width / 2, Me.Height - stringSize.Height))
+        Dim textBrush As New SolidBrush(Me.ForeColor)
+        graph.DrawString(MyBase.Text, Me.Font, textBrush, New Point(Me.Width / 2 - stringSize.Width / 2, Me.Height - stringSize.Height))
+        textBrush.Dispose()
+        graph.Dispose()
+        Dim oldImage As Image = Me.BackgroundImage
         Me.BackgroundImage = newImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -160,6 +173,7 @@ Imports System.Windows.Forms.Design
 
     Private Sub GroupBoxMouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MouseEnter
 
+        MyClass.lastMouseOver = True
         Call MyClass.DrawGroupBox(True)
 
     End Sub
@@ -167,6 +181,7 @@ Imports System.Windows.Forms.Design
 
     Private Sub GroupBoxMouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MouseLeave
 
+        MyClass.lastMouseOver = False
         Call MyClass.DrawGroupBox(False)
 
     End Sub
