@@ -497,14 +497,19 @@ Imports System.Windows.Forms.Design
         If e.Control.GetType Is GetType(jcTabPage) Then
 
             _tabpages.Remove(CType(e.Control, jcTabPage))
+            RemoveHandler CType(e.Control, jcTabPage).FontChanged, AddressOf tabFontEvents
+            RemoveHandler CType(e.Control, jcTabPage).TabTextChanged, AddressOf UpdateTabEvent
 
             'remove the tab button also
             For i = 0 To buttonList.Count - 1
 
                 If buttonList(i).Tag Is e.Control Then
 
-                    buttonPanel.Controls.Remove(buttonList(i))
+                    Dim oldTab As PictureBox = buttonList(i)
+                    RemoveHandler oldTab.Click, AddressOf tabSelected
+                    buttonPanel.Controls.Remove(oldTab)
                     buttonList.RemoveAt(i)
+                    oldTab.Dispose()
                     ' Exit For is required: RemoveAt shrinks the list while the loop bound stays
                     ' fixed.
                     Exit For
