@@ -72,7 +72,7 @@ Public Class Crypto
     ''' <param name="shaLevel">SHA Level (default is <c>SHA256</c>)</param>
     ''' <returns>SHA generated hash</returns>
     Public Shared Function generateSHA(text As String, Optional shaLevel As SHAlevel = SHAlevel.SHA256) As String
-        Dim sha As String = Convert.ToBase64String(generateSHA(ASCIIEncoding.ASCII.GetBytes(text), shaLevel))
+        Dim sha As String = Convert.ToBase64String(generateSHA(System.Text.Encoding.UTF8.GetBytes(text), shaLevel))
 
         Return sha
 
@@ -316,9 +316,9 @@ Public Class Crypto
     ''' <returns>string of decrypted byte data</returns>
     Public Shared Function DecryptString(CypherText As String, key() As Byte, IV() As Byte, toplay As System.IO.FileStream) As String
         Dim Buffer As Byte() = System.Convert.FromBase64String(CypherText)
-        '' creates a string from the decrypted byte Buffer using ASCII
+        '' creates a string from the decrypted byte Buffer using UTF-8
         Dim DecryptedText = DecryptByteArray(Buffer, key, IV)
-        Return System.Text.Encoding.ASCII.GetString(DecryptedText)
+        Return System.Text.Encoding.UTF8.GetString(DecryptedText)
     End Function
 
     ''' <summary>
