@@ -65,7 +65,7 @@ Public Class Net
     End Sub
     Public ReadOnly Property stream As NetworkStream
         Get
-            If tcp IsNot Nothing Then
+            If tcp IsNot Nothing AndAlso tcp.Connected Then
                 Return tcp.GetStream
             Else
                 Return Nothing
@@ -113,6 +113,13 @@ Public Class Net
                 Thread.Sleep(10)
             End While
         Catch
+            Dim dead As NetworkStream = TryCast(streamLongDistance, NetworkStream)
+            If dead IsNot Nothing Then
+                SyncLock streamList
+                    streamList.Remove(dead)
+                End SyncLock
+                dead.Close()
+            End If
         End Try
     End Sub
     Public Sub close()
@@ -185,6 +192,7 @@ Public Class Net
         Return anArray
     End Function
     Public Sub ServerBroadcast(ByVal text As String)
+        SyncLock Me.streamList
         For Each str As NetworkStream In Me.streamList
             If str IsNot Nothing Then
                 If str.CanWrite Then
@@ -197,6 +205,7 @@ Public Class Net
                 End If
             End If
         Next
+        End SyncLock
     End Sub
     Private Sub getClientConnection(ByVal p As Object)
         Me.aPort = CStr(p)
@@ -213,6 +222,7 @@ Public Class Net
     Private Sub processClientResponse(ByVal p As Object)
         Dim buf() As Byte
         Dim TC As TcpClient = CType(p, TcpClient)
+        Try
         Dim ST As NetworkStream = TC.GetStream()
         Dim temp2 As IPEndPoint = CType(TC.Client.RemoteEndPoint, System.Net.IPEndPoint)
         buf = receiveData(ST)
@@ -229,7 +239,10 @@ Public Class Net
                 tempNew.ip = temp2.Address.ToString()
                 tempNew.username = tempVal
                 RaiseEvent ClientConnected(tempVal)
-                streamList.Add(ST)
+                SyncLock streamList
+                    clientList.Add(tempNew)
+                    streamList.Add(ST)
+                End SyncLock
                 clientListen.Start(TC.GetStream)
                 TC = Nothing
             Else
@@ -237,6 +250,10 @@ Public Class Net
                 sendData(buf, ST)
             End If
         End If
+        Catch
+        Finally
+            If TC IsNot Nothing Then TC.Close()
+        End Try
     End Sub
     Public Sub sendText(ByVal text As String)
         If Me.stream Is Nothing Then
@@ -336,6 +353,8 @@ Public Class Net
                 End If
             Catch
                 Application.DoEvents()
+            Finally
+                TC.Close()
             End Try
         End If
     End Sub
@@ -345,6 +364,11 @@ Public Class Net
             If disposing Then
                 isClosed = True
                 If listener IsNot Nothing Then listener.Stop()
+                SyncLock streamList
+                    For Each str As NetworkStream In streamList
+                        If str IsNot Nothing Then str.Close()
+                    Next
+                End SyncLock
             End If
         End If
         Me.aDisposed = True
