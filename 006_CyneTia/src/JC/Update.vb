@@ -21,7 +21,7 @@ Public Class Update
             If updateinf <> String.Empty Then
                 updateinf = updateinf.Replace(vbTab, String.Empty)
                 For Each row As String In updateinf.Split(vbCrLf)
-                    Dim col As String() = row.Split("=")
+                    Dim col As String() = row.Split(New Char() {"="c}, 2)
                     Select Case col(0).Trim().ToLower()
                         Case "version"
                             info.version = CInt(col(1))
@@ -44,7 +44,7 @@ Public Class Update
     Public Shared Function DownloadFile(ByVal url As String, ByVal path As String) As Boolean
         Dim err As String = String.Empty
         Try
-            MakeDir(IO.Path.GetDirectoryName(path))
+            If IO.Path.GetDirectoryName(path) <> String.Empty Then MakeDir(IO.Path.GetDirectoryName(path))
             Dim wc As New WebClient
             wc.DownloadFile(url, path)
             Return True
