@@ -49,7 +49,10 @@ Optional ByVal nextY As Integer = 0) As lineSplitResult
                     nextWord = txt
                 End If
 
-                If System.Windows.Forms.TextRenderer.MeasureText(splitText + nextWord, f).Width > maxWidth Then
+                If nextWord = "~" Then
+                    'a line break in the source text starts a new line
+                    splitText += vbNewLine
+                ElseIf System.Windows.Forms.TextRenderer.MeasureText(splitText + nextWord, f).Width > maxWidth Then
                     'adding the next word will make the left too wide
                     splitText += vbNewLine & nextWord
                 Else
@@ -60,6 +63,8 @@ Optional ByVal nextY As Integer = 0) As lineSplitResult
                 txt = txt.Substring(nextWord.Length)
             End While
             splitResult.text = splitText
+        Else
+            splitResult.text = txt
         End If
 
         Dim tmpsize As Size = System.Windows.Forms.TextRenderer.MeasureText(splitResult.text, f)
@@ -288,7 +293,7 @@ Public Class ZENROTORCustomPrintForm
 
     Public Shared Sub AddCustomPaperSizeToDefaultPrinter(ByVal paperName As String, ByVal width As Single, ByVal height As Single)
         Dim doc As New Drawing.Printing.PrintDocument
-        AddCustomPaperSize("Zebra", paperName, width, height)
+        AddCustomPaperSize(doc.PrinterSettings.PrinterName, paperName, width, height)
     End Sub
     ''' <summary>
     ''' Adds custom size paper (mm X mm)
@@ -313,6 +318,8 @@ Public Class ZENROTORCustomPrintForm
             pi1.DesiredAccess = 12 'PRINTER_ACCESS_ADMINISTER Or PRINTER_ACCESS_USE
 
             Dim hPrinter As IntPtr = IntPtr.Zero
+            Dim pDevMode As IntPtr = IntPtr.Zero
+            Dim parameterPrinter2 As IntPtr = IntPtr.Zero
             ' Attempt to open the printer:
             If OpenPrinter(printerName, hPrinter, pi1) Then
                 Try
@@ -334,7 +341,7 @@ Public Class ZENROTORCustomPrintForm
                     If Not AddForm(hPrinter, 1I, fi1) Then
 
                         Dim errorMessage As New System.Text.StringBuilder
-                        errorMessage.AppendFormat("Could not add a custom paper size named {0} to the printer named ""{1}"". Error: {2}.", paperName, printerName, GetLastError())
+                        errorMessage.AppendFormat("Could not add a custom paper size named {0} to the printer named ""{1}"". Error: {2}.", paperName, printerName, Marshal.GetLastWin32Error())
                         Throw New ApplicationException(errorMessage.ToString())
 
                     End If
@@ -350,7 +357,7 @@ Public Class ZENROTORCustomPrintForm
                         Throw New ApplicationException("Cannot get the required buffer size.")
                     End If
 
-                    Dim pDevMode As IntPtr = Marshal.AllocCoTaskMem(bufferSize + 100)
+                    pDevMode = Marshal.AllocCoTaskMem(bufferSize + 100)
 
                     ' Get the form information.
                     Dim result As Integer = DocumentProperties(IntPtr.Zero, hPrinter, printerName, pDevMode, IntPtr.Zero, 2)
@@ -368,7 +375,7 @@ Public Class ZENROTORCustomPrintForm
 
                     ' Write the modified form information.
                     Marshal.StructureToPtr(dm, pDevMode, True)
-                    result = DocumentProperties(IntPtr.Zero, hPrinter, printerName, dmPtr.pDevMode, dmPtr.pDevMode, 10)
+                    result = DocumentProperties(IntPtr.Zero, hPrinter, printerName, pDevMode, pDevMode, 10)
 
                     If result < 0 Then
                         Throw New ApplicationException("Cannot set the new form information.")
@@ -383,7 +390,7 @@ Public Class ZENROTORCustomPrintForm
                         Throw New ApplicationException("GetPrinter failed")
                     End If
                     Dim pcbNeeded2 As Integer
-                    Dim parameterPrinter2 As IntPtr = Marshal.AllocCoTaskMem(pcbNeeded + 100)
+                    parameterPrinter2 = Marshal.AllocCoTaskMem(pcbNeeded + 100)
 
                     Dim gpResult As Boolean = GetPrinter(hPrinter, 9, parameterPrinter2, pcbNeeded, pcbNeeded2)
 
@@ -412,11 +419,13 @@ Public Class ZENROTORCustomPrintForm
                     ' AddForm function succeeds or fails.  Calling ClosePrinter after
                     ' a successful call to OpenPrinter prevents resource leaks.
                     ClosePrinter(hPrinter)
+                    Marshal.FreeCoTaskMem(pDevMode)
+                    Marshal.FreeCoTaskMem(parameterPrinter2)
                 End Try
 
             Else
                 Dim errorMessage As New System.Text.StringBuilder
-                errorMessage.AppendFormat("Could not open the printer named ""{0}"". Error: {1}.", printerName, GetLastError())
+                errorMessage.AppendFormat("Could not open the printer named ""{0}"". Error: {1}.", printerName, Marshal.GetLastWin32Error())
                 Throw New ApplicationException(errorMessage.ToString())
             End If
 
@@ -436,8 +445,8 @@ Public Class ZENROTORCustomPrintForm
 
                 ' Specify the custom dimensions of the form.
                 'These are specified in tenths of a millimeter
-                dm.dmPaperWidth = CType(Math.Truncate(width * 1000.0), Short)
-                dm.dmPaperLength = CType(Math.Truncate(height * 1000.0), Short)
+                dm.dmPaperWidth = CType(Math.Truncate(width * 10.0), Short)
+                dm.dmPaperLength = CType(Math.Truncate(height * 10.0), Short)
                 ResetDC(hDC, dm)
                 DeleteDC(hDC)
 
