@@ -75,7 +75,7 @@ Partial Module Module1
 
                     Dim text As String
                     If Not c.Text = String.Empty Then
-                        text = c.Text.Replace(ControlChars.NewLine, String.Empty)
+                        text = c.Text
                         text = text.Replace(ControlChars.CrLf, cAttention)
                         ' Text rows have three tab-separated columns: form, control and text.
                         resultTranslation &= myForm.Name & vbTab & c.Name & vbTab & text & ControlChars.NewLine
