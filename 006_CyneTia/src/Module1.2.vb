@@ -29,7 +29,9 @@ Partial Module Module1
             fileContent = fileContent & tempQuestion & c.ar(-1384866233) & tempAnswer & c.ar(-1384862106)
         Next count
 
-        SaveTextToFile(fileContent, fileName)
+        If Not SaveTextToFile(fileContent, fileName) Then
+            MsgBox("The file could not be saved: " & fileName)
+        End If
     End Sub
 
     ''' <summary>
@@ -178,6 +180,7 @@ Partial Module Module1
     Public Sub importTabDelimited(ByVal fileName As String)
         If System.IO.File.Exists(fileName) Then
             Dim sourceData As String = My.Computer.FileSystem.ReadAllText(fileName)
+            If sourceData.EndsWith(c.ar(-1384862106)) Then sourceData = sourceData.Substring(0, sourceData.Length - c.ar(-1384862106).Length)
             Dim importedData() As String = {}
             Dim indx As Integer = 0
             Dim notquoted, quoted As String
@@ -191,7 +194,9 @@ Partial Module Module1
                     notquoted = sourceData.Substring(0, sourceData.IndexOf(ControlChars.Quote))
                     sourceData = sourceData.Substring(notquoted.Length)
 
-                    quoted = sourceData.Substring(1, sourceData.IndexOf(ControlChars.Quote, 1) - 1)
+                    Dim closeIndx As Integer = sourceData.IndexOf(ControlChars.Quote, 1)
+                    If closeIndx < 0 Then closeIndx = sourceData.Length
+                    quoted = sourceData.Substring(1, closeIndx - 1)
                     ' Adding 3 skips the opening quote, the closing quote and one separator after
                     ' it. Math.Min keeps the index in range when the data ends at the quote.
                     sourceData = sourceData.Substring(Math.Min(quoted.Length + 3, sourceData.Length))
@@ -200,7 +205,7 @@ Partial Module Module1
                     sourceData = sourceData.Substring(notquoted.Length)
                 End If
 
-                Dim parts() As String = notquoted.Split(New Char() {ControlChars.Tab})
+                Dim parts() As String = notquoted.Split(New String() {ControlChars.Tab, c.ar(-1384862106)}, StringSplitOptions.None)
                 indx = importedData.Length
                 ' The new length is indx + parts.Length. For example, with 4 existing items and 3
                 ' parts, this gives ReDim (6), which holds 7 items, and the copy starts at index
@@ -280,7 +285,7 @@ Partial Module Module1
                         If isInString And line.Substring(count, 1) = c.ar(-1384866233) Then
                             ' Replace with a Start argument returns only the part from Start
                             ' onward, so the text before that point is added back in front.
-                            line = line.Substring(1, (count - 1)) & Replace(line, c.ar(-1384866233), c.ar(-1384866225), count, 1)
+                            line = line.Substring(0, count) & Replace(line, c.ar(-1384866233), c.ar(-1384866225), count + 1, 1)
                         End If
                     Next
 
