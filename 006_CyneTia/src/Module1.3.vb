@@ -114,7 +114,9 @@ Partial Module Module1
 
         ' Code page 1201 is big-endian UTF-16. This StreamReader constructor still follows a byte
         ' order mark when the file has one.
-        xmlContent.Load(New StreamReader(e, System.Text.Encoding.GetEncoding(1201))) 'Her leder vi at tags som indeholder det vi har brug for
+        Using reader As New StreamReader(e, System.Text.Encoding.GetEncoding(1201))
+            xmlContent.Load(reader) 'Her leder vi at tags som indeholder det vi har brug for
+        End Using
 
         ' Without a studyDeck element this is Nothing, and the loop below throws.
         Dim tempStudyDeck As XmlNode = xmlContent.GetElementsByTagName("studyDeck")(0)
@@ -181,7 +183,9 @@ Partial Module Module1
         End If
 
         ' This reader takes only studyQuestion entries and does not read studyNotes.
-        xmlContent.Load(New StreamReader(e, System.Text.Encoding.GetEncoding(65001))) 'Her leder vi at tags som indeholder det vi har brug for
+        Using reader As New StreamReader(e, System.Text.Encoding.GetEncoding(65001))
+            xmlContent.Load(reader) 'Her leder vi at tags som indeholder det vi har brug for
+        End Using
 
         Dim tempStudyDeck As XmlNode = xmlContent.GetElementsByTagName("studyDeck")(0)
         Dim childnode As XmlNode
