@@ -101,7 +101,7 @@ er:
         Next
         If c Is Nothing Then
             Try
-                setSystemFont(c, [of])
+                setSystemFont(that, [of])
             Catch
             End Try
         End If
@@ -333,7 +333,7 @@ er:
             If Not q.questionText Is Nothing Then
                 If s.ToUpper.Contains(q.questionText.ToUpper) And q.questionText.Length > length Then
                     replace = q.answer.ToUpper
-                    length = q.answer.ToUpper.Length
+                    length = q.questionText.Length
 
 
                     search = q.questionText
