@@ -13,6 +13,7 @@ Public Class frmContentSearch
     Dim searchText As String = String.Empty 'text to search for
     Dim pageNum As Integer 'page number of search results currently displayed
     Dim pageCount As Integer 'number of pages in search result set
+    Dim pendingRetrieve As HttpWebRequest 'terms request for the currently selected set
     Private Sub frmContentSearch_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         translateLanguage(Me, ToolTip1)
         txtSearch.Focus()
@@ -133,6 +134,7 @@ Public Class frmContentSearch
         prevPageBtn.Enabled = False
         ' Clearing the rows also clears the selection, which resets the term preview.
         searchResultsDataGrid.Rows.Clear()
+        pendingRetrieve = Nothing
 
         'asynch - executes process data when completed
         request.BeginGetResponse(New AsyncCallback(AddressOf processSearchResponse), request)
@@ -147,11 +149,11 @@ Public Class frmContentSearch
 
             'EndGetResponse  method completes an asynchronous request for an Internet resource.
             Dim request As HttpWebRequest = asynchronousResult.AsyncState
-            Dim response As HttpWebResponse = request.EndGetResponse(asynchronousResult)
+            Using response As HttpWebResponse = request.EndGetResponse(asynchronousResult)
 
             'Read the response into a Stream object.
             Dim receiveStream As Stream = response.GetResponseStream()
-            Dim readStream As StreamReader = New StreamReader(receiveStream)
+            Using readStream As StreamReader = New StreamReader(receiveStream)
 
             'map data to object
             Dim ReturnedJson As JObject = JObject.Parse(readStream.ReadToEnd)
@@ -159,6 +161,8 @@ Public Class frmContentSearch
             ' If the page count is missing or not a number, the error is caught and the results
             ' label shows "???".
             pageCount = Integer.Parse(CType(ReturnedJson("pageCount"), String))
+            End Using
+            End Using
 
         Catch ex As Exception
             errorMsg = ex.ToString
@@ -166,7 +170,13 @@ Public Class frmContentSearch
         ' This callback runs on a worker thread, so the results are handed to the UI thread
         ' through Invoke. It always does so, even after a failure: an empty array, the previous
         ' page count and the error text.
-        Me.Invoke(New ProcessSearchResults(AddressOf handleSearchResults), New Object() {itemArray, pageCount, errorMsg})
+        Try
+            Me.Invoke(New ProcessSearchResults(AddressOf handleSearchResults), New Object() {itemArray, pageCount, errorMsg})
+        Catch ex As ObjectDisposedException
+            ' The form was closed before the response arrived.
+        Catch ex As InvalidOperationException When Me.IsDisposed OrElse Not Me.IsHandleCreated
+            ' The form was closed before the response arrived.
+        End Try
     End Sub
     Public Delegate Sub ProcessSearchResults(p0 As JArray, p1 As Integer, p2 As String)
     'this method is called as a result of returning back to the gui thread
@@ -211,12 +221,14 @@ Public Class frmContentSearch
             Dim request As HttpWebRequest = WebRequest.Create(New Uri(baseUrl, "?action=downloadAPI&id=" & searchResultsDataGrid.SelectedRows(0).Cells(0).Value.ToString))
             request.Method = "GET"
 
+            pendingRetrieve = request
             request.BeginGetResponse(New AsyncCallback(AddressOf processRetrieveResponse), request)
             btnAdd.Enabled = False
         Else
             'disable the question preview table
             questionPreviewDataGrid.Rows.Clear()
             lblTermsFound.Text = "No Selection"
+            pendingRetrieve = Nothing
             btnAdd.Enabled = False
         End If
     End Sub
@@ -228,20 +240,34 @@ Public Class frmContentSearch
         Try
             'EndGetResponse  method completes an asynchronous request for an Internet resource.
             Dim request As HttpWebRequest = CType(asynchronousResult.AsyncState, HttpWebRequest)
-            Dim response As HttpWebResponse = request.EndGetResponse(asynchronousResult)
+            Using response As HttpWebResponse = request.EndGetResponse(asynchronousResult)
             'Read the response into a Stream object.
             Dim receiveStream As Stream = response.GetResponseStream()
-            Dim readStream As StreamReader = New StreamReader(receiveStream)
+            Using readStream As StreamReader = New StreamReader(receiveStream)
             'map data to object
             Dim iString As String = readStream.ReadToEnd
             Dim ReturnedJson As JObject = JObject.Parse(iString)
             itemArray = CType(ReturnedJson("results"), JArray)
+            End Using
+            End Using
         Catch ex As Exception
             errorMsg = ex.ToString
         End Try
-        Me.Invoke(New ProcessRetrieveResults(AddressOf handleRetrieveResults), New Object() {itemArray, errorMsg})
+        Try
+            Me.Invoke(New Action(Of Object, JArray, String)(AddressOf handleRetrieveIfCurrent), New Object() {asynchronousResult.AsyncState, itemArray, errorMsg})
+        Catch ex As ObjectDisposedException
+            ' The form was closed before the response arrived.
+        Catch ex As InvalidOperationException When Me.IsDisposed OrElse Not Me.IsHandleCreated
+            ' The form was closed before the response arrived.
+        End Try
     End Sub
     Public Delegate Sub ProcessRetrieveResults(p0 As JArray, p1 As String)
+    'shows the terms only if they belong to the set that is still selected
+    Private Sub handleRetrieveIfCurrent(ByVal request As Object, ByVal items As JArray, ByVal errMsg As String)
+        If request IsNot Nothing AndAlso request Is pendingRetrieve Then
+            handleRetrieveResults(items, errMsg)
+        End If
+    End Sub
     'this method is called as a result of returning back to the gui thread
     Private Sub handleRetrieveResults(ByVal items As JArray, ByVal errMsg As String)
         questionPreviewDataGrid.Rows.Clear()
