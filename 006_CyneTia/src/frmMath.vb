@@ -99,19 +99,19 @@ Friend Class frmMath
             If nOperation = 3 Then operation = "x"
             If nOperation = 4 Then
                 operation = "/"
-                ' Mixed division retries until the quotient is whole. Here the times-table number
-                ' replaces the dividend, not the divisor.
+                ' Mixed division retries until the quotient is whole. Here too the times-table
+                ' number replaces the divisor.
                 Do While (correct / incorrect) <> Int(correct / incorrect)
                     correct = CShort(Int(Rnd() * 100) + 1)
+                    incorrect = CShort(Int(Rnd() * 99) + 2)
                     Try
                         numsOfGroup = findWhichSelected(gbNumbers)
                         If numsOfGroup <> 0 Then
-                            correct = CShort(findWhichSelected(gbNumbers))
+                            incorrect = CShort(findWhichSelected(gbNumbers))
                         End If
                     Catch
                     End Try
 
-                    incorrect = CShort(Int(Rnd() * 99) + 2)
                 Loop
             End If
         End If
@@ -124,7 +124,11 @@ Friend Class frmMath
 
         lblDisplay.Text = correct & " " & strOperand & " " & incorrect & "  = "
         ' Percentage example: 3 correct and 1 incorrect gives 75.
-        lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(correctpgm + incorrectpgm))) * 100) & ""
+        If CShort(correctpgm + incorrectpgm) > 0 Then
+            lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(correctpgm + incorrectpgm))) * 100) & ""
+        Else
+            lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & ""
+        End If
 finished:
     End Sub
     Private Sub GlassButton1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnStart.Click
@@ -160,17 +164,21 @@ finished:
         graph.DrawImage(pimgs(1), 0, 0, pimgs(1).Width, pimgs(1).Height)
     End Sub
     Private Sub DrawingArea_operationNumbers(ByRef graph As Graphics)
-        graph.DrawString(CStr(correct), New System.Drawing.Font("Times New Roman", 35, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0)), New System.Drawing.Point(410, 240))
-        graph.DrawString(CStr(incorrect), New System.Drawing.Font("Times New Roman", 35, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0)), New System.Drawing.Point(410, 335))
-        graph.DrawString(chooseSign(operation), New System.Drawing.Font("Times New Roman", 35, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0)), New System.Drawing.Point(320, 319))
-        graph.DrawString(str_source, New System.Drawing.Font("Times New Roman", 35, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0)), New System.Drawing.Point(400, 459))
+        Using fnt As New System.Drawing.Font("Times New Roman", 35, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), brsh As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0))
+            graph.DrawString(CStr(correct), fnt, brsh, New System.Drawing.Point(410, 240))
+            graph.DrawString(CStr(incorrect), fnt, brsh, New System.Drawing.Point(410, 335))
+            graph.DrawString(chooseSign(operation), fnt, brsh, New System.Drawing.Point(320, 319))
+            graph.DrawString(str_source, fnt, brsh, New System.Drawing.Point(400, 459))
+        End Using
 
     End Sub
     Private Sub DrawingArea_Summary(ByRef graph As Graphics)
         ' The summary is skipped until at least one answer is scored, keeping the percentage off a
         ' zero total.
         If CShort(incorrectpgm + correctpgm) > 0 Then
-            graph.DrawString("Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(incorrectpgm + correctpgm))) * 100) & "", New System.Drawing.Font("Times New Roman", 14, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0)), New System.Drawing.Point(10, 555))
+            Using fnt As New System.Drawing.Font("Times New Roman", 14, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), brsh As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0))
+                graph.DrawString("Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(incorrectpgm + correctpgm))) * 100) & "", fnt, brsh, New System.Drawing.Point(10, 555))
+            End Using
         End If
     End Sub
     Private Sub gameArea_click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles gameArea.Click
@@ -210,7 +218,10 @@ finished:
         DrawingArea_Summary(Graph)
 
         '~~> Paint the bitmap to the picturebox
+        Dim oldImage As System.Drawing.Image = gameArea.BackgroundImage
         gameArea.BackgroundImage = bufBitMap
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+        Graph.Dispose()
     End Sub
     'check if answer is correct
     Private Sub checkAnswer()
@@ -261,6 +272,7 @@ finished:
                 incorrectpgm = CShort(incorrectpgm + 1)
             End If
         End If
+        cor.Dispose()
         ' The next question is drawn only after an answer has been scored and its dialog closed.
         new_question()
         update_display()
