@@ -139,6 +139,7 @@ Partial Friend Class frmMaze
             ' column.
             y = 0
         Next
+        g.Dispose()
         GC.Collect()
         gameArea.BackgroundImage = offScreen
         ' This forces a repaint even when the same bitmap was reassigned.
@@ -155,6 +156,7 @@ Partial Friend Class frmMaze
     ''' </summary>
     Private Sub proceedLevel()
         totalScore = totalScore + levelScore
+        levelScore = 0
         mazeMap.level = mazeMap.level + 1
         If mazeMap.level < 4 Then
             MsgBox("" & CStr(mazeMap.level + 1), MsgBoxStyle.OkOnly, String.Empty)
