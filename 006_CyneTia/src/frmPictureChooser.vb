@@ -32,6 +32,7 @@ Public Class frmPictureChooser
     ''' </summary>
     Private Sub btnSaveAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         fstrPictureChooserAll = New FileStream("data\settings\brushes", FileMode.Create)
+        Try
         WriteMore("BackgroundBitmap1")
         WriteMore(vbCrLf)
         WriteMore("<null>")
@@ -45,7 +46,9 @@ Public Class frmPictureChooser
         WriteMore("BackgroundBitmap3")
         PictureBox3.Image.Save(fstrPictureChooserAll, System.Drawing.Imaging.ImageFormat.Jpeg)
         WriteMore("<!end!>")
-        fstrPictureChooserAll.Close()
+        Finally
+            fstrPictureChooserAll.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -61,9 +64,10 @@ Public Class frmPictureChooser
             If OpenFileDialog1.FileName <> String.Empty Then
                 ' The box keeps showing the disposed image until the resize call below assigns the
                 ' new one.
-                If img IsNot Nothing Then img.Dispose()
                 ' A Bitmap made from a file keeps that file locked while it exists.
-                img = New Bitmap(OpenFileDialog1.FileName)
+                Dim newImg As Image = New Bitmap(OpenFileDialog1.FileName)
+                If img IsNot Nothing Then img.Dispose()
+                img = newImg
                 frmPictureChooser_Resize(sender, e)
 
             End If
@@ -195,6 +199,7 @@ Public Class frmPictureChooser
         fs.Write(x, 0, x.Length)
         fs.Close()
         fs = New FileStream("data\settings\new.xml", FileMode.Open, FileAccess.Read)
+        fs.Close()
 
     End Sub
 
@@ -229,8 +234,8 @@ Public Class frmPictureChooser
         Dim tempstring As String = String.Empty
         Dim tempchar As Byte
         Do While Not (tempchar = 10) And fstr.Position < fstr.Length
-            fstr.ReadByte()
-            tempstring &= tempchar
+            tempchar = CByte(fstr.ReadByte())
+            tempstring &= Chr(tempchar)
         Loop
         Return tempstring
     End Function
@@ -238,6 +243,7 @@ Public Class frmPictureChooser
     Private Sub btnLoadSkin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLoadSkin.Click
         Dim int As Integer
         fstrPictureChooserSingle = New FileStream("data\settings\brushes", FileMode.Open)
+        Try
 
         int = ReadMore(fstrPictureChooserSingle)
         int = ReadMore(fstrPictureChooserSingle)
@@ -259,6 +265,9 @@ Public Class frmPictureChooser
 
         int = ReadMore(fstrPictureChooserSingle)
 
+        Finally
+            fstrPictureChooserSingle.Close()
+        End Try
     End Sub
 
 End Class
