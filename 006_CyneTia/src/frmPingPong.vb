@@ -99,7 +99,9 @@ Friend Class frmPingPong
         ' Color.FromArgb(Integer) takes alpha from the high byte, and random colours below 2^24
         ' have alpha 0, so without this step they would be invisible.
         fillBallColor = Color.FromArgb(255, fillBallColor) 'set the alpha level to 100%
-        g.FillEllipse(New SolidBrush(fillBallColor), New Rectangle(startX, startY, 30, 30))
+        Using fillBrush As New SolidBrush(fillBallColor)
+            g.FillEllipse(fillBrush, New Rectangle(startX, startY, 30, 30))
+        End Using
     End Sub
 
     'DRAWS THE PADDLE
@@ -112,9 +114,11 @@ Friend Class frmPingPong
     Private Sub drawScoreboard(ByRef g As Graphics)
         scoreStart = 0
         scoreLength = 10
-        g.DrawString(CStr(addLeadingZeros(CStr(CInt(playerScore)))), New Font(c.ar(-1384844372), 35, FontStyle.Bold, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(167, 229, 255)), New Point(134, 510))
-        g.DrawString(CStr(addLeadingZeros(CStr(CInt(computerScore)))), New Font(c.ar(-1384844372), 35, FontStyle.Bold, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(255, 167, 167)), New Point(374, 510))
-        g.DrawString(CStr(addLeadingZeros(CStr(CInt(levelCount - 1)))), New Font(c.ar(-1384844372), 35, FontStyle.Bold, GraphicsUnit.Pixel), New SolidBrush(Color.FromArgb(167, 255, 169)), New Point(624, 510))
+        Using scoreFont As New Font(c.ar(-1384844372), 35, FontStyle.Bold, GraphicsUnit.Pixel), playerBrush As New SolidBrush(Color.FromArgb(167, 229, 255)), computerBrush As New SolidBrush(Color.FromArgb(255, 167, 167)), levelBrush As New SolidBrush(Color.FromArgb(167, 255, 169))
+            g.DrawString(CStr(addLeadingZeros(CStr(CInt(playerScore)))), scoreFont, playerBrush, New Point(134, 510))
+            g.DrawString(CStr(addLeadingZeros(CStr(CInt(computerScore)))), scoreFont, computerBrush, New Point(374, 510))
+            g.DrawString(CStr(addLeadingZeros(CStr(CInt(levelCount - 1)))), scoreFont, levelBrush, New Point(624, 510))
+        End Using
     End Sub
 
     'DRAWS der HINTERGRUND
@@ -146,6 +150,8 @@ Friend Class frmPingPong
             g.DrawRectangle(myPen, New Rectangle(startX, startY, 30, 30))
             g.DrawRectangle(myPen, New Rectangle(leftPaddle, paddleY, (rightPaddle - leftPaddle), 15))
         End If
+        myPen.Dispose()
+        g.Dispose()
 
         startY = startY + deltaY
         startX = startX + deltaX
@@ -186,8 +192,6 @@ Friend Class frmPingPong
 
             Dim x As Boolean = askAQuestion()
 
-            Timer1.Enabled = True
-
             ' The level rises only when the player leads and answers correctly. A wrong answer
             ' while leading leaves it unchanged; not leading lowers it by one, but never below 1.
             ' Scores are never reset.
@@ -201,6 +205,8 @@ Friend Class frmPingPong
             Else
                 levelCount = levelCount - 1
             End If
+
+            Timer1.Enabled = True
 
 
             'DELTAX
