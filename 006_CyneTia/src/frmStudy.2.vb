@@ -74,6 +74,8 @@ Partial Friend Class frmStudy
         txtAnswer.Text = cleanString(txtAnswer.Text)
         Dim lngB As Short
         Dim lngX As Short
+        lngX = CShort(Len(txtQuestion.Text))
+        lngB = CShort(Len(txtAnswer.Text))
 
         If txtQuestion.Text <> String.Empty And txtAnswer.Text <> String.Empty Then
             ' Caps the set at 2990 questions; at 2991 or more, the add is refused with a message.
