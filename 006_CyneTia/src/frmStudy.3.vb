@@ -178,7 +178,7 @@ Partial Friend Class frmStudy
             fullPath = passedString
             filename = Strings.Left(filename, Len(filename))
             tempString = Strings.Left(tempString, Len(filename) - 1)
-            PartialPath = Replace(fullPath, filename, String.Empty)
+            PartialPath = Strings.Left(fullPath, Len(fullPath) - Len(filename))
         End If
 
         Me.Text = "CyneTia - " & filename & " - " & fullPath
@@ -326,8 +326,8 @@ Partial Friend Class frmStudy
 
         Else
             If needToSave = True Then
-                If MessageBox.Show("There are unsaved changes in your file. Would you like to save your file before closing?", "Unsaved changes", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
-                    e.Cancel = True
+                If MessageBox.Show("There are unsaved changes in your file. Would you like to save your file before closing?", "Unsaved changes", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                    autoSave()
                 End If
             End If
 
