@@ -102,10 +102,10 @@ Partial Friend Class frmStudy
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
-        ' Once defaultFilename is non-empty, Save always goes through the Save As dialog.
-        ' mnuSaveAs_Click copies filename into it, so after the first Save As of a named list,
-        ' every Save shows the dialog.
-        If defaultFilename <> "" Then
+        ' A list with no file name goes through the Save As dialog.
+        ' mnuSaveAs_Click copies filename into defaultFilename, so a named list is still
+        ' saved directly after a Save As.
+        If defaultFilename <> "" And filename = "" Then
             mnuSaveAs.PerformClick()
             Return
 
@@ -266,6 +266,7 @@ theEnd_mnuSaveAs_Click:
         Me.Hide()
         ' ShowDialog blocks until Trivia closes, so the two lines below run only afterwards.
         frmTrivia.ShowDialog()
+        frmTrivia.Dispose()
         Me.Show()
         frmViewAll.Hide()
 
@@ -613,6 +614,7 @@ theEnd_mnuSaveAs_Click:
         Dim sheetName As String = Replace(filename, c.ar(-1384899179), c.ar(-1384899821), 1, -1, CompareMethod.Text)              ' convert from STXT to csv
         Dim startPath As String = findBestPath()
         forDisplay = saveDialog(startPath, sheetName, c.ar(-1384900201), c.ar(-1384900181))                      ' get file name.
+        If forDisplay = "" Then Return
         If InStr(1, forDisplay, c.ar(-1384859718)) < 1 Then forDisplay = insertText(forDisplay, c.ar(-1384899821), Len(forDisplay))    ' if there is no dot add the extension.
         answer = 1
         Dim file As New System.IO.FileInfo(forDisplay)
