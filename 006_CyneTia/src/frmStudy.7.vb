@@ -125,15 +125,17 @@ Partial Class frmStudy
         printingPrintedSecond = False
         printingPrintedCount = 1
         prtAvery.Print()
-        ' The back pass always runs as a second print job, after the user confirms the paper is
-        ' reloaded.
-        MsgBox("Now reload the extra pieces of paper you printed and click OK to print the back.", MsgBoxStyle.OkOnly, String.Empty)
-        printingPrintedSecond = True
-        ' The second pass starts on the back side at the first card after the last full page of
-        ' three. For example, 7 cards gives 7 \ 3 = 2, so 2 * 3 + 1 = card 7.
-        printingPrintedCount = (questionCount \ 3) * 3 + 1
+        ' In manual duplex the back pass runs as a second print job, after the user confirms the
+        ' paper is reloaded.
+        If printMode = printModes.ManualDuplex Then
+            MsgBox("Now reload the extra pieces of paper you printed and click OK to print the back.", MsgBoxStyle.OkOnly, String.Empty)
+            printingPrintedSecond = True
+            ' The second pass starts on the back side at the first card after the last full page of
+            ' three. For example, 7 cards gives 7 \ 3 = 2, so 2 * 3 + 1 = card 7.
+            printingPrintedCount = (questionCount \ 3) * 3 + 1
 
-        prtAvery.Print()
+            prtAvery.Print()
+        End If
 
     End Sub
 
@@ -319,8 +321,9 @@ Partial Class frmStudy
     End Sub
 
     Private Sub txtTip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTip.Click
-        txtTip.Text = "Random Tips: " & clsTips.GetNextTip
-        clsTips.previoustip = "Random Tips: " & clsTips.GetNextTip
+        Dim nextTip As String = "Random Tips: " & clsTips.GetNextTip
+        txtTip.Text = nextTip
+        clsTips.previoustip = nextTip
         ' Turning the timer off and on again restarts its one-minute countdown, so a new tip is
         ' not replaced at once.
         tmrTip.Enabled = False
@@ -370,6 +373,7 @@ Partial Class frmStudy
                     Dim midx As Integer = CInt(250 - quickGraphicHack.splitTextWidth / 2)
                     Dim midy As Integer = CInt(150 - quickGraphicHack.splitTextHeight / 2)
                     Agra.DrawString(quickGraphicHack.text, myFont, Brushes.Black, New Point(midx, midy))
+                    If myFont IsNot printFont Then myFont.Dispose()
                     AFrontBitmap = bmp
                     ' The bitmap is rotated a quarter turn, so it is drawn onto the page as 300
                     ' wide by 500 tall.
@@ -410,6 +414,7 @@ Partial Class frmStudy
                     Dim midx As Integer = CInt(250 - quickGraphicHack.splitTextWidth / 2)
                     Dim midy As Integer = CInt(150 - quickGraphicHack.splitTextHeight / 2)
                     Agra.DrawString(quickGraphicHack.text, myFont2, Brushes.Black, New Point(midx, midy))
+                    If myFont2 IsNot printFont Then myFont2.Dispose()
 
                     ' In manual duplex every page moves to the next card, whichever side is being
                     ' printed.
@@ -437,6 +442,9 @@ Partial Class frmStudy
                 End If
 
         End Select
+        Agra.Dispose()
+        bmp.Dispose()
+        closeFont.Dispose()
     End Sub
 
     Private Sub mnuPrint3x5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuIndividualNotecards.Click
