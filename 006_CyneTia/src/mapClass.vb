@@ -17,9 +17,10 @@ Class mapClass
                 Next
             Next
 
-            FileClose(1)
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            FileClose(1)
         End Try
     End Sub
     Public Sub ClearMap()
