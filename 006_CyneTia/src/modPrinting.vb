@@ -14,19 +14,16 @@ Module modPrinting
             .AllowPrintToFile = True
         End With
 
-        Dim returnValue As System.Windows.Forms.DialogResult = printDialog_.ShowDialog
-
         printDialog_.Document = e
+
+        Dim returnValue As System.Windows.Forms.DialogResult = printDialog_.ShowDialog
 
         If returnValue = Windows.Forms.DialogResult.OK Then
             ' With as_ False, the dialog is only shown and its result returned, and nothing is
             ' printed.
             If as_ Then
-                Dim i As Integer = 1
-                ' Print is called once for each copy chosen in the dialog.
-                For i = 1 To printDialog_.PrinterSettings.Copies
-                    e.Print()
-                Next
+                ' The document carries the printer settings chosen in the dialog, copies included.
+                e.Print()
             End If
         End If
         result_ = returnValue
@@ -116,7 +113,7 @@ Module modPrinting
             myRectangle2 = New RectangleF(ev.MarginBounds.Width / 2 + ev.MarginBounds.Left, note, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
             printLineWidth2 = MeasureStringLines(ev, line2, font_type, New StringFormat, ev.MarginBounds.Width / 2, ev.PageBounds.Height - (yPos * 2))
 
-            If printLineCount + printLineWidth <= linesPerPage And printLineCount + printLineWidth2 < linesPerPage Then
+            If printLineCount + printLineWidth <= linesPerPage And printLineCount + printLineWidth2 <= linesPerPage Then
                 ev.Graphics.DrawString(line1, font_type, Brushes.Black, myRectangle, New StringFormat)
                 ev.Graphics.DrawString(line2, font_type, Brushes.Black, myRectangle2, New StringFormat)
                 ' A two-column row advances by the taller column, so the next row starts below
