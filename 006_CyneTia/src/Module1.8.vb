@@ -583,6 +583,7 @@ Partial Module Module1
 
         origName = frmStudy.filename.Replace(CyneTia.Extension, ".html")
         filename = saveDialog(path, origName, "Save HTML File As", "HTML File (*.html)")
+        If filename = String.Empty Then Exit Sub
 
         If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename))
         userChoice = 1
@@ -638,6 +639,7 @@ errorIn:
         origName = Replace(frmStudy.filename, CyneTia.Extension, ".html", 1, -1, CompareMethod.Text)
         path = frmStudy.findBestPath()
         filename = saveDialog(path, origName, "Save HTML File As", "HTML File (*.html)")
+        If filename = String.Empty Then Exit Sub
 
         If InStr(1, filename, ".html") < 1 Then filename = insertText(filename, ".html", Len(filename))
 
@@ -690,6 +692,7 @@ errorIn:
 
         origName = frmStudy.filename.Replace(CyneTia.Extension, ".rtf")
         filename = saveDialog(path, origName, "Save RTF File As", "Wordsearch Generator RTF File (*.rtf)")
+        If filename = String.Empty Then Exit Sub
 
         ' .rtf is not among the extensions replaced below, so the chosen .rtf name is kept.
         If InStr(1, filename, ".rtf") < 1 Then filename = insertText(filename, ".rtf", Len(filename))

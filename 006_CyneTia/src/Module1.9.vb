@@ -26,6 +26,7 @@ Partial Module Module1
         Dim strPath As String = frmStudy.findBestPath()
         Dim filename As String = frmStudy.filename.Replace(".html", ".vb")
         Dim sFullPath As String = saveDialog(strPath, filename, "visual basic file|*" & ".vb", ".txt")
+        If sFullPath = String.Empty Then Exit Sub
         If InStr(1, sFullPath, ".", CompareMethod.Binary) < 1 Then
             sFullPath = insertText(sFullPath, ".vb", Len(sFullPath))
         End If

@@ -25,6 +25,7 @@ Partial Friend Class frmStudy
         Dim dbName As System.String = Replace(filename, "\", "/", 1, -1, CompareMethod.Text)
         Dim puzzlePath As String = findBestPath()
         Dim saveName As String = saveDialog(puzzlePath, dbName, "Save Matching Worksheet", ".txt")
+        If saveName = String.Empty Then Exit Sub
         If InStr(1, saveName, ".txt") < 1 Then
             saveName = insertText(saveName, ".txt", Len(saveName))
         End If
