@@ -122,7 +122,7 @@ Public Class stxUpdater
 
                 Dim lines() As String = textInfo.Split(vbCrLf.ToCharArray, StringSplitOptions.RemoveEmptyEntries)
                 For Each line As String In lines
-                    Dim parts() As String = line.Split("=")
+                    Dim parts() As String = line.Split(New Char() {"="c}, 2)
                     Select Case parts(0).ToLower
                         Case "version"
                             ret.version = CType(parts(1), Int32)
