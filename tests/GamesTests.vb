@@ -111,6 +111,10 @@ Public Class GamesTests
             Assert.Equal(1, CInt(maze.level))
             Assert.Equal({12, 12}, Ints(Field(form, "xJeff"), Field(form, "yJeff")))
             Assert.Equal(1S, CType(maze.map, Short(,))(12, 12))
+            ' A gate on the next level adds 110 to the 10 carried over.
+            CType(maze.map, Short(,))(11, 12) = 25
+            Answering(True, Sub() press(Keys.Left))
+            Assert.Equal("120", Ctl(form, "lblScore").Text)
         End Using
     End Sub
 

@@ -164,10 +164,12 @@ Public Class NetworkTests
 
     <Fact>
     Public Sub UpdateFileAsksOnlyForANewerVersion()
-        Using newer As New HttpListener, same As New HttpListener
+        Using newer As New HttpListener, same As New HttpListener, query As New HttpListener
             Dim newerUrl As String = Serve(newer, "version=26" & vbCrLf & "forced=False" & vbCrLf & "updateurl=http://127.0.0.1/setup.exe" & vbCrLf)
             Dim info = CoreClasses.stxUpdater.getUpdateInfo(25, newerUrl)
             Assert.Equal({"26", "http://127.0.0.1/setup.exe"}, {CStr(info.version), info.updateURL})
+            ' An update address with a query keeps its part after the equals sign.
+            Assert.Equal("http://127.0.0.1/get.php?file=setup.exe", CoreClasses.stxUpdater.getUpdateInfo(25, Serve(query, "updateurl=http://127.0.0.1/get.php?file=setup.exe")).updateURL)
             ' A newer, the same and an unreachable version: only the newer one asks.
             Dim asked As New Concurrent.ConcurrentQueue(Of String)
             Dim updaters = {newerUrl, Serve(same, "version=25"), "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/"}.Select(

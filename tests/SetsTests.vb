@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ' Study sets (issue 7) on the main window's default instance, whose Load (the licence gate) is unhooked:
-' tests begin behind the gate. Message boxes are answered OK and file dialogs get a file name typed in.
+' tests begin behind the gate. Message boxes are answered OK or Yes and file dialogs get a file name typed in.
 Public Class SetsTests
     Private Const F As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private Shared ReadOnly M As Type = Type.GetType("CyneTia.Module1, CyneTia", True)
@@ -73,7 +73,7 @@ Public Class SetsTests
         Next
     End Sub
 
-    ' Runs the action while a timer answers OK to message boxes and types the queued names into file
+    ' Runs the action while a timer answers OK or Yes to message boxes and types the queued names into file
     ' dialogs; returns the number of message boxes.
     Private Shared Function Answered(ByVal action As Action, ParamArray files() As String) As Integer
         Dim names As New Queue(Of String)(files)
@@ -83,7 +83,7 @@ Public Class SetsTests
                                    For Each open As Form In Application.OpenForms.Cast(Of Form)().Except(done).ToList()
                                        If open.GetType().DeclaringType Is GetType(MessageBox) Then
                                            done.Add(open)
-                                           open.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                           open.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK" OrElse b.Text = "Yes").PerformClick()
                                        ElseIf open.GetType().DeclaringType Is GetType(CommonDialog) AndAlso open.Visible Then
                                            done.Add(open)
                                            Dim d As Object = Member(open, "owner")
@@ -119,11 +119,17 @@ Public Class SetsTests
         For tick As Integer = 1 To 6
             Handler(form, "tmrAutoSave_Tick")
         Next
+        ' Closing with a change unsaved asks first; Yes saves it and lets the window close.
+        Type2(form, "Hottest planet", "Venus")
+        Handler(form, "btnAdd_Click")
+        Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Assert.Equal(1, Answered(Sub() form.GetType().GetMethod("frmStudy_FormClosing", F).Invoke(form, {form, closing})))
+        Assert.False(closing.Cancel)
         ' New asks about the unsaved change; OK goes on and clears the set.
         Assert.Equal(1, Answered(Sub() Handler(form, "mnuNew_Click")))
         Assert.Equal(0S, Var("questionCount"))
         Run("openUnicode", setFile)
-        AssertCards(Cards(0), {"Café in English?", "Coffee", "3", "0"}, Cards(2), Cards(3), {"Smallest planet", "Mercury", "0", "0"})
+        AssertCards(Cards(0), {"Café in English?", "Coffee", "3", "0"}, Cards(2), Cards(3), {"Smallest planet", "Mercury", "0", "0"}, {"Hottest planet", "Venus", "0", "0"})
     End Sub
 
     <Fact>
