@@ -1,4 +1,4 @@
-' Stand-ins for the hidden-string tables (PLAN decision 4): the tables are not in the tree, so each
+' Stand-ins for the hidden-string tables: the tables are not in the tree, so each
 ' accessor returns a placeholder token made from its number. They decode nothing.
 Public Class StringTable
     Public Shared Function Lookup(n As Integer) As String

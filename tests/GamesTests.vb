@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports Xunit
 
-' The games (J14-J16 single player, J18-J21) on a four-card set, through their own handlers. The quiz dialogs of
+' The single-player games on a four-card set, through their own handlers. The quiz dialogs of
 ' askAQuestion (typed answers) are answered and the result and message dialogs closed from a timer.
 Public Class GamesTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static

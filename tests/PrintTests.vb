@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-' Printing, worksheets and web tests (J11-J13) on a 10-card set through frmStudy's handlers. Mono previews only on an
+' Printing, worksheets and web tests on a 10-card set through frmStudy's handlers. Mono previews only on an
 ' installed printer, so each PrintPage handler is raised page by page on a Letter bitmap (1 px = 1/100 inch). The
 ' save dialogs are answered and the program's messages (nothing can open the saved file here) closed from a timer.
 Public Class PrintTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-' Study sets (issue 7) on the main window's default instance, whose Load (the licence gate) is unhooked:
+' Study sets on the main window's default instance, whose Load (the licence gate) is unhooked:
 ' tests begin behind the gate. Message boxes are answered OK or Yes and file dialogs get a file name typed in.
 Public Class SetsTests
     Private Const F As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static

@@ -3,8 +3,8 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-' Studying on the main window (J7), the games' quiz dialogs (J28), options and languages (J9), Quick Start (J10),
-' voice without SAPI (J25) and tips (J26), behind the licence gate: the program's forms are made directly and their
+' Studying on the main window, the games' quiz dialogs, options and languages, Quick Start,
+' voice without SAPI and tips, behind the licence gate: the program's forms are made directly and their
 ' handlers driven. The program's dialogs are answered or closed from a timer.
 Public Class StudyTests
     Private Const Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static

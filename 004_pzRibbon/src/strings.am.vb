@@ -1,4 +1,4 @@
-' Stand-in for the hidden-string table behind Strings.am(n) (PLAN decision 4): the table is not in
+' Stand-in for the hidden-string table behind Strings.am(n): the table is not in
 ' the tree, so am returns a placeholder token made from its number. It decodes nothing.
 Partial Friend Module Strings
 
