@@ -15,7 +15,7 @@ Public Class clsLanguage
 
 
     Public shared Function TrimEX(str as String) As String
-        return str.Trim(" "c, vbTab, vbCr, Chr(13), vbLf, Chr(11), Chr(23), Chr(0))
+        return str.Trim(" "c, vbTab, vbCr, ControlChars.Cr, vbLf, ControlChars.VerticalTab, Chr(23), ControlChars.NullChar)
     End Function
     ''' <summary>
     ''' Replaces the list passed in with a fresh one, so passing the shared field clears it before
@@ -27,69 +27,69 @@ Public Class clsLanguage
         On Error Resume Next
         translationMatrix = New List(Of question)
 
-        Dim begin As Long
+        Dim entryIndex As Long
         Dim complete As Boolean
         Dim found As Long
 
-        Dim HZ As Long, returnEnglish As Long
-        Dim stars As Long
-        Dim org As Long
+        Dim nextQuotePos As Long, listStartPos As Long
+        Dim quotePos As Long
+        Dim pos As Long
 
-        Dim langeng As String
+        Dim fileText As String
 
         Dim x As Long
 
         If System.IO.File.Exists(languageFile) Then
-            langeng = GetFileContents(languageFile)
+            fileText = GetFileContents(languageFile)
 
             'populate language versions
-            x = CLng(extractText(langeng, "begin", "found", 0, 0))
-            found = CLng(extractText(langeng, "found", """", 0, 0))
+            x = CLng(extractText(fileText, "begin", "found", 0, 0))
+            found = CLng(extractText(fileText, "found", """", 0, 0))
 
             'populate language file
 
             While complete = False
-                ' Stores the position of the next double quote from org in stars, or -1 when none
+                ' Stores the position of the next double quote from pos in quotePos, or -1 when none
                 ' is left, which ends the loop.
-                extractText(langeng, """", """", stars, org)
+                extractText(fileText, """", """", quotePos, pos)
 
                 ' An entry is added before the check below, so the final pass leaves one blank
                 ' entry with no Prompt.
                 translationMatrix.Add(New question)
 
-                If stars > org Then
-                    org = stars
-                    translationMatrix(begin).Prompt = extractText(langeng, """", """", org, org + 0)
-                    translationMatrix(begin).answer = extractText(langeng, """", ",", org, org + 1)
-                    translationMatrix(begin).timesRight = extractText(langeng, ",", ",", org, org + 0)
+                If quotePos > pos Then
+                    pos = quotePos
+                    translationMatrix(entryIndex).Prompt = extractText(fileText, """", """", pos, pos + 0)
+                    translationMatrix(entryIndex).answer = extractText(fileText, """", ",", pos, pos + 1)
+                    translationMatrix(entryIndex).timesRight = extractText(fileText, ",", ",", pos, pos + 0)
 
-                    translationMatrix(begin).timesWrong = extractText(langeng, ",", "}", org, org + 1)
+                    translationMatrix(entryIndex).timesWrong = extractText(fileText, ",", "}", pos, pos + 1)
 
-                    ' extractText overwrites org through positionFound, so the value saved here is
+                    ' extractText overwrites pos through positionFound, so the value saved here is
                     ' put back afterwards.
-                    stars = org
-                    HZ = InStr(org, langeng, """", CompareMethod.Binary)
-                    returnEnglish = InStr(org, langeng, "[""", CompareMethod.Binary)
+                    quotePos = pos
+                    nextQuotePos = InStr(pos, fileText, """", CompareMethod.Binary)
+                    listStartPos = InStr(pos, fileText, "[""", CompareMethod.Binary)
 
-                    If returnEnglish < HZ Then
-                        translationMatrix(begin).distractors = "[""" + extractText(langeng, "[""", """]", org, org + 0)
+                    If listStartPos < nextQuotePos Then
+                        translationMatrix(entryIndex).distractors = "[""" + extractText(fileText, "[""", """]", pos, pos + 0)
 
                         ' With no list found, only the added opening bracket would remain, so it
                         ' is cleared.
-                        If translationMatrix(begin).distractors = "[""" Then translationMatrix(begin).distractors = ""
+                        If translationMatrix(entryIndex).distractors = "[""" Then translationMatrix(entryIndex).distractors = ""
                     End If
-                    org = stars
+                    pos = quotePos
                 Else
                     complete = True
                 End If
-                begin = begin + 1
+                entryIndex = entryIndex + 1
             End While
 
             ' Discounts the blank entry added on the last pass.
-            begin = begin - 1
+            entryIndex = entryIndex - 1
             ' A mismatch is only reported, and the list is kept as loaded.
-            If begin <> found Then
-                MsgBox("Expected Number :" & found & ", Received : " & begin)
+            If entryIndex <> found Then
+                MsgBox("Expected Number :" & found & ", Received : " & entryIndex)
             End If
         End If
     End Sub
@@ -103,33 +103,33 @@ Public Class clsLanguage
     ''' </summary>
     Public Function extractText(ByRef TextToSearch As String, ByRef headerText As String, Optional ByRef after As String = Nothing, Optional ByRef positionFound As Integer = Nothing, Optional ByRef startPos As Integer = Nothing) As String
         positionFound = -1
-        Dim _ToFind As Integer
-        Dim LanguageFile As Integer
-        Dim Blacklist As String = String.Empty
+        Dim afterPos As Integer
+        Dim headerPos As Integer
+        Dim result As String = String.Empty
 
 
         If startPos > -1 Then
             If startPos > 0 Then
-                LanguageFile = InStr(startPos, TextToSearch, headerText, CompareMethod.Binary)
+                headerPos = InStr(startPos, TextToSearch, headerText, CompareMethod.Binary)
             Else
-                LanguageFile = InStr(TextToSearch, headerText, CompareMethod.Binary)
+                headerPos = InStr(TextToSearch, headerText, CompareMethod.Binary)
             End If
 
-            If LanguageFile > 0 Then positionFound = LanguageFile
+            If headerPos > 0 Then positionFound = headerPos
 
-            If LanguageFile > 0 Then _ToFind = InStr(LanguageFile + Len(headerText), TextToSearch, after, CompareMethod.Binary)
+            If headerPos > 0 Then afterPos = InStr(headerPos + Len(headerText), TextToSearch, after, CompareMethod.Binary)
 
 
             ' An omitted after is Nothing, which VB treats as equal to String.Empty, so everything
             ' after the header is returned.
             If after = String.Empty Then
-                Blacklist = Mid(TextToSearch, LanguageFile + Len(headerText))
-            ElseIf LanguageFile > 0 And _ToFind - LanguageFile - Len(headerText) > 0 Then
-                Blacklist = Mid(TextToSearch, LanguageFile + Len(headerText), _ToFind - LanguageFile - Len(headerText))
+                result = Mid(TextToSearch, headerPos + Len(headerText))
+            ElseIf headerPos > 0 And afterPos - headerPos - Len(headerText) > 0 Then
+                result = Mid(TextToSearch, headerPos + Len(headerText), afterPos - headerPos - Len(headerText))
             End If
         End If
 
-        Return Blacklist
+        Return result
     End Function
 
     ''' <summary>
@@ -177,8 +177,7 @@ Public Class clsLanguage
     ''' when it has none.
     ''' </summary>
     Public Function translateControl(ByRef translationMatrix As List(Of question), ByVal formToTranslate As Control, ByVal theToolTip As ToolTip) As Control
-        Dim controlToTranslate As New Control
-        controlToTranslate = formToTranslate
+        Dim controlToTranslate As Control = formToTranslate
 
         For Each itemControl As Control In formToTranslate.Controls
             controlToTranslate = itemControl
@@ -253,19 +252,19 @@ Public Class clsLanguage
 
         If translationMatrix Is Nothing Then translationMatrix = translationMatrix
         Dim answer As String = String.Empty
-        Dim boxes() As String = phrase.Split(CType(" ", Char()))
-        Dim engle As String = String.Empty
+        Dim words() As String = phrase.Split(" "c)
+        Dim translatedWord As String = String.Empty
 
-        For count As Long = 0 To boxes.Length - 1
-            engle = findWholeWordTranslation(boxes(count))
-            If engle = "^^not found^^" Then
-                engle = findPartialWordTranslation(boxes(count))
+        For count As Long = 0 To words.Length - 1
+            translatedWord = findWholeWordTranslation(words(count))
+            If translatedWord = "^^not found^^" Then
+                translatedWord = findPartialWordTranslation(words(count))
             End If
             ' findPartialWordTranslation never returns the marker, so each word takes its result
             ' even when no piece matched.
-            If engle <> "^^not found^^" Then boxes(count) = engle
+            If translatedWord <> "^^not found^^" Then words(count) = translatedWord
         Next
-        For Each y As String In boxes
+        For Each y As String In words
             answer = answer + y + " "
         Next
         answer = answer.Trim

@@ -8,18 +8,18 @@ Public Module modStringManipulation
     End Function
 
     Public Function TrimAM(ByRef str_Renamed As String) As String
-        Dim start_Renamed As String = Left(str_Renamed, 1)
-        Dim end_Renamed As String = Right(str_Renamed, 1)
+        Dim firstChar As String = Left(str_Renamed, 1)
+        Dim lastChar As String = Right(str_Renamed, 1)
 
-        Do While start_Renamed = vbLf Or start_Renamed = vbCr Or start_Renamed = vbTab Or start_Renamed = vbBack Or start_Renamed = Chr(160) Or start_Renamed = "#" Or start_Renamed = "$" Or start_Renamed = "&" Or start_Renamed = "%"
+        Do While firstChar = vbLf Or firstChar = vbCr Or firstChar = vbTab Or firstChar = vbBack Or firstChar = Chr(160) Or firstChar = "#" Or firstChar = "$" Or firstChar = "&" Or firstChar = "%"
             str_Renamed = Mid(str_Renamed, 2)
-            start_Renamed = Left(str_Renamed, 1)
+            firstChar = Left(str_Renamed, 1)
         Loop
 
-        end_Renamed = Right(str_Renamed, 1)
-        Do While end_Renamed = vbLf Or end_Renamed = vbCr Or end_Renamed = vbTab Or end_Renamed = vbBack Or end_Renamed = Chr(160) Or end_Renamed = "#" Or end_Renamed = "$" Or end_Renamed = "&" Or end_Renamed = "%"
+        lastChar = Right(str_Renamed, 1)
+        Do While lastChar = vbLf Or lastChar = vbCr Or lastChar = vbTab Or lastChar = vbBack Or lastChar = Chr(160) Or lastChar = "#" Or lastChar = "$" Or lastChar = "&" Or lastChar = "%"
             str_Renamed = Left(str_Renamed, Len(str_Renamed) - 1)
-            end_Renamed = Right(str_Renamed, 1)
+            lastChar = Right(str_Renamed, 1)
         Loop
 
         TrimAM = str_Renamed
@@ -31,15 +31,15 @@ Public Module modStringManipulation
 
         Dim bAns As Boolean = False
 
-        Dim objReader As System.IO.StreamWriter = Nothing
+        Dim objWriter As System.IO.StreamWriter = Nothing
 
         Try
 
-            objReader = New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.GetEncoding("UTF-8"))
+            objWriter = New System.IO.StreamWriter(FullPath, False, System.Text.Encoding.GetEncoding("UTF-8"))
 
-            objReader.Write(strData)
+            objWriter.Write(strData)
 
-            objReader.Close()
+            objWriter.Close()
 
             bAns = True
 
@@ -49,7 +49,7 @@ Public Module modStringManipulation
 
         Finally
 
-            If objReader IsNot Nothing Then objReader.Dispose()
+            If objWriter IsNot Nothing Then objWriter.Dispose()
 
         End Try
 

@@ -209,8 +209,8 @@ Public Class stxUpdater
     End Function
     Private Sub client_DownloadProgressChanged(ByVal sender As Object, ByVal e As Net.DownloadProgressChangedEventArgs)
         Dim dblBytesReceived, dblTotalBytes, dblPercentage As Double
-        dblBytesReceived = Double.Parse(e.BytesReceived.ToString())
-        dblTotalBytes = Double.Parse(e.TotalBytesToReceive.ToString())
+        dblBytesReceived = CDbl(e.BytesReceived)
+        dblTotalBytes = CDbl(e.TotalBytesToReceive)
         dblPercentage = dblBytesReceived / dblTotalBytes * 100
 
         progressCallback.Invoke("Downloading... " & Math.Truncate(dblPercentage).ToString & "%", (dblPercentage / 100))
