@@ -39,50 +39,50 @@ Partial Public Class WrappingRadioButton
 
     Protected Overloads Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         If keyData = System.Windows.Forms.Keys.Up Or keyData = System.Windows.Forms.Keys.Down Or keyData = System.Windows.Forms.Keys.Left Or keyData = System.Windows.Forms.Keys.Right Then
-            Dim radiosSortedbyTop As New List(Of WrappingRadioButton)
-            Dim radsbytop As New List(Of WrappingRadioButton)
-            Dim radToTop As WrappingRadioButton
+            Dim unsortedRadios As New List(Of WrappingRadioButton)
+            Dim radiosByTop As New List(Of WrappingRadioButton)
+            Dim topmost As WrappingRadioButton
             Dim index As Integer
             For Each cont As Control In Me.Parent.Controls
                 ' This is an exact type match, so subclasses are skipped here.
                 If cont.GetType Is GetType(WrappingRadioButton) Then
-                    radiosSortedbyTop.Add(CType(cont, WrappingRadioButton))
+                    unsortedRadios.Add(CType(cont, WrappingRadioButton))
                 End If
             Next
             ' This is a selection sort by Top. A nonzero Count reads as True. Because of the
             ' strict >, equal Tops keep their Controls order.
-            While radiosSortedbyTop.Count
-                radToTop = radiosSortedbyTop(0)
-                For i As Integer = 0 To radiosSortedbyTop.Count - 1
-                    If radToTop.Top > radiosSortedbyTop(i).Top Then
-                        radToTop = radiosSortedbyTop(i)
+            While unsortedRadios.Count
+                topmost = unsortedRadios(0)
+                For i As Integer = 0 To unsortedRadios.Count - 1
+                    If topmost.Top > unsortedRadios(i).Top Then
+                        topmost = unsortedRadios(i)
                     End If
                 Next
-                radsbytop.Add(radToTop)
-                If Me Is radToTop Then
-                    index = radsbytop.Count - 1
+                radiosByTop.Add(topmost)
+                If Me Is topmost Then
+                    index = radiosByTop.Count - 1
                 End If
-                radiosSortedbyTop.Remove(radToTop)
+                unsortedRadios.Remove(topmost)
             End While
 
             If keyData = System.Windows.Forms.Keys.Up Or keyData = System.Windows.Forms.Keys.Left Then
                 ' Navigation stops at the first and last option and does not wrap. Left behaves
                 ' like Up, and Right like Down.
                 If index > 0 Then
-                    radsbytop(index - 1).Checked = True
-                    radsbytop(index - 1).Focus()
+                    radiosByTop(index - 1).Checked = True
+                    radiosByTop(index - 1).Focus()
                 End If
             Else
-                If index < (radsbytop.Count - 1) Then
-                    radsbytop(index + 1).Checked = True
-                    radsbytop(index + 1).Focus()
+                If index < (radiosByTop.Count - 1) Then
+                    radiosByTop(index + 1).Checked = True
+                    radiosByTop(index + 1).Focus()
                 End If
             End If
         End If
         Try
             ' Chr throws for Keys values with modifier bits, such as Shift+Up. Swallowing that
             ' lets the base key handling below still run.
-            RaiseEvent KeyPress(Me, New System.Windows.Forms.KeyPressEventArgs(CChar(Chr(keyData))))
+            RaiseEvent KeyPress(Me, New System.Windows.Forms.KeyPressEventArgs(Chr(keyData)))
         Catch ex As Exception
         End Try
         Return MyBase.ProcessCmdKey(msg, keyData)
