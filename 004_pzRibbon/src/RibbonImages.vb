@@ -10,7 +10,7 @@ Friend Module RibbonImages
     Private Const buttonHeight As Integer = 66
 
     'jcRibbonGroupBox: 5-pixel edges, 85 pixels high like the box
-    Private Const groupBoxHeight As Integer = 85
+    Friend Const groupBoxHeight As Integer = 85
 
 #Region "jcRibbonButton"
 

@@ -17,7 +17,7 @@ Imports System.Windows.Forms.Design
         InitializeComponent()
         ' The height is fixed at 85; the Resize handler sets it back, so only the width can
         ' change.
-        Me.Height = 85
+        Me.Height = groupBoxHeight
         Me.BackColor = Color.Transparent
 
     End Sub
@@ -31,7 +31,7 @@ Imports System.Windows.Forms.Design
         Name = "jcRibbonGroupBox"
         ResumeLayout(False)
 
-        Me.Size = New Point(100, 100)
+        Me.Size = New Size(100, 100)
 
         'handle resizing
         Call DrawGroupBox(MyClass.lastMouseOver)
@@ -84,7 +84,7 @@ Imports System.Windows.Forms.Design
 
     Private Sub jcRibbonGroupBox_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
-        Me.Height = 85
+        Me.Height = groupBoxHeight
         Call DrawGroupBox(MyClass.lastMouseOver)
 
     End Sub

@@ -250,11 +250,11 @@ Imports System.Windows.Forms.Design
 
         ' In the designer, the page is also selected so the property grid shows it.
         If Me.DesignMode Then
-            Dim designerHost As ISelectionService = CType(Me.GetService(GetType(ISelectionService)), ISelectionService)
+            Dim selectionService As ISelectionService = CType(Me.GetService(GetType(ISelectionService)), ISelectionService)
             Dim al As ArrayList = New ArrayList
 
             al.Add(sender.Tag)
-            designerHost.SetSelectedComponents(al)
+            selectionService.SetSelectedComponents(al)
 
         End If
 
@@ -304,28 +304,28 @@ Imports System.Windows.Forms.Design
     End Sub
 
     'auto index the tabs
-    Private Sub ordertabs_Paint(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub jcTabControl_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs)
 
         'loop through the taborder property array (if present) and reset the order in which they are drawn by interrogating the tabs
         'in order of the tab order array
 
-        RemoveHandler HandleCreated, AddressOf ordertabs_Paint
+        RemoveHandler HandleCreated, AddressOf jcTabControl_HandleCreated
 
         'our list for tab pages in order
-        Dim tabPageOrder As List(Of PictureBox) = New List(Of PictureBox)
+        Dim orderedButtons As List(Of PictureBox) = New List(Of PictureBox)
 
         If tabOrder IsNot Nothing Then
 
             For i = 0 To tabOrder.GetUpperBound(0)
 
-                For Each curPage In buttonList
+                For Each tabButton In buttonList
 
                     ' Matched by Name; buttons whose page name is not in tabOrder are left out of
                     ' the new list, and each name takes the first matching button.
-                    If curPage.Tag.Name = tabOrder(i) Then
+                    If tabButton.Tag.Name = tabOrder(i) Then
 
                         'store the tab pages in the correct order
-                        tabPageOrder.Add(curPage)
+                        orderedButtons.Add(tabButton)
                         Exit For
 
                     End If
@@ -334,7 +334,7 @@ Imports System.Windows.Forms.Design
 
             Next
 
-            buttonList = tabPageOrder
+            buttonList = orderedButtons
 
         End If
 
@@ -468,7 +468,7 @@ Imports System.Windows.Forms.Design
 
         ' Pages and tabOrder are assigned after the constructor runs, so ordering waits for
         ' HandleCreated.
-        AddHandler HandleCreated, AddressOf ordertabs_Paint
+        AddHandler HandleCreated, AddressOf jcTabControl_HandleCreated
 
     End Sub
 
