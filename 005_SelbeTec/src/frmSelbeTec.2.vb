@@ -7,7 +7,7 @@ Public Class frmSelbeTec
     ''' <summary>
     ''' Starts at -1 so the first forward flip in Load shows index 0.
     ''' </summary>
-    Dim currentImageImage As Integer = -1
+    Dim currentImageIndex As Integer = -1
     Const imageCountTotal As Integer = 12
 
     Private Sub frmSelbeTec_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -40,27 +40,27 @@ Public Class frmSelbeTec
     End Sub
 
     Public Function nextImage() As Integer
-        currentImageImage += 1
+        currentImageIndex += 1
         'keeps manifest values in range
-        If currentImageImage >= imageCountTotal Then
+        If currentImageIndex >= imageCountTotal Then
             ' Wraps after the last slide: 11 + 1 = 12, which becomes 0.
-            currentImageImage = 0
+            currentImageIndex = 0
         End If
 
-        Return currentImageImage
+        Return currentImageIndex
     End Function
 
     Public Function previousImage() As Integer
-        currentImageImage -= 1
+        currentImageIndex -= 1
         'keeps manifest values in range
-        If currentImageImage < 0 Then
-            currentImageImage = imageCountTotal - 1
+        If currentImageIndex < 0 Then
+            currentImageIndex = imageCountTotal - 1
         End If
 
-        If currentImageImage < 0 Then
-            currentImageImage = 0
+        If currentImageIndex < 0 Then
+            currentImageIndex = 0
         End If
-        Return currentImageImage
+        Return currentImageIndex
     End Function
     Private Sub tmrFlipSlide_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrFlipSlide.Tick
         flipImage()

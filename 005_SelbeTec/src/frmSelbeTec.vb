@@ -8,7 +8,7 @@ Public Class frmSelbeTec
     ''' <summary>
     ''' Starts at -1 so the first forward flip in Load shows index 0.
     ''' </summary>
-    Private currentImageImage As Integer = -1
+    Private currentImageIndex As Integer = -1
     Private Const imageCountTotal As Integer = 19
 
     Private Sub frmSelbeTec_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -50,26 +50,26 @@ Public Class frmSelbeTec
     ''' Wraps after the last slide, so 18 becomes 0.
     ''' </summary>
     Public Function nextImage() As Integer
-        currentImageImage += 1
-        If (currentImageImage >= imageCountTotal) Then
-            currentImageImage = 0
+        currentImageIndex += 1
+        If (currentImageIndex >= imageCountTotal) Then
+            currentImageIndex = 0
         End If
-        Return currentImageImage
+        Return currentImageIndex
     End Function
 
     ''' <summary>
     ''' Wraps before the first slide, so 0 becomes 18.
     ''' </summary>
     Public Function previousImage() As Integer
-        currentImageImage -= 1
-        If (currentImageImage < 0) Then
-            currentImageImage = imageCountTotal - 1
+        currentImageIndex -= 1
+        If (currentImageIndex < 0) Then
+            currentImageIndex = imageCountTotal - 1
         End If
         ' Only true when imageCountTotal is 0; keeps the index at 0.
-        If (currentImageImage < 0) Then
-            currentImageImage = 0
+        If (currentImageIndex < 0) Then
+            currentImageIndex = 0
         End If
-        Return currentImageImage
+        Return currentImageIndex
     End Function
 
     Private Sub tmrFlipSlide_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrFlipSlide.Tick
