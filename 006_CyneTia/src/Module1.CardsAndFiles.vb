@@ -397,7 +397,7 @@ Partial Module Module1
         Dim xmlDParent As XmlNode
         Dim xmlDChild As XmlNode
         Dim newT As XmlNode
-        Dim twig As XmlNode
+        Dim deckNode As XmlNode
         Dim cell As Integer
         Dim row As Integer
 
@@ -414,20 +414,20 @@ Partial Module Module1
         xmlDoc.InsertAfter(comment, [declare])
 
         'new element
-        twig = xmlDoc.CreateElement("studyDeck")
-        xmlDoc.AppendChild(twig)
+        deckNode = xmlDoc.CreateElement("studyDeck")
+        xmlDoc.AppendChild(deckNode)
 
         'new element attribute 
         Dim att As XmlAttribute
-        Dim newAttrib As XmlNode
-        Dim parentAttrib As XmlNode
+        Dim notesNode As XmlNode
+        Dim notesTextNode As XmlNode
 
         ' The root is studyDeck with version 5.0, holding one studyQuestion per entry and a final
         ' studyNotes/studyNotesXML node, the names openUnicode reads.
         Dim attribValue As String = "5.0"
         att = xmlDoc.CreateAttribute(String.Empty, "version", String.Empty)
         att.Value = attribValue
-        twig.Attributes.Append(att)
+        deckNode.Attributes.Append(att)
 
         For cell = 1 To questionCount
 
@@ -483,18 +483,18 @@ Partial Module Module1
 
             '</studyQuestion>
             xmlDChild.AppendChild(newT)
-            twig.AppendChild(xmlDChild)
+            deckNode.AppendChild(xmlDChild)
         Next
 
-        newAttrib = xmlDoc.CreateElement("studyNotes")
-        parentAttrib = xmlDoc.CreateElement("studyNotesXML")
+        notesNode = xmlDoc.CreateElement("studyNotes")
+        notesTextNode = xmlDoc.CreateElement("studyNotesXML")
 
         'child data node
-        parentAttrib.AppendChild(xmlDoc.CreateTextNode(studyNotes))
+        notesTextNode.AppendChild(xmlDoc.CreateTextNode(studyNotes))
 
-        newAttrib.AppendChild(parentAttrib)
+        notesNode.AppendChild(notesTextNode)
 
-        twig.AppendChild(newAttrib)
+        deckNode.AppendChild(notesNode)
 
         ' Save replaces any existing file of that name.
         xmlDoc.Save(filename)
@@ -503,7 +503,6 @@ Partial Module Module1
     'opens up a dialog
     Public Function openDialog(ByVal startPath As String, Optional ByVal title As String = "Open File", Optional ByVal filter As String = "All Files (*.*)") As String
         Dim fd As OpenFileDialog
-        Dim tempString As String
         Dim returnString As String
 
         returnString = String.Empty
@@ -528,15 +527,13 @@ Partial Module Module1
         End If
         fd.Dispose()
         fd = Nothing
-        tempString = returnString
-        openDialog = tempString
+        openDialog = returnString
     End Function
 
     'save file as dialog
     Public Function saveDialog(ByVal startPath As String, Optional ByVal filename As String = "", Optional ByVal title As String = "Save File", Optional ByVal filter As String = "All Files (*.*)") As String
         'Get a new SaveFileDialog instance
         Dim fd As SaveFileDialog
-        Dim tempString As String
         Dim returnString As String
         returnString = String.Empty
         fd = New SaveFileDialog
@@ -565,8 +562,7 @@ Partial Module Module1
         End If
         fd.Dispose()
         fd = Nothing
-        tempString = returnString
-        saveDialog = tempString
+        saveDialog = returnString
     End Function
 
     Public Sub GenerateMultipleHTML()
@@ -576,7 +572,7 @@ Partial Module Module1
         Dim folder As String
         Dim filename As String
         Dim userChoice As Object
-        Dim deleteFiles(0) As Integer
+        Dim fileNumbers(0) As Integer
 
         'find best path
         path = frmStudy.findBestPath()
@@ -610,9 +606,9 @@ Partial Module Module1
                 'create a string array where we can remove old answer strings
                 FileOpen(1, filename, OpenMode.Output)
                 writeMultiChoiceHTML()
-                ReDim deleteFiles(0)
-                deleteFiles(0) = 1
-                FileClose(deleteFiles)
+                ReDim fileNumbers(0)
+                fileNumbers(0) = 1
+                FileClose(fileNumbers)
 
                 ' Opens the file with the program associated with its extension.
                 System.Diagnostics.Process.Start(filename)
@@ -634,7 +630,7 @@ errorIn:
         Dim folder As String
         Dim filename As String
         Dim userChoice As Object
-        Dim deleteFiles(0) As Integer
+        Dim fileNumbers(0) As Integer
 
         origName = Replace(frmStudy.filename, CyneTia.Extension, ".html", 1, -1, CompareMethod.Text)
         path = frmStudy.findBestPath()
@@ -685,7 +681,7 @@ errorIn:
         Dim folder As String
         Dim filename As String
         Dim userChoice As Object
-        Dim deleteFiles(0) As Integer
+        Dim fileNumbers(0) As Integer
 
         'find best path
         path = frmStudy.findBestPath()
@@ -721,9 +717,9 @@ errorIn:
                 'create a string array where we can remove old answer strings
                 FileOpen(1, filename, OpenMode.Output)
                 writeWordSearch()
-                ReDim deleteFiles(0)
-                deleteFiles(0) = 1
-                FileClose(deleteFiles)
+                ReDim fileNumbers(0)
+                fileNumbers(0) = 1
+                FileClose(fileNumbers)
                 System.Diagnostics.Process.Start(filename)
             End If
 
@@ -734,9 +730,9 @@ errorIn:
         Exit Sub
 errorIn:
         If Err.Description <> "User canceled the save dialog." Then MsgBox(Err.Description)
-        ReDim deleteFiles(0)
-        deleteFiles(0) = 1
-        FileClose(deleteFiles)
+        ReDim fileNumbers(0)
+        fileNumbers(0) = 1
+        FileClose(fileNumbers)
     End Sub
 
 End Module

@@ -249,7 +249,7 @@ Partial Module Module1
         Dim tempString As String
         Dim listString As String
         Dim tempList As List(Of String)
-        Dim blah As String
+        Dim stepText As String
         Dim tempstep As extraStep
 
         content = GetFileContents(fileName, openFile) 'read the filecontent entirely from the disc and store it in "content".
@@ -316,12 +316,12 @@ Partial Module Module1
                     If TrimAM(listString) <> String.Empty Then
 
                         tempList = convertXmlToList(listString)
-                        For Each blah In tempList
+                        For Each stepText In tempList
 
                             tempstep = New extraStep
                             ' Every item in an extra block is stored as a wrong answer.
                             tempstep.extraType = extraType.extraWrongAnswer
-                            tempstep.text = TrimAM(blah)
+                            tempstep.text = TrimAM(stepText)
                             list(j).extraSteps.Add(tempstep)
 
                         Next
@@ -357,7 +357,7 @@ Partial Module Module1
         Dim tempTimesRight As String
         Dim tempTimesWrong As String
 
-        Dim securityList() As Integer
+        Dim fileNumbers() As Integer
 
         Try
             FileOpen(1, e, OpenMode.Input)
@@ -394,11 +394,11 @@ Partial Module Module1
                 list(I).timesWrong = tempTimesWrong
 
             Next
-            ReDim securityList(0)
-            securityList(0) = 1
+            ReDim fileNumbers(0)
+            fileNumbers(0) = 1
 
             ' Closes file number 1, the one opened above.
-            FileClose(securityList)
+            FileClose(fileNumbers)
 
             If questionCount >= 1 Then
                 StudyForm.txtQuestion.Text = list(1).questionText
@@ -411,10 +411,10 @@ Partial Module Module1
 
         Catch ex As Exception
             If questionCount > 0 Then questionCount = tempShort - 1
-            ReDim securityList(0)
-            securityList(0) = 1
+            ReDim fileNumbers(0)
+            fileNumbers(0) = 1
 
-            FileClose(securityList)
+            FileClose(fileNumbers)
             frmViewAll.refreshViewAll()
             Dim noError As Integer
             ' Inside a Catch, Err is set from the exception, so the message shows for any failure.
@@ -489,7 +489,6 @@ Partial Module Module1
     'Converts a number into the letter code. EX: convertToLetterString(1) = "A"
     Public Function convertToLetterString(ByVal e As Short) As String
         Dim tempString As String
-        Dim tempString2 As String
         Dim tempInt As Integer
         Dim tempInt2 As Integer
         If e <= 26 Then
@@ -511,9 +510,7 @@ Partial Module Module1
             tempString = Chr(tempInt + 96) & Chr(tempInt2 + 96)
         End If
 
-        tempString2 = tempString.ToUpper
-
-        Return tempString2
+        Return tempString.ToUpper
     End Function
 
     'This functions compares two strings and returns a percentage of how much the strings diverge.
@@ -526,7 +523,7 @@ Partial Module Module1
 
 
         For I = 1 To theLength
-            If secface(myAnswer, Mid(e, I, 1), I) Then x = x + 1
+            If letterInWindow(myAnswer, Mid(e, I, 1), I) Then x = x + 1
         Next
 
 
@@ -545,7 +542,7 @@ Partial Module Module1
     ''' starting one place before its own position. This allows one character of shift left or two
     ''' right.
     ''' </summary>
-    Private Function secface(ByRef answer As String, ByRef letter As String, iVal As Short) As Boolean
+    Private Function letterInWindow(ByRef answer As String, ByRef letter As String, iVal As Short) As Boolean
         Dim test As Boolean = False
         ' Positions past the end of the shorter string come in as empty and are matched only
         ' against a literal "*". An empty letter would otherwise match through InStr.

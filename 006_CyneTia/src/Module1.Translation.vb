@@ -30,16 +30,16 @@ Partial Module Module1
         If InStr(1, sFullPath, ".", CompareMethod.Binary) < 1 Then
             sFullPath = insertText(sFullPath, ".vb", Len(sFullPath))
         End If
-        ' x starts at 1 so a new file is written without asking. MsgBox returns 1 only for OK, so
+        ' userChoice starts at 1 so a new file is written without asking. MsgBox returns 1 only for OK, so
         ' Cancel skips the write.
-        Dim x = 1
+        Dim userChoice = 1
         If sFullPath <> String.Empty Then
             Dim fi As New FileInfo(sFullPath)
             If fi.Exists Then
-                x = MsgBox("WARNING: " & vbCrLf & " This Will Overwrite " & sFullPath, MsgBoxStyle.OkCancel)
+                userChoice = MsgBox("WARNING: " & vbCrLf & " This Will Overwrite " & sFullPath, MsgBoxStyle.OkCancel)
             End If
 
-            If x = 1 Then
+            If userChoice = 1 Then
                 ' UCase makes this check case-insensitive, but the binary Replace calls below
                 ' change only the casings listed.
                 If InStr(UCase(sFullPath), ".BACKUP") Then
@@ -78,9 +78,9 @@ er:
     ''' </summary>
     Public Sub setSystemFont(e As Control, f As Font)
         Try
-            Dim [of] = e.Font
+            Dim oldFont = e.Font
 
-            e.Font = New Font(f.FontFamily.Name, [of].Size, [of].Style)
+            e.Font = New Font(f.FontFamily.Name, oldFont.Size, oldFont.Style)
         Catch
             ErrLog("setSystemFont error", "module1.setSystemFont")
         End Try
@@ -150,14 +150,14 @@ er:
             Try
                 ' Any exception, such as a control with no form, skips only the rest of this
                 ' control.
-                Dim index = WculRow(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), False)
+                Dim index = getTranslationIndex(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), False)
                 If index > -1 Then
                     c.text = languageControlMatrix(index).translated
                 End If
                 ' Direction is taken from the text, so it must run after the text has been
                 ' translated.
                 fixRTL(c)
-                Dim index2 = WculRow(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), True)
+                Dim index2 = getTranslationIndex(languageControlMatrix, CType(c.name, String), CType(c.findform.name, String), True)
                 If Not f Is Nothing Then
                     Dim S = f.GetToolTip(c)
                     If index2 > -1 Then
@@ -219,38 +219,38 @@ er:
         Return singularTranslation
     End Function
 
-    Public Function PluralToSingular(ByVal singular As String) As String
-        Dim lower = singular.ToLower()
-        Dim plural = String.Empty
+    Public Function PluralToSingular(ByVal plural As String) As String
+        Dim lower = plural.ToLower()
+        Dim singular = String.Empty
 
         If (lower = "men") Then
-            plural = "man"
+            singular = "man"
         ElseIf (lower = "people") Then
-            plural = "person"
+            singular = "person"
         ElseIf (lower = "women") Then
-            plural = "woman"
+            singular = "woman"
         ElseIf (lower = "children") Then
-            plural = "child"
+            singular = "child"
         ElseIf (lower = "disabilities") Then
-            plural = "disability"
+            singular = "disability"
         ElseIf (lower.EndsWith("ies") AndAlso "aeiou".IndexOf(lower.Substring(lower.Length - 4, 1)) < 0) Then
-            plural = singular.Substring(0, singular.Length - 3) & "y"
+            singular = plural.Substring(0, plural.Length - 3) & "y"
         ElseIf (lower.EndsWith("s")) Then
-            plural = singular.Substring(0, singular.Length - 1)
+            singular = plural.Substring(0, plural.Length - 1)
         Else
-            plural = singular
+            singular = plural
         End If
 
         ' The result follows the input's casing: all lower gives lower and all upper gives upper.
         ' A mixed-case irregular such as "Men" comes back as "man", because the irregular forms
         ' are built in lower case.
-        If (singular = lower) Then
-            Return plural.ToLower()
+        If (plural = lower) Then
+            Return singular.ToLower()
 
-        ElseIf (singular = singular.ToUpper()) Then
-            Return plural.ToUpper()
+        ElseIf (plural = plural.ToUpper()) Then
+            Return singular.ToUpper()
         Else
-            Return plural
+            Return singular
         End If
     End Function
 
@@ -356,11 +356,10 @@ er:
     Public Function findBestTranslation(ByVal s As String, Optional ByRef m As List(Of question) = Nothing) As String
         If m Is Nothing Then m = translationMatrix
         Dim finalSentence = String.Empty
-        Dim S2 As String = s
         Dim i As Long
 
 
-        Dim results() As String = S2.Split(New [Char]() {" "c})
+        Dim results() As String = s.Split(New [Char]() {" "c})
         Dim t = String.Empty
         For i = 0 To results.Length - 1
             t = findWholeWordTranslation(results(i))
@@ -480,8 +479,7 @@ er:
     Public Function isValidIniLineStart(e As String) As Boolean
         Dim a = e.IndexOf(".")
         Dim b = e.IndexOf("=")
-        Dim result = a > 0 And b > 0 And b > a
-        Return result
+        Return a > 0 And b > 0 And b > a
     End Function
 
     ''' <summary>

@@ -81,11 +81,11 @@ Partial Module Module1
                         resultTranslation &= myForm.Name & vbTab & c.Name & vbTab & text & ControlChars.NewLine
                     End If
                     For Each tt As ToolTipInfo In tooltips
-                        Dim ttt As String = tt.ToolTip.GetToolTip(c)
-                        If Not ttt = String.Empty Then
+                        Dim tooltipText As String = tt.ToolTip.GetToolTip(c)
+                        If Not tooltipText = String.Empty Then
                             ' Tooltip rows have four columns. The third is the name of the ToolTip
                             ' field, so one control can get a row for each ToolTip on the form.
-                            resultTranslation &= myForm.Name & vbTab & c.Name & vbTab & tt.Name & vbTab & ttt & ControlChars.NewLine
+                            resultTranslation &= myForm.Name & vbTab & c.Name & vbTab & tt.Name & vbTab & tooltipText & ControlChars.NewLine
                         End If
                     Next tt
                 End If
@@ -116,7 +116,7 @@ Partial Module Module1
     ''' </summary>
     Private Function GetAllTooltips(e As Form) As ToolTipInfo()
 
-        Dim tttt As List(Of ToolTipInfo) = New List(Of ToolTipInfo)
+        Dim tipList As List(Of ToolTipInfo) = New List(Of ToolTipInfo)
 
         Dim Fields As FieldInfo() = e.[GetType]().GetFields(BindingFlags.DeclaredOnly Or BindingFlags.[Instance] Or BindingFlags.[Public] Or BindingFlags.NonPublic)
 
@@ -125,17 +125,17 @@ Partial Module Module1
                 Dim oControl As Object = MyFieldInfo.GetValue(e)
 
                 If TypeOf oControl Is ToolTip Then
-                    Dim aa As ToolTipInfo
-                    aa = New ToolTipInfo
-                    aa.Name = MyFieldInfo.Name
-                    aa.ToolTip = CType(oControl, ToolTip)
-                    tttt.Add(aa)
+                    Dim info As ToolTipInfo
+                    info = New ToolTipInfo
+                    info.Name = MyFieldInfo.Name
+                    info.ToolTip = CType(oControl, ToolTip)
+                    tipList.Add(info)
                 End If
 
             Catch ex As Exception
             End Try
         Next MyFieldInfo
-        Return tttt.ToArray
+        Return tipList.ToArray
     End Function
 
 
@@ -143,7 +143,7 @@ Partial Module Module1
     ''' Returns the index of the first entry for this control on this form, or -1 if none matches.
     ''' withTooltip chooses between tooltip entries (non-empty ToolTipName) and plain text entries.
     ''' </summary>
-    Private Function WculRow(c As List(Of controlTranslations), controlName As String, form As String, ByVal withTooltip As Boolean) As Long
+    Private Function getTranslationIndex(c As List(Of controlTranslations), controlName As String, form As String, ByVal withTooltip As Boolean) As Long
         Dim i As Long
         Dim toReturn As Long = -1
         If withTooltip Then

@@ -585,23 +585,19 @@ errHandler:
 	''' <summary>
 	''' Reads the same text form convertFontToString writes, so the two must stay paired.
 	''' </summary>
-	Public Function convertFontFromString(ByVal airportCode As String) As Font
+	Public Function convertFontFromString(ByVal fontText As String) As Font
 
 		Dim typeConverter As TypeConverter = TypeDescriptor.GetConverter(GetType(Font))
 
-		Dim airport As Font = DirectCast(typeConverter.ConvertFromString(airportCode), Font)
-
-		Return airport
+		Return DirectCast(typeConverter.ConvertFromString(fontText), Font)
 
 	End Function
 
-	Public Function convertFontToString(ByVal airport As Font) As String
+	Public Function convertFontToString(ByVal theFont As Font) As String
 
 		Dim typeConverter As TypeConverter = TypeDescriptor.GetConverter(GetType(Font))
 
-		Dim airportCode As String = typeConverter.ConvertToString(airport)
-
-		Return airportCode
+		Return typeConverter.ConvertToString(theFont)
 
 	End Function
 

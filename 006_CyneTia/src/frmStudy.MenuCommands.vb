@@ -608,31 +608,31 @@ theEnd_mnuSaveAs_Click:
     Public Sub mnuSaveStudySheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveStudySheet.Click
         ' Errors jump to the label, which also releases file number 1.
         On Error GoTo theEnd_mnuSaveStudySheet_Click
-        Dim forDisplay As String
+        Dim sheetPath As String
         Dim X As Integer
         Dim answer As Integer
         Dim sheetName As String = Replace(filename, c.ar(-1384899179), c.ar(-1384899821), 1, -1, CompareMethod.Text)              ' convert from STXT to csv
         Dim startPath As String = findBestPath()
-        forDisplay = saveDialog(startPath, sheetName, c.ar(-1384900201), c.ar(-1384900181))                      ' get file name.
-        If forDisplay = "" Then Return
-        If InStr(1, forDisplay, c.ar(-1384859718)) < 1 Then forDisplay = insertText(forDisplay, c.ar(-1384899821), Len(forDisplay))    ' if there is no dot add the extension.
+        sheetPath = saveDialog(startPath, sheetName, c.ar(-1384900201), c.ar(-1384900181))                      ' get file name.
+        If sheetPath = "" Then Return
+        If InStr(1, sheetPath, c.ar(-1384859718)) < 1 Then sheetPath = insertText(sheetPath, c.ar(-1384899821), Len(sheetPath))    ' if there is no dot add the extension.
         answer = 1
-        Dim file As New System.IO.FileInfo(forDisplay)
-        If file.Exists = True Then answer = MsgBox("File exists" & vbCrLf & forDisplay & " ... overwrite?", MsgBoxStyle.OkCancel)
+        Dim file As New System.IO.FileInfo(sheetPath)
+        If file.Exists = True Then answer = MsgBox("File exists" & vbCrLf & sheetPath & " ... overwrite?", MsgBoxStyle.OkCancel)
         If answer = 1 Then
-            If InStr(UCase(forDisplay), c.ar(-1384899241), Microsoft.VisualBasic.CompareMethod.Binary) Then
+            If InStr(UCase(sheetPath), c.ar(-1384899241), Microsoft.VisualBasic.CompareMethod.Binary) Then
                 MsgBox(c.ar(-1384899745))
-                forDisplay = Replace(forDisplay, c.ar(-1384899179), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900432), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900419), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384899241), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900410), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900397), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900388), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
-                forDisplay = Replace(forDisplay, c.ar(-1384900375), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384899179), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900432), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900419), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384899241), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900410), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900397), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900388), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
+                sheetPath = Replace(sheetPath, c.ar(-1384900375), c.ar(-1384899821), 1, -1, CompareMethod.Binary)
             End If
             ' File number 1 is fixed here; the FileClose(1) calls on each exit path release it.
-            FileOpen(1, forDisplay, OpenMode.Output)      ' open answer sheet text file.
+            FileOpen(1, sheetPath, OpenMode.Output)      ' open answer sheet text file.
             PrintLine(1, c.ar(-1384900131))
             For X = 1 To questionCount
                 ' DoEvents keeps the window responsive on long lists, but other events can run
@@ -646,7 +646,7 @@ theEnd_mnuSaveAs_Click:
             Next X
             PrintLine(1, c.ar(-1384900315))
             FileClose(1)
-            Process.Start(forDisplay)
+            Process.Start(sheetPath)
         End If
         FileClose(1)
         Return
