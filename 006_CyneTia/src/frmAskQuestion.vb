@@ -153,9 +153,9 @@ errorhandler:
 
   Private Sub SetForeColor()
     On Error GoTo errorhandler
-    If UCase(CStr(lblTitle.Text)) = "V" Or lblTitle.Text = "O" Then
+    If UCase(lblTitle.Text) = "V" Or lblTitle.Text = "O" Then
       lblTitle.ForeColor = ColorTranslator.FromOle(&HFF)
-    ElseIf UCase(CStr(Me.Text)) = "X" Or lblTitle.Text = "-" Or lblTitle.Text = "/" Then
+    ElseIf UCase(Me.Text) = "X" Or lblTitle.Text = "-" Or lblTitle.Text = "/" Then
       lblTitle.ForeColor = ColorTranslator.FromOle(&HC000)
     Else
       lblTitle.ForeColor = ColorTranslator.FromOle(&H80000012)

@@ -5,7 +5,7 @@ Friend Class frmAskQuestionMultiple
 	Inherits System.Windows.Forms.Form
 	
 	Private correctAnswer As Short
-    Private ansLetter As String
+    Private answerText As String
     Private _allowExit As Boolean
 
     ''' <summary>
@@ -21,12 +21,12 @@ Friend Class frmAskQuestionMultiple
         lblTitle.Text = sTitle
         Me.Text = sFormTitle
         Me.AllowExit = bAllowExit
-        ansLetter = sAnswers
+        answerText = sAnswers
 	End Sub
 
     Private Sub Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CoreClasses.API.adjustWindowSize(Me, frmStudy)
-        Me.Form_Initialize_Renamed()
+        Me.fillAnswerChoices()
         fixRTL(lblQuestion)
         For Each optAnswer As WrappingRadioButton In New WrappingRadioButton() {_optAnswer_0, _optAnswer_1, _optAnswer_2, _optAnswer_3}
             fixRTL(optAnswer)
@@ -42,26 +42,26 @@ Friend Class frmAskQuestionMultiple
 
     End Sub
  
-	Private Sub Form_Initialize_Renamed()
-        Dim ansletterLC As Long
+	Private Sub fillAnswerChoices()
+        Dim slot As Long
 
         ' Next excludes its upper bound, so correctAnswer is 0 to 3, one of the four slots.
         correctAnswer = CShort(rand.Next(0, 4))
 
-        ansletterLC = 0
+        slot = 0
 
         For Each optAnswer As WrappingRadioButton In New WrappingRadioButton() {Me._optAnswer_0, Me._optAnswer_1, Me._optAnswer_2, Me._optAnswer_3}
 
             ' When the stored answer is "CORRECT" or "A" in any case, no slot shows it and all
             ' four get distractors.
-            If ansletterLC = correctAnswer And UCase(Me.ansLetter) <> "CORRECT" And UCase(Me.ansLetter) <> "A" Then
-                optAnswer.Text = Me.ansLetter
+            If slot = correctAnswer And UCase(Me.answerText) <> "CORRECT" And UCase(Me.answerText) <> "A" Then
+                optAnswer.Text = Me.answerText
             Else
                 ' Passes the current texts of slots A to C, so later slots see the choices already
                 ' filled in.
-                optAnswer.Text = findDistractor(Me.ansLetter, Me._optAnswer_0.Text, Me._optAnswer_1.Text, Me._optAnswer_2.Text, 0)
+                optAnswer.Text = findDistractor(Me.answerText, Me._optAnswer_0.Text, Me._optAnswer_1.Text, Me._optAnswer_2.Text, 0)
             End If
-            ansletterLC += 1
+            slot += 1
         Next
 
         ' This check runs before dirtyString below, so it compares against the raw distractor
@@ -89,7 +89,7 @@ Friend Class frmAskQuestionMultiple
             optAnswerItem.Checked = False
         Next optAnswerItem
 
-        ' Must run last because it empties ansLetter, which the loop above reads. Answer stays
+        ' Must run last because it empties answerText, which the loop above reads. Answer stays
         ' empty until OK copies a checked choice into it.
         focusAndDeselectFrmStudyOptions()
 
@@ -99,7 +99,7 @@ Friend Class frmAskQuestionMultiple
         _optAnswer_0.Select()
         _optAnswer_0.Checked = True
         _optAnswer_0.Checked = False
-        ansLetter = String.Empty
+        answerText = String.Empty
 
     End Sub
 
@@ -123,10 +123,10 @@ Friend Class frmAskQuestionMultiple
 
     Public Property Answer As String
         Get
-            Answer = ansLetter
+            Answer = answerText
         End Get
         Set(value As String)
-            ansLetter = value
+            answerText = value
         End Set
     End Property
 
@@ -144,14 +144,14 @@ Friend Class frmAskQuestionMultiple
         For Each optAnswerItem As Object In New Object() {_optAnswer_0, _optAnswer_1, _optAnswer_2, _optAnswer_3}
 
             If optAnswerItem.Checked = True Then
-                Me.ansLetter = optAnswerItem.Text
+                Me.answerText = optAnswerItem.Text
             End If
 
         Next optAnswerItem
 
-        ' With nothing checked, ansLetter is still empty from load, so the dialog stays open and
+        ' With nothing checked, answerText is still empty from load, so the dialog stays open and
         ' asks again.
-        If Me.ansLetter = String.Empty Then
+        If Me.answerText = String.Empty Then
             MsgBox("Please answer the question", MsgBoxStyle.OkOnly, "Answer")
         Else
             DialogResult = System.Windows.Forms.DialogResult.OK
@@ -193,7 +193,7 @@ Err_lblTitle_Change:
 	
 	Private Sub keyDown_Renamed(ByRef iKeyCode As Short)
 
-        If iKeyCode = 13 Then
+        If iKeyCode = Keys.Return Then
             btnClose_Click(btnClose, New System.EventArgs())
         End If
 

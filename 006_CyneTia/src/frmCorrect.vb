@@ -43,7 +43,7 @@ Friend Class frmCorrect
     End Sub
     Private Sub frmCorrect_KeyPress(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles btnClose.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Return Then
             cmdClose_Click(btnClose, New System.EventArgs())
         End If
         If KeyAscii = 0 Then
@@ -91,7 +91,7 @@ L0:
     End Sub
     Private Sub frmCorrect_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' The gradient runs from gray at the bottom to white at the top.
-        Dim g As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), System.Drawing.Color.FromArgb(CType(CType(232, Byte), Integer), CType(CType(232, Byte), Integer), CType(CType(232, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)))
+        Dim g As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), System.Drawing.Color.FromArgb(232, 232, 232), System.Drawing.Color.FromArgb(255, 255, 255))
         eventArgs.Graphics.FillRectangle(g, New Rectangle(Point.Empty, Me.Size))
         g.Dispose()
     End Sub

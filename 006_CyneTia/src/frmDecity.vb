@@ -33,7 +33,7 @@ Friend Class frmDecity
     Dim sound As System.Media.SoundPlayer
     Dim gameOver As Boolean
     Dim screenSize As Size
-    Dim Loggedin As String
+    Dim playerName As String
     Private scoreList As New List(Of Scores)
     Dim gameState As gameStates
     Dim lastKnownAmmo As Integer
@@ -148,16 +148,16 @@ Friend Class frmDecity
     End Sub
 
     Private Sub btnMultiplayerHost_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnMultiplayerHost.Click
-        Loggedin = InputBox("Enter Player Name ", "Host Game", String.Empty)
+        playerName = InputBox("Enter Player Name ", "Host Game", String.Empty)
         ' Cancel also returns an empty string, so no game is hosted.
-        If Loggedin = String.Empty Then
+        If playerName = String.Empty Then
             MsgBox("No Game Hosted", MsgBoxStyle.OkOnly, "Moon Base Alpha")
         Else
-            net.hostServer(Loggedin, "decity")
+            net.hostServer(playerName, "decity")
             AddHandler net.ClientConnected, AddressOf clientconnected_
             initGameForm(gameStates.multiHosted)
             ' Passed in locally so the host is added to its own score list.
-            dataarival_("switchMode" & Loggedin)
+            dataarival_("switchMode" & playerName)
         End If
     End Sub
 
@@ -247,7 +247,7 @@ Friend Class frmDecity
         Width = 813
 
     End Sub
-    Private Sub movePMirror()
+    Private Sub placeBuilding()
         If money >= 1000 Then
             ' Placing costs 1000. Without the funds nothing is placed, but mode is still cleared.
             ' buildingCount is the next slot of 101.
@@ -270,7 +270,7 @@ Friend Class frmDecity
     End Sub
     ''' <summary>
     ''' The picture boxes pass 0 to 2, giving mode 1 to 3; mode 0 means no placement is pending.
-    ''' With too little money the mode is still set, and movePMirror checks the money again.
+    ''' With too little money the mode is still set, and placeBuilding checks the money again.
     ''' </summary>
     Private Sub makeModeIsActive(ByRef newMode As Integer) 'MODE INDICATES THE TYPE OF STRUCTURE CURRENTLY ACTIVE
         mode = newMode
@@ -285,17 +285,15 @@ Friend Class frmDecity
 
     End Sub
     Private Sub gameArea_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles gameArea.Click
-        If Not mode = 0 Then movePMirror() Else nextBuilding()
+        If Not mode = 0 Then placeBuilding() Else nextBuilding()
     End Sub
     Public Sub fireMissile()
         'fire missile from random building !!
-        Dim loopCount As Object
-        loopCount = missileCount
-        missiles(loopCount).status = 2
+        missiles(missileCount).status = 2
         ' Rnd is in [0, 1), so in the 753-pixel game area X falls in 1 to 729, which keeps the
         ' 24-pixel missile inside the width.
-        missiles(loopCount).X = CShort(Int(Rnd() * (gameArea.ClientRectangle.Width - 24)) + 1)
-        missiles(loopCount).Y = 0
+        missiles(missileCount).X = CShort(Int(Rnd() * (gameArea.ClientRectangle.Width - 24)) + 1)
+        missiles(missileCount).Y = 0
         ' Slot 100 is used before the index wraps to 0, so the 101 slots form a ring and the
         ' oldest missile is overwritten.
         If missileCount < 100 Then
@@ -358,7 +356,7 @@ Friend Class frmDecity
         boostFunds = 0
         money = 3000
         initGameForm(gameState)
-        net.sendText("switchMode" & Loggedin & "dcommand")
+        net.sendText("switchMode" & playerName & "dcommand")
     End Sub
 
     Private Sub mainTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrGameLoop.Tick
@@ -366,7 +364,7 @@ Friend Class frmDecity
         g = Graphics.FromImage(backBuf)
         If Not gameOver Then
             If net.connected = True Then
-                net.sendText("score;" & getScore() & ";player;" & Loggedin)
+                net.sendText("score;" & getScore() & ";player;" & playerName)
 
             End If
 
@@ -463,10 +461,10 @@ Friend Class frmDecity
     Private Sub sendmessage_keypress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtChat.KeyPress
         Dim keyCode As Short = CShort(Asc(e.KeyChar))
         ' Enter sends only when connected; otherwise the text stays.
-        If (keyCode = 13) Then
+        If (keyCode = Keys.Return) Then
             ' RETURN
             If net.connected Then
-                net.sendText("says: " & Loggedin & " says: " & txtChat.Text)
+                net.sendText("says: " & playerName & " says: " & txtChat.Text)
 
                 txtChat.Text = ""
 
@@ -483,20 +481,20 @@ Friend Class frmDecity
 
     Private Sub ChatCenter()
         ' Cancel returns an empty string, so the prompt repeats until a name is given.
-        While Len(Loggedin) = 0
+        While Len(playerName) = 0
             '----------------------------------------------
             'check if logged in
             '-------------------------------------------
-            Loggedin = Trim(InputBox("Enter Your Nick Name"))
+            playerName = Trim(InputBox("Enter Your Nick Name"))
 
         End While
         If net.connected Then
 
-            net.sendText("switchMode" & Loggedin)
+            net.sendText("switchMode" & playerName)
 
-            net.sendText("says: " & Loggedin & " At Time " & (Now) & " is in chat lobby")
+            net.sendText("says: " & playerName & " At Time " & (Now) & " is in chat lobby")
 
-            net.sendText("score;" & getScore() & ";player;" & Loggedin)
+            net.sendText("score;" & getScore() & ";player;" & playerName)
         End If
     End Sub
     Private Sub dataarival_(ByVal no As String)
@@ -773,7 +771,7 @@ Friend Class frmDecity
     Private Sub frmDecity_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'stop timers
         If net.connected Then
-            net.sendText("switchMode" & Loggedin & "addHero")
+            net.sendText("switchMode" & playerName & "addHero")
             net.sendText("closing")
             Application.DoEvents()
         End If
@@ -839,15 +837,15 @@ Friend Class frmDecity
             Try
                 If net.connected Then
                     ' A name that is already set is kept.
-                    While Len(Loggedin) = 0
+                    While Len(playerName) = 0
                         '----------------------------------------------
                         'check if logged in
                         '-------------------------------------------
-                        Loggedin = Trim(InputBox("Enter Your Nick Name"))
+                        playerName = Trim(InputBox("Enter Your Nick Name"))
                     End While
                     If net.connected Then
-                        net.sendText("switchMode" & Loggedin)
-                        net.sendText("says: " & Loggedin & " At Time " & (Now) & " is in chat lobby")
+                        net.sendText("switchMode" & playerName)
+                        net.sendText("says: " & playerName & " At Time " & (Now) & " is in chat lobby")
                     End If
                     'start a new game at level 0
                     initGameForm(gameStates.multiJoined)

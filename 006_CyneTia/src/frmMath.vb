@@ -8,7 +8,7 @@ Friend Class frmMath
     Private correct As Short
     Private incorrect As Short
     Private operation As String
-    Private str_source As String '-- Wich answer did you select?
+    Private typedAnswer As String '-- Wich answer did you select?
     Private pimgs(100) As System.Drawing.Image 'Images to load for drawing
     Private mousex As Integer  'x coord of mouse
     Private mousey As Integer  'y coord of mouse
@@ -16,16 +16,16 @@ Friend Class frmMath
     Private Sub frmMath_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Select Case Convert.ToInt32(e.KeyChar)
             ' Backspace clears the whole entry, not one digit.
-            Case 8
-                str_source = String.Empty
-            Case 13
+            Case Keys.Back
+                typedAnswer = String.Empty
+            Case Keys.Return
                 checkAnswer()
-                str_source = String.Empty
+                typedAnswer = String.Empty
             ' The minus key is accepted because subtraction answers can be negative.
             Case 45
-                str_source &= Chr(Convert.ToInt32(e.KeyChar))
+                typedAnswer &= Chr(Convert.ToInt32(e.KeyChar))
             Case 48 To 57
-                str_source &= Chr(Convert.ToInt32(e.KeyChar))
+                typedAnswer &= Chr(Convert.ToInt32(e.KeyChar))
         End Select
     End Sub
 
@@ -124,8 +124,8 @@ Friend Class frmMath
 
         lblDisplay.Text = correct & " " & strOperand & " " & incorrect & "  = "
         ' Percentage example: 3 correct and 1 incorrect gives 75.
-        If CShort(correctpgm + incorrectpgm) > 0 Then
-            lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(correctpgm + incorrectpgm))) * 100) & ""
+        If (correctpgm + incorrectpgm) > 0 Then
+            lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (correctpgm + incorrectpgm)) * 100) & ""
         Else
             lblStats.Text = "Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & ""
         End If
@@ -168,16 +168,16 @@ finished:
             graph.DrawString(CStr(correct), fnt, brsh, New System.Drawing.Point(410, 240))
             graph.DrawString(CStr(incorrect), fnt, brsh, New System.Drawing.Point(410, 335))
             graph.DrawString(chooseSign(operation), fnt, brsh, New System.Drawing.Point(320, 319))
-            graph.DrawString(str_source, fnt, brsh, New System.Drawing.Point(400, 459))
+            graph.DrawString(typedAnswer, fnt, brsh, New System.Drawing.Point(400, 459))
         End Using
 
     End Sub
     Private Sub DrawingArea_Summary(ByRef graph As Graphics)
         ' The summary is skipped until at least one answer is scored, keeping the percentage off a
         ' zero total.
-        If CShort(incorrectpgm + correctpgm) > 0 Then
+        If (incorrectpgm + correctpgm) > 0 Then
             Using fnt As New System.Drawing.Font("Times New Roman", 14, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel), brsh As New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(0, 0, 0))
-                graph.DrawString("Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (CShort(incorrectpgm + correctpgm))) * 100) & "", fnt, brsh, New System.Drawing.Point(10, 555))
+                graph.DrawString("Correct:" & CStr(correctpgm) & " Incorrect:" & CStr(incorrectpgm) & " %:" & CStr((correctpgm / (incorrectpgm + correctpgm)) * 100) & "", fnt, brsh, New System.Drawing.Point(10, 555))
             End Using
         End If
     End Sub
@@ -186,7 +186,7 @@ finished:
         ' coordinates.
         If checkIfInRange(mousex, mousey, 610, 452, 727, 531) Then
             checkAnswer()
-            str_source = String.Empty
+            typedAnswer = String.Empty
         End If
     End Sub
 
@@ -229,7 +229,7 @@ finished:
         ' changes, no new question, and the caller then clears the entry.
         On Error GoTo finished
         If operation = "+" Then
-            If CDbl(str_source) = correct + incorrect Then
+            If CDbl(typedAnswer) = correct + incorrect Then
                 cor = New frmCorrect("Correct", "" & CStr(correct) & " " & chooseSign(operation) & " " & CStr(incorrect) & " = " & CStr(correct + incorrect))
                 cor.ShowDialog()
                 correctpgm = CShort(correctpgm + 1)
@@ -240,7 +240,7 @@ finished:
             End If
         End If
         If operation = "-" Then
-            If CDbl(str_source) = correct - incorrect Then
+            If CDbl(typedAnswer) = correct - incorrect Then
                 cor = New frmCorrect("Correct", "" & CStr(correct) & " " & chooseSign(operation) & " " & CStr(incorrect) & " = " & CStr(correct - incorrect))
                 cor.ShowDialog()
                 correctpgm = CShort(correctpgm + 1)
@@ -251,7 +251,7 @@ finished:
             End If
         End If
         If operation = "x" Then
-            If CDbl(str_source) = correct * incorrect Then
+            If CDbl(typedAnswer) = correct * incorrect Then
                 cor = New frmCorrect("Correct", "" & CStr(correct) & " " & chooseSign(operation) & " " & CStr(incorrect) & " = " & CStr(correct * incorrect))
                 cor.ShowDialog()
                 correctpgm = CShort(correctpgm + 1)
@@ -262,7 +262,7 @@ finished:
             End If
         End If
         If operation = "/" Then
-            If CDbl(str_source) = correct / incorrect Then
+            If CDbl(typedAnswer) = correct / incorrect Then
                 cor = New frmCorrect("Correct", "" & CStr(correct) & " " & chooseSign(operation) & " " & CStr(incorrect) & " = " & CStr(correct / incorrect))
                 cor.ShowDialog()
                 correctpgm = CShort(correctpgm + 1)
@@ -276,7 +276,7 @@ finished:
         ' The next question is drawn only after an answer has been scored and its dialog closed.
         new_question()
         update_display()
-        str_source = String.Empty
+        typedAnswer = String.Empty
         Re_Draw()
 finished:
         update_display()

@@ -107,7 +107,7 @@ Friend Class frmPingPong
     'DRAWS THE PADDLE
     Private Sub drawPaddle(ByRef g As Graphics)
         ' The paddle is 50 wide, centred on paddleX, with its top edge at the mouse's y.
-        g.FillRectangle(Brushes.Blue, New Rectangle(CInt(paddleX - (25)), paddleY, 50, 15))
+        g.FillRectangle(Brushes.Blue, New Rectangle(paddleX - (25), paddleY, 50, 15))
     End Sub
 
     'DRAWS THE SCOREBOARD
@@ -115,22 +115,22 @@ Friend Class frmPingPong
         scoreStart = 0
         scoreLength = 10
         Using scoreFont As New Font(c.ar(-1384844372), 35, FontStyle.Bold, GraphicsUnit.Pixel), playerBrush As New SolidBrush(Color.FromArgb(167, 229, 255)), computerBrush As New SolidBrush(Color.FromArgb(255, 167, 167)), levelBrush As New SolidBrush(Color.FromArgb(167, 255, 169))
-            g.DrawString(CStr(addLeadingZeros(CStr(CInt(playerScore)))), scoreFont, playerBrush, New Point(134, 510))
-            g.DrawString(CStr(addLeadingZeros(CStr(CInt(computerScore)))), scoreFont, computerBrush, New Point(374, 510))
-            g.DrawString(CStr(addLeadingZeros(CStr(CInt(levelCount - 1)))), scoreFont, levelBrush, New Point(624, 510))
+            g.DrawString(CStr(addLeadingZeros(CStr(playerScore))), scoreFont, playerBrush, New Point(134, 510))
+            g.DrawString(CStr(addLeadingZeros(CStr(computerScore))), scoreFont, computerBrush, New Point(374, 510))
+            g.DrawString(CStr(addLeadingZeros(CStr(levelCount - 1))), scoreFont, levelBrush, New Point(624, 510))
         End Using
     End Sub
 
     'DRAWS der HINTERGRUND
     Private Sub drawBackground(ByRef g As Graphics)
-        g.DrawImage(backgroundImages(1), 0, 0, CInt(backgroundImages(1).Width), CInt(backgroundImages(1).Height))
+        g.DrawImage(backgroundImages(1), 0, 0, backgroundImages(1).Width, backgroundImages(1).Height)
 
     End Sub
 
     'DRAWING HAPPENS EVERY TIME THE TIMER FIRES
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim leftPaddle As Integer = CInt(paddleX - (25))
-        Dim rightPaddle As Integer = CInt(paddleX + (25))
+        Dim leftPaddle As Integer = paddleX - (25)
+        Dim rightPaddle As Integer = paddleX + (25)
 
         Dim g As Graphics = Me.CreateGraphics()
         Dim myPen As Pen
@@ -190,13 +190,13 @@ Friend Class frmPingPong
 
             Timer1.Enabled = False
 
-            Dim x As Boolean = askAQuestion()
+            Dim answeredRight As Boolean = askAQuestion()
 
             ' The level rises only when the player leads and answers correctly. A wrong answer
             ' while leading leaves it unchanged; not leading lowers it by one, but never below 1.
             ' Scores are never reset.
             If playerScore > computerScore Then
-                If x = True Then
+                If answeredRight = True Then
                     levelCount = levelCount + 1
                     Module1.MsgBox(c.ar(-1384844339) & CStr(levelCount) & c.ar(-1384844299) & CStr(playerScore) & c.ar(-1384844537) & CStr(computerScore) & c.ar(-1384862106), MsgBoxStyle.OkOnly, "")
                 End If
@@ -213,16 +213,16 @@ Friend Class frmPingPong
             If deltaX >= 0 Then
                 ' Speed becomes levelCount but the direction is kept, e.g. level 3 moving left
                 ' gives -3.
-                deltaX = CInt(levelCount)
+                deltaX = levelCount
             Else
-                deltaX = -CInt(levelCount)
+                deltaX = -levelCount
             End If
 
             'DELTAY
             If deltaY >= 0 Then
-                deltaY = CInt(levelCount)
+                deltaY = levelCount
             Else
-                deltaY = -CInt(levelCount)
+                deltaY = -levelCount
             End If
 
 

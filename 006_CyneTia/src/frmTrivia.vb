@@ -169,8 +169,8 @@ Public Class frmTrivia
                     Dim answer As String = answerData(2).ToLower.Trim
 
                     If isCorrect(answer, list(currentQuestionID), accentNotRequired) Then
-                        If notQuestion = True Then
-                            notQuestion = False
+                        If questionOpen = True Then
+                            questionOpen = False
                             Net.sendText("alert*" & answerData(1) & " got the question right last time!")
 
                             Dim foundPlayer As Boolean = False
@@ -223,7 +223,7 @@ Public Class frmTrivia
     End Sub
 
     Private Sub updateScores()
-        Dim yup As New List(Of playerInfo)
+        Dim ranked As New List(Of playerInfo)
 
         While scores.Count <> 0
             Dim high As playerInfo = scores(0)
@@ -234,12 +234,12 @@ Public Class frmTrivia
                 End If
             Next
 
-            yup.Add(high)
+            ranked.Add(high)
             scores.Remove(high)
         End While
 
         scores.Clear()
-        scores.AddRange(yup)
+        scores.AddRange(ranked)
 
         Dim toSend As String = String.Empty
 
@@ -495,7 +495,7 @@ Public Class frmTrivia
 
             time_left -= 1
         Else
-            notQuestion = True
+            questionOpen = True
             time_left = 5
 
             findNextQuestionToStudy()
@@ -515,7 +515,7 @@ Public Class frmTrivia
         End If
     End Sub
 
-    Dim notQuestion As Boolean = False
+    Dim questionOpen As Boolean = False
 
     Private Sub txtAnswer_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAnswer.KeyPress
         If e.KeyChar = ControlChars.Cr Then

@@ -251,12 +251,12 @@ skipResizing2:
                 ' MsgBox keeps processing messages, so the timer is stopped to keep ticks from
                 ' scrolling the tunnel and adding hits under the popups.
                 Timer1.Enabled = False
-                Dim getC As Boolean
-                getC = askAQuestion()
+                Dim answeredRight As Boolean
+                answeredRight = askAQuestion()
                 If Me.Visible Then Me.Activate()
                 Call checkTotalHits()
                 Call displayStatsPopup()
-                If getC = True Then
+                If answeredRight = True Then
                     ' Each correct answer narrows the gap by 2: 80, 78 ... 30, 28, then it stays
                     ' at 28.
                     If tunnelSizeY >= 30 Then
@@ -300,7 +300,7 @@ skipResizing2:
     Private Sub frmTunnel_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
         Dim bColor As Drawing2D.LinearGradientBrush
-        bColor = New Drawing2D.LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), System.Drawing.Color.FromArgb(CType(CType(232, Byte), Integer), CType(CType(232, Byte), Integer), CType(CType(232, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)))
+        bColor = New Drawing2D.LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), System.Drawing.Color.FromArgb(232, 232, 232), System.Drawing.Color.FromArgb(255, 255, 255))
         eventArgs.Graphics.FillRectangle(bColor, New Rectangle(Point.Empty, Size))
         bColor.Dispose()
 

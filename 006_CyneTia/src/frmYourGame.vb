@@ -10,7 +10,7 @@ Friend Class frmYourGame
 	''' Counted in timer ticks, not seconds; with the 60000 ms interval, a value of 5 means a
 	''' question every 5 minutes.
 	''' </summary>
-	Dim intAmountOfSecondsBetweenReturns As Short
+	Dim ticksBetweenQuestions As Short
 	Dim intCounter As Short
 	
 	Dim intWaitSeconds As Integer
@@ -39,18 +39,18 @@ Friend Class frmYourGame
                 Select Case cboTime.Text
 
                     Case c.ar(-1384880763)
-                        intAmountOfSecondsBetweenReturns = 1
+                        ticksBetweenQuestions = 1
                     Case c.ar(-1384880744)
-                        intAmountOfSecondsBetweenReturns = 2
+                        ticksBetweenQuestions = 2
                     Case c.ar(-1384880722)
-                        intAmountOfSecondsBetweenReturns = 3
+                        ticksBetweenQuestions = 3
                     Case c.ar(-1384880700)
-                        intAmountOfSecondsBetweenReturns = 5
+                        ticksBetweenQuestions = 5
                     Case c.ar(-1384880678)
-                        intAmountOfSecondsBetweenReturns = 10
+                        ticksBetweenQuestions = 10
                     ' Typed text that matches no list entry falls back to one tick.
                     Case Else
-                        intAmountOfSecondsBetweenReturns = 1
+                        ticksBetweenQuestions = 1
 
                 End Select
 
@@ -91,7 +91,7 @@ Friend Class frmYourGame
 	
 		intCounter = intCounter + 1
 		
-		If intCounter >= intAmountOfSecondsBetweenReturns Then
+		If intCounter >= ticksBetweenQuestions Then
 			
 			intCounter = 0
 			' The timer pauses during the question, so the next interval starts from zero after it
