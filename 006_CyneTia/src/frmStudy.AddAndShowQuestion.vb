@@ -72,10 +72,10 @@ Partial Friend Class frmStudy
 
         Len(txtQuestion.Text)
         txtAnswer.Text = cleanString(txtAnswer.Text)
-        Dim lngB As Short
-        Dim lngX As Short
-        lngX = CShort(Len(txtQuestion.Text))
-        lngB = CShort(Len(txtAnswer.Text))
+        Dim answerLength As Short
+        Dim questionLength As Short
+        questionLength = CShort(Len(txtQuestion.Text))
+        answerLength = CShort(Len(txtAnswer.Text))
 
         If txtQuestion.Text <> String.Empty And txtAnswer.Text <> String.Empty Then
             ' Caps the set at 2990 questions; at 2991 or more, the add is refused with a message.
@@ -84,7 +84,7 @@ Partial Friend Class frmStudy
             Else
                 startTime = Now
                 'only allow adding question if it's not there yet.
-                If Not alreadyInDatabse(Mid(txtQuestion.Text, 1, lngX), Mid(txtAnswer.Text, 1, lngB)) And txtAnswer.Visible = True Then
+                If Not alreadyInDatabse(Mid(txtQuestion.Text, 1, questionLength), Mid(txtAnswer.Text, 1, answerLength)) And txtAnswer.Visible = True Then
                     addQuestion(txtQuestion.Text, txtAnswer.Text)
                     currentPos = findNextQuestionToStudy()
                 End If

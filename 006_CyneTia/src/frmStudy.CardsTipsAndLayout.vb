@@ -156,9 +156,9 @@ Partial Class frmStudy
         ' The header is drawn whenever the page starts at card 1, which includes the back of the
         ' first page.
         If printingPrintedCount = 1 Then
-            Dim g1 As JC.Printing.lineSplitResult
-            g1 = printMultiline(e, "CyneTia Test Pages", closeFont, location, e.MarginBounds.Width, 0)
-            g.DrawString(g1.text, closeFont, Brushes.Black, location)
+            Dim headerLines As JC.Printing.lineSplitResult
+            headerLines = printMultiline(e, "CyneTia Test Pages", closeFont, location, e.MarginBounds.Width, 0)
+            g.DrawString(headerLines.text, closeFont, Brushes.Black, location)
 
         End If
         location = New Point(225, 150)
@@ -656,14 +656,14 @@ Partial Class frmStudy
     Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TabPage1.Paint
         ' Both points share the same X, so the gradient runs vertically, from light grey at the
         ' bottom to white at the top. It fills an area the size of the form.
-        Dim tourcolor As New LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), Color.FromArgb(232, 232, 232), Color.FromArgb(255, 255, 255))
-        e.Graphics.FillRectangle(tourcolor, New Rectangle(Point.Empty, Me.Size))
-        tourcolor.Dispose()
+        Dim backgroundBrush As New LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), Color.FromArgb(232, 232, 232), Color.FromArgb(255, 255, 255))
+        e.Graphics.FillRectangle(backgroundBrush, New Rectangle(Point.Empty, Me.Size))
+        backgroundBrush.Dispose()
     End Sub
 
     Private Sub TabPage2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TabPage2.Paint
-        Dim tourcolor As New LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), Color.FromArgb(232, 232, 232), Color.FromArgb(255, 255, 255))
-        e.Graphics.FillRectangle(tourcolor, New Rectangle(Point.Empty, Me.Size))
-        tourcolor.Dispose()
+        Dim backgroundBrush As New LinearGradientBrush(New Point(Me.Width, Me.Height), New Point(Me.Width, 0), Color.FromArgb(232, 232, 232), Color.FromArgb(255, 255, 255))
+        e.Graphics.FillRectangle(backgroundBrush, New Rectangle(Point.Empty, Me.Size))
+        backgroundBrush.Dispose()
     End Sub
 End Class

@@ -19,7 +19,7 @@ Partial Friend Class frmStudy
             If answer = 1 Then
                 ' get file name.
                 If e = "" Then
-                    e = openDialog(startPath, "Open a file", ".stx")
+                    e = openDialog(startPath, "Open a file", Extension)
                 End If
                 If e <> "" Then
                     ' The arrays are cleared before reading, so the new file never merges with the
@@ -42,7 +42,7 @@ Partial Friend Class frmStudy
                 ' Question positions are 1-based; every loop runs from 1 To questionCount.
                 currentPos = 1                                                          ' start on question 1
                 jc.QuickStart.checkQuestionCount()
-                Dim X As Long = findNextQuestionToStudy()                               ' find next question.
+                findNextQuestionToStudy()                                              ' find next question.
                 frmViewAll.refreshViewAll()
                 calculateTimes()
                 ' PerformClick starts reading aloud through the same handler as a user click on
@@ -132,7 +132,7 @@ Partial Friend Class frmStudy
         If saveName <> "" Then
             ' Only a name with no dot at all gets .stx added. "my.list" keeps its own extension
             ' and is saved as given.
-            If InStr(1, saveName, ".") < 1 Then saveName = insertText(saveName, ".stx", Len(saveName))    ' if there is no dot add .stx extension.
+            If InStr(1, saveName, ".") < 1 Then saveName = insertText(saveName, Extension, Len(saveName))    ' if there is no dot add .stx extension.
             answer = 1
             Dim file As New System.IO.FileInfo(saveName)
             If file.Exists = True Then answer = MsgBox("File exists" & vbCrLf & saveName & " ... overwrite?", MsgBoxStyle.OkCancel)
@@ -301,7 +301,7 @@ theEnd_mnuSaveAs_Click:
                     list(X).questionText = list(X).answer
                     list(X).answer = temp
                 Next X
-                Dim y As Long = findNextQuestionToStudy()
+                findNextQuestionToStudy()
                 frmViewAll.refreshViewAll()
                 mnuViewAll.PerformClick()
             End If

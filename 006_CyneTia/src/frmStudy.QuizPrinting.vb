@@ -180,19 +180,19 @@ Partial Friend Class frmStudy
         End If
 
         For printQestionIndex = printQestionIndex To questionCount
-            Dim correctAnswer As String = String.Empty
-            Dim testHdr As String
+            Dim questionBlock As String = String.Empty
+            Dim optionText As String
 
             Dim questionString As String = printQestionIndex & c.ar(-1384904823) & convertToQuestion(dirtyString(list(qIndex(printQestionIndex)).questionText, False))
             Dim result As CyneTia.JC.Printing.lineSplitResult = printMultiline(e, questionString, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width, 0)
 
-            correctAnswer = result.text & c.ar(-1384904742)
+            questionBlock = result.text & c.ar(-1384904742)
             Dim ix As Integer
             ' Needs at least three entries. searchCount reaches 3 when the answer takes one of the
             ' four slots.
             Dim distractors() As String = findDistractors(qIndex(printQestionIndex))
             Dim searchCount As Integer = 0
-            Dim c2 As CyneTia.JC.Printing.lineSplitResult
+            Dim optionLines As CyneTia.JC.Printing.lineSplitResult
             ' questionSelect must fall in 1 to 4. Any other value fills all four slots with
             ' distractors.
             Dim questionSelect As Integer = rand.Next(1, 5)
@@ -200,24 +200,24 @@ Partial Friend Class frmStudy
                 If questionSelect = ix Then ''print the answer in this slot
                     ' Chr(ix + 96) gives the option letter: 1 becomes "a" (97) and 4 becomes "d"
                     ' (100).
-                    testHdr = c.ar(-1384905926) & Chr(ix + 96) & c.ar(-1384904823) & dirtyString(list(qIndex(printQestionIndex)).answer, False)
+                    optionText = c.ar(-1384905926) & Chr(ix + 96) & c.ar(-1384904823) & dirtyString(list(qIndex(printQestionIndex)).answer, False)
                 Else
                     ''substitute a distractor in this slot
-                    testHdr = c.ar(-1384905926) & Chr(ix + 96) & c.ar(-1384904823) & dirtyString(distractors(searchCount), False)
+                    optionText = c.ar(-1384905926) & Chr(ix + 96) & c.ar(-1384904823) & dirtyString(distractors(searchCount), False)
                     searchCount += 1
                 End If
 
                 ' Options wrap at half the margin width.
-                c2 = printMultiline(e, testHdr, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width / 2, 0)
-                correctAnswer &= c2.text & c.ar(-1384862106)
+                optionLines = printMultiline(e, optionText, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width / 2, 0)
+                questionBlock &= optionLines.text & c.ar(-1384862106)
 
             Next
             result = Nothing
 
             ' The question and its options are measured as one block, so they move to the next
             ' page together.
-            result = printMultiline(e, correctAnswer, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width, 0)
-            If result.NewPageRequired = False And c2.NewPageRequired = False Then
+            result = printMultiline(e, questionBlock, printFont, New Point(e.MarginBounds.Left, pos.Y), e.MarginBounds.Width, 0)
+            If result.NewPageRequired = False And optionLines.NewPageRequired = False Then
 
                 g.DrawString(result.text, printFont, Brushes.Black, pos)
                 pos.Y += result.splitTextHeight + 10
@@ -261,8 +261,7 @@ Partial Friend Class frmStudy
         deck = qIndexSheet
 
         ' 1 to 100000, on the same reasoning as in the multiple-choice test.
-        Dim randVal As Long = Int(Rnd() * 100000) + 1
-        globalTestVer = randVal
+        globalTestVer = Int(Rnd() * 100000) + 1
 
         If printQestionIndex = 1 Then
             splitLines = printMultiline(ev, c.ar(-1384905904), printFontBold, pos, ev.MarginBounds.Width, 0)
@@ -376,8 +375,7 @@ Partial Friend Class frmStudy
         Dim printPrevDia As PrintPreviewDialog
         ' Chosen once before printing. The matching header and the answer key then show the same
         ' version number.
-        Dim randVal As Long = Int(Rnd() * 100000) + 1
-        globalTestVer = randVal
+        globalTestVer = Int(Rnd() * 100000) + 1
 
         ' schuffleDeck needs slots that hold no card number yet, so each job starts from new arrays.
         ReDim qIndexSheet(3000)

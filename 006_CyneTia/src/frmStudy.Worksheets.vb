@@ -282,9 +282,9 @@ ErrorHandler:
         '-------------------------------------------
         'Drawing the picture in the right hand side 
         '-------------------------------------------
-        Dim Avatar As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "images", "logo.png"))
+        Dim logo As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "images", "logo.png"))
         ' The logo is right-aligned, and its bottom edge sits on the dashed line.
-        g.DrawImage(Avatar, (e.MarginBounds.Right - Avatar.Width), (pP.Y - Avatar.Height), Avatar.Width, Avatar.Height)
+        g.DrawImage(logo, (e.MarginBounds.Right - logo.Width), (pP.Y - logo.Height), logo.Width, logo.Height)
         ' topMargin now serves as a y position, starting 8 px above the dashed line.
         topMargin = pP.Y - 8
         '-----------------
@@ -332,15 +332,15 @@ ErrorHandler:
                 ' a margin of 150 - 50 = 100. The label width is not included in the centring.
                 horizontalMargin = ((e.MarginBounds.Width / 4) - (splitText.splitTextWidth / 2))
                 g.DrawString("Question: ", printFont, Brushes.Black, New Point(e.MarginBounds.Left + horizontalMargin, pP.Y + verticalMargin))
-                g.DrawString(splitText.text, printFont, Brushes.Black, New Point(CInt(e.MarginBounds.Left + horizontalMargin + questionHeader.Width), CInt((pP.Y + verticalMargin))))
+                g.DrawString(splitText.text, printFont, Brushes.Black, New Point(CInt(e.MarginBounds.Left + horizontalMargin + questionHeader.Width), pP.Y + verticalMargin))
                 '----------------------------------------------------------------------------------------'
                 verticalMargin = ((lineHeight / 2) - (splitText2.splitTextHeight / 2))
                 horizontalMargin = ((e.MarginBounds.Width / 4) - (splitText2.splitTextWidth / 2))
                 g.DrawString("Answer: ", printFont, Brushes.Black, New Point(CInt(e.MarginBounds.Left + (e.MarginBounds.Width / 2) + horizontalMargin), (pP.Y + verticalMargin)))
-                g.DrawString(splitText2.text, printFont, Brushes.Black, New Point(CInt(e.MarginBounds.Left + (e.MarginBounds.Width / 2) + horizontalMargin + answerHeader.Width), CInt(pP.Y + verticalMargin)))
+                g.DrawString(splitText2.text, printFont, Brushes.Black, New Point(CInt(e.MarginBounds.Left + (e.MarginBounds.Width / 2) + horizontalMargin + answerHeader.Width), pP.Y + verticalMargin))
 
                 'will draw line under the Question and Answer
-                pP.Y += CInt(lineHeight + 5)
+                pP.Y += lineHeight + 5
                 'draw the cut line
                 topMargin = e.MarginBounds.Left
                 Do While topMargin + 4 < e.MarginBounds.Right ' (total dots across page plus space between dots)

@@ -284,10 +284,10 @@ Partial Class frmStudy
             ' whole process at once. No Finally blocks, FormClosing handlers or Dispose calls run
             ' after it, so a failure here ends the application rather than returning a half-built
             ' form.
-            If ErrLog("" & ex.Message, "") Then
+            If ErrLog(ex.Message, "") Then
                 Module1.MsgBox("", MsgBoxStyle.OkOnly, String.Empty)
             Else
-                Module1.MsgBox("" & ex.Message, MsgBoxStyle.OkOnly, String.Empty)
+                Module1.MsgBox(ex.Message, MsgBoxStyle.OkOnly, String.Empty)
             End If
             End
         End Try

@@ -6,7 +6,6 @@ Module modPrinting
         position = 0
         printLineCount = 0
         Dim printDialog_ As New PrintDialog
-        Dim result_ As Windows.Forms.DialogResult
         With printDialog_
 
             .AllowSomePages = True
@@ -26,8 +25,7 @@ Module modPrinting
                 e.Print()
             End If
         End If
-        result_ = returnValue
-        Return result_
+        Return returnValue
     End Function
 
     Public Sub readyPrint(ByVal e As Object, ByRef ev As System.Drawing.Printing.PrintPageEventArgs, ByRef pagecount As Integer, _
@@ -41,8 +39,8 @@ Module modPrinting
         End If
     End Sub
     Private Sub readyPrintContd(ByVal e As Object, ByRef ev As System.Drawing.Printing.PrintPageEventArgs, ByVal lines As Integer, ByVal font_type As Font, ByVal line1 As String, ByVal line2 As String)
-        Dim printLineWidth As Double
-        Dim printLineWidth2 As Double
+        Dim textLines As Double
+        Dim textLines2 As Double
         Dim myRectangle As RectangleF
         Dim myRectangle2 As RectangleF
         Dim long_ As Boolean = False
@@ -65,16 +63,16 @@ Module modPrinting
 
         ' Vertical offset for this line is the top margin plus the lines already used on this
         ' page; for example, top 100, 3 lines used and a font height of 20 give 160.
-        Dim note As Single = yPos + (printLineCount * font_type.GetHeight(ev.Graphics))
+        Dim lineTop As Single = yPos + (printLineCount * font_type.GetHeight(ev.Graphics))
 
         ' 0 prints across the full width, 1 in the left half, 2 in the right half and 3 prints
         ' both halves side by side.
         If lines = 0 Then
-            myRectangle = New RectangleF(xPos, note, ev.PageBounds.Width - (xPos * 2), ev.PageBounds.Height - (yPos * 2))
-            printLineWidth = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, ev.PageBounds.Width - (xPos * 2), ev.PageBounds.Height - (yPos * 2))
-            If printLineCount + printLineWidth <= linesPerPage Then
+            myRectangle = New RectangleF(xPos, lineTop, ev.PageBounds.Width - (xPos * 2), ev.PageBounds.Height - (yPos * 2))
+            textLines = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, ev.PageBounds.Width - (xPos * 2), ev.PageBounds.Height - (yPos * 2))
+            If printLineCount + textLines <= linesPerPage Then
                 ev.Graphics.DrawString(line1, font_type, Brushes.Black, myRectangle, New StringFormat)
-                printLineCount += printLineWidth
+                printLineCount += textLines
             Else
                 ' When the text does not fit, it is not drawn and the line count restarts at zero
                 ' for the next page.
@@ -83,45 +81,45 @@ Module modPrinting
             End If
         ElseIf lines = 1 Then
 
-            myRectangle = New RectangleF(xPos, note, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            myRectangle = New RectangleF(xPos, lineTop, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
 
-            printLineWidth = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            textLines = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
 
-            If printLineCount + printLineWidth <= linesPerPage Then
+            If printLineCount + textLines <= linesPerPage Then
                 ev.Graphics.DrawString(line1, font_type, Brushes.Black, myRectangle, New StringFormat)
-                printLineCount += printLineWidth
+                printLineCount += textLines
             Else
                 ev.HasMorePages = True
                 printLineCount = 0
             End If
         ElseIf lines = 2 Then
             ' The right column starts at the horizontal middle of the margin area.
-            myRectangle = New RectangleF(ev.MarginBounds.Width / 2 + ev.MarginBounds.Left, note, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
-            printLineWidth = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, ev.MarginBounds.Width / 2, ev.PageBounds.Height - (yPos * 2))
-            If printLineCount + printLineWidth <= linesPerPage Then
+            myRectangle = New RectangleF(ev.MarginBounds.Width / 2 + ev.MarginBounds.Left, lineTop, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            textLines = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, ev.MarginBounds.Width / 2, ev.PageBounds.Height - (yPos * 2))
+            If printLineCount + textLines <= linesPerPage Then
                 ev.Graphics.DrawString(line1, font_type, Brushes.Black, myRectangle, New StringFormat)
-                printLineCount += printLineWidth
+                printLineCount += textLines
             Else
                 ev.HasMorePages = True
                 printLineCount = 0
             End If
         ElseIf lines = 3 Then
 
-            myRectangle = New RectangleF(xPos, note, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
-            printLineWidth = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            myRectangle = New RectangleF(xPos, lineTop, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            textLines = MeasureStringLines(ev, PrintSingleLine, font_type, New StringFormat, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
 
-            myRectangle2 = New RectangleF(ev.MarginBounds.Width / 2 + ev.MarginBounds.Left, note, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
-            printLineWidth2 = MeasureStringLines(ev, line2, font_type, New StringFormat, ev.MarginBounds.Width / 2, ev.PageBounds.Height - (yPos * 2))
+            myRectangle2 = New RectangleF(ev.MarginBounds.Width / 2 + ev.MarginBounds.Left, lineTop, (ev.PageBounds.Width - xPos * 2) / 2, ev.PageBounds.Height - (yPos * 2))
+            textLines2 = MeasureStringLines(ev, line2, font_type, New StringFormat, ev.MarginBounds.Width / 2, ev.PageBounds.Height - (yPos * 2))
 
-            If printLineCount + printLineWidth <= linesPerPage And printLineCount + printLineWidth2 <= linesPerPage Then
+            If printLineCount + textLines <= linesPerPage And printLineCount + textLines2 <= linesPerPage Then
                 ev.Graphics.DrawString(line1, font_type, Brushes.Black, myRectangle, New StringFormat)
                 ev.Graphics.DrawString(line2, font_type, Brushes.Black, myRectangle2, New StringFormat)
                 ' A two-column row advances by the taller column, so the next row starts below
                 ' both.
-                If printLineWidth > printLineWidth2 Then
-                    printLineCount += printLineWidth
+                If textLines > textLines2 Then
+                    printLineCount += textLines
                 Else
-                    printLineCount += printLineWidth2
+                    printLineCount += textLines2
                 End If
             Else
                 ev.HasMorePages = True
