@@ -148,20 +148,16 @@ Partial Module Module1
     End Function
 
     Public Function TrimEX(ByVal text As String) As String
-        Dim tempString As String = text
         ' ControlChars.Cr repeats Chr(13). Only leading and trailing characters are removed.
-        text = tempString.Trim({" "c, Chr(9), Chr(13), ControlChars.Cr, ControlChars.Lf, Chr(11), Chr(23), ControlChars.NullChar})
-        Return text
+        Return text.Trim({" "c, ControlChars.Tab, Chr(13), ControlChars.Cr, ControlChars.Lf, ControlChars.VerticalTab, Chr(23), ControlChars.NullChar})
     End Function
 
     Public Function StripTags(ByVal text As String) As String
-        Dim tempString As String = System.Text.RegularExpressions.Regex.Replace(text, c.ar(-1384885306), String.Empty)
-        Return tempString
+        Return System.Text.RegularExpressions.Regex.Replace(text, c.ar(-1384885306), String.Empty)
     End Function
 
     Public Function removeQuotes(ByRef text As String) As String
-        Dim tempString As String = text.Replace(c.ar(-1384866241), String.Empty)
-        Return tempString
+        Return text.Replace(c.ar(-1384866241), String.Empty)
     End Function
 
     Public Function StripPipes(ByVal text As String) As String
@@ -268,7 +264,7 @@ Partial Module Module1
                 line = Replace(line, c.ar(-1384866260), c.ar(-1384866249))
 
                 If Not line Is Nothing Then
-                    endPoint = CType(line.Length(), Long) - 1
+                    endPoint = line.Length() - 1
 
                     For count = 0 To endPoint
 
@@ -371,7 +367,7 @@ Partial Module Module1
                 If Not line Is Nothing Then
                     tempQuestion = New question
                     tempStep = New extraStep
-                    tempString = Split(CStr(line), c.ar(-1384865910))
+                    tempString = Split(line, c.ar(-1384865910))
 
                     ' A line with only one field throws at tempString(1), and the empty Catch
                     ' skips that line.

@@ -31,24 +31,24 @@ Partial Module Module1
         ' Index arrays run 0..3000 and are read from 1, so questionCount must stay at 3000 or
         ' less.
         Dim intCurrentPosition(3000) As Short
-        Dim intCurrentDistractor(3000) As Integer
+        Dim shuffledOrder(3000) As Integer
         Dim timesThroughDeck As Integer
 
         Dim numberToAdd As Long = CType(Int(Rnd() * 100000) + 1, Long)
-        schuffleDeck(intCurrentDistractor)
+        schuffleDeck(shuffledOrder)
 
 
         webTestTopHTML()
 
         ' All output goes to file number 1, which must already be open when these lines run.
-        PrintLine(1, CStr(vbTab) + "var numberOfQuestions = " & questionCount & ";")
-        PrintLine(1, CStr(vbTab) + "var arrayOfAnswers = new Array(numberOfQuestions);")
-        PrintLine(1, CStr(vbTab) + "var arrayOfQuestions = new Array(numberOfQuestions);")
+        PrintLine(1, vbTab + "var numberOfQuestions = " & questionCount & ";")
+        PrintLine(1, vbTab + "var arrayOfAnswers = new Array(numberOfQuestions);")
+        PrintLine(1, vbTab + "var arrayOfQuestions = new Array(numberOfQuestions);")
 
-        PrintLine(1, CStr(vbTab) + "arrayOfAnswers = [")
+        PrintLine(1, vbTab + "arrayOfAnswers = [")
         ' Questions are written in the shuffled order held in entries 1..questionCount.
         For timesThroughDeck = 1 To questionCount
-            PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """,")
+            PrintLine(1, vbTab + vbTab + """" & scriptStringText(list(shuffledOrder(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).answer) & """,")
         Next
         PrintLine(1, "];")
 
@@ -57,8 +57,8 @@ Partial Module Module1
 
         For timesThroughDeck = 1 To questionCount
 
-            PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """;")
-            PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck - 1) & "];")
+            PrintLine(1, vbTab + vbTab + vbTab & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).questionText) & """;")
+            PrintLine(1, vbTab + vbTab + vbTab & "arrayOfQuestions[" & CStr(timesThroughDeck - 1) & "];")
 
 
         Next
@@ -96,11 +96,11 @@ Partial Module Module1
 
 
             'need to output a test to website with 3-5 questions in plain text
-            PrintLine(1, CStr(vbTab) + "var numberOfQuestions = " & questionCount & ";")
-            PrintLine(1, CStr(vbTab) + "var arrayOfAnswers = new Array(numberOfQuestions);")
-            PrintLine(1, CStr(vbTab) + "var arrayOfQuestions = new Array(numberOfQuestions);")
+            PrintLine(1, vbTab + "var numberOfQuestions = " & questionCount & ";")
+            PrintLine(1, vbTab + "var arrayOfAnswers = new Array(numberOfQuestions);")
+            PrintLine(1, vbTab + "var arrayOfQuestions = new Array(numberOfQuestions);")
 
-            PrintLine(1, CStr(vbTab) + "arrayOfAnswers = [")
+            PrintLine(1, vbTab + "arrayOfAnswers = [")
             For timesThroughDeck = 1 To questionCount
 
                 ' Slot 1 to 4 where the right answer appears for this question.
@@ -110,9 +110,9 @@ Partial Module Module1
                 'Figure out if answers are in right order or not
                 schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intRandomAnswers(timesThroughDeck), 4)
 
-                PrintLine(1, CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).answer) & """,")
+                PrintLine(1, vbTab + vbTab + """" & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).answer) & """,")
                 For timesThroughDeck2 = 1 To 4
-                    PrintLine(1, CStr(vbTab) + CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """,")
+                    PrintLine(1, vbTab + vbTab + vbTab + """" & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """,")
                 Next
                 PrintLine(1, String.Empty)
             Next
@@ -139,11 +139,11 @@ Partial Module Module1
 
                 schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intRandomAnswers(timesThroughDeck), 4)
 
-                PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """;")
+                PrintLine(1, vbTab + vbTab + vbTab & "arrayOfQuestions[" & CStr(timesThroughDeck) & "] = """ & scriptStringText(list(intRandomAnswers(timesThroughDeck)).questionText) & """;")
 
                 For timesThroughDeck2 = 1 To 4
 
-                    PrintLine(1, CType(vbTab, String) + CType(vbTab, String) + CType(vbTab, String) & "arrayOfQuestions[" & CStr(timesThroughDeck - 1) & "] = """ & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """ + """ & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """;")
+                    PrintLine(1, vbTab + vbTab + vbTab & "arrayOfQuestions[" & CStr(timesThroughDeck - 1) & "] = """ & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """ + """ & scriptStringText(list(multipleChoiceIsOrderRight(timesThroughDeck2)).answer) & """;")
 
                 Next
 
@@ -161,7 +161,7 @@ Partial Module Module1
         Dim multipleChoiceResults(4) As Short
         Dim multipleChoiceIsOrderRight(4) As Integer
         Dim intCurrentPosition(3000) As Short
-        Dim intCurrentDistractor(3000) As Integer
+        Dim shuffledOrder(3000) As Integer
         Dim timesThroughDeck As Integer
         Dim numberToAdd As Long
         Dim x As String
@@ -169,14 +169,14 @@ Partial Module Module1
         webWordSearchTopHTML()
 
         numberToAdd = CType(Int(Rnd() * 100000) + 1, Long)
-        schuffleDeck(intCurrentDistractor)
+        schuffleDeck(shuffledOrder)
 
 
         'need to output a test to website with 3-5 questions in plain text
-        PrintLine(1, CStr(vbTab) + "var numberOfQuestions = " & questionCount & ";")
-        PrintLine(1, CStr(vbTab) + "var arrayOfAnswers = new Array(numberOfQuestions);")
-        PrintLine(1, CStr(vbTab) + "var arrayOfQuestions = new Array(numberOfQuestions);")
-        PrintLine(1, CStr(vbTab) + "var arrayOfWordSearchWords = [")
+        PrintLine(1, vbTab + "var numberOfQuestions = " & questionCount & ";")
+        PrintLine(1, vbTab + "var arrayOfAnswers = new Array(numberOfQuestions);")
+        PrintLine(1, vbTab + "var arrayOfQuestions = new Array(numberOfQuestions);")
+        PrintLine(1, vbTab + "var arrayOfWordSearchWords = [")
 
 
         'Write the answers to file.
@@ -186,9 +186,9 @@ Partial Module Module1
             multipleChoiceResults(intCurrentPosition(timesThroughDeck)) = intCurrentPosition(timesThroughDeck)
 
             'Correct Answer.
-            schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intCurrentDistractor(timesThroughDeck), 4)
+            schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), shuffledOrder(timesThroughDeck), 4)
 
-            x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
+            x = vbTab + vbTab + """" & scriptStringText(list(shuffledOrder(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).answer) & """, """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).answer) & """;"
 
             If timesThroughDeck = questionCount Then x = x.Replace(""";", """,")
             PrintLine(1, x)
@@ -211,7 +211,7 @@ Partial Module Module1
         Dim multipleChoiceResults(4) As Short
         Dim multipleChoiceIsOrderRight(4) As Integer
         Dim intCurrentPosition(3000) As Short
-        Dim intCurrentDistractor(3000) As Integer
+        Dim shuffledOrder(3000) As Integer
         Dim timesThroughDeck As Integer
         Dim numberToAdd As Long
         Dim x As String
@@ -228,13 +228,13 @@ Partial Module Module1
         Else
 
             numberToAdd = CType(Int(Rnd() * 100000) + 1, Long)
-            schuffleDeck(intCurrentDistractor)
+            schuffleDeck(shuffledOrder)
 
             'need to output a test to website with 3-5 questions in plain text
-            PrintLine(1, CStr(vbTab) + "var numberOfQuestions = " & questionCount & ";")
-            PrintLine(1, CStr(vbTab) + "var arrayOfAnswers = new Array(numberOfQuestions);")
-            PrintLine(1, CStr(vbTab) + "var arrayOfQuestions = new Array(numberOfQuestions);")
-            PrintLine(1, CStr(vbTab) + "var arrayOfWordSearchWords = [")
+            PrintLine(1, vbTab + "var numberOfQuestions = " & questionCount & ";")
+            PrintLine(1, vbTab + "var arrayOfAnswers = new Array(numberOfQuestions);")
+            PrintLine(1, vbTab + "var arrayOfQuestions = new Array(numberOfQuestions);")
+            PrintLine(1, vbTab + "var arrayOfWordSearchWords = [")
 
 
             'Write the answers to file.
@@ -244,9 +244,9 @@ Partial Module Module1
                 multipleChoiceResults(intCurrentPosition(timesThroughDeck)) = intCurrentPosition(timesThroughDeck)
 
                 'Correct Answer.
-                schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), intCurrentDistractor(timesThroughDeck), 4)
+                schuffleDeckWithAns(multipleChoiceIsOrderRight, intCurrentPosition(timesThroughDeck), shuffledOrder(timesThroughDeck), 4)
 
-                x = CStr(vbTab) + CStr(vbTab) + """" & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """, """ & scriptStringText(list(intCurrentDistractor(timesThroughDeck)).answer) & """;"
+                x = vbTab + vbTab + """" & scriptStringText(list(shuffledOrder(timesThroughDeck)).questionText) & """, """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).answer) & """, """ & scriptStringText(list(shuffledOrder(timesThroughDeck)).answer) & """;"
                 ' The closing "; of the final row becomes ", before the array is closed below.
                 If timesThroughDeck = questionCount Then x = x.Replace(""";", """,")
                 PrintLine(1, x)
@@ -367,8 +367,8 @@ Partial Module Module1
             ' Kept in a module field so code outside this call can read the last result.
             globalAskQuestionGotRightStorage = True
 
-            f2 = New frmCorrect(findBestTranslation("Correct", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False))
-            f2.ShowDialog()
+            messageForm = New frmCorrect(findBestTranslation("Correct", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False))
+            messageForm.ShowDialog()
 
             list(currentPos).timesRight += 1
             list(currentPos).streak += 1
@@ -376,8 +376,8 @@ Partial Module Module1
             'incorrect, show both answers
             askAQuestion = False
             globalAskQuestionGotRightStorage = False
-            f2 = New frmCorrect(findBestTranslation("Incorrect", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False) & vbCrLf & findBestTranslation("Your answer: ", Nothing) & currentAns)
-            f2.ShowDialog()
+            messageForm = New frmCorrect(findBestTranslation("Incorrect", Nothing), findBestTranslation("Question", Nothing) & ": " & dirtyString(list(currentPos).questionText, False) & vbCrLf & findBestTranslation("Answer", Nothing) & ": " & dirtyString(list(currentPos).answer, False) & vbCrLf & findBestTranslation("Your answer: ", Nothing) & currentAns)
+            messageForm.ShowDialog()
 
 
             ' timesWrong only grows while it is not above timesRight. With 2 right and 3 wrong a

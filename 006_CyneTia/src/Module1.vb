@@ -52,7 +52,7 @@ Partial Module Module1
 	Public translationMatrix As New List(Of question)
 	Public languageControlMatrix As New List(Of controlTranslations)
 	Public globalAskQuestionGotRightStorage As Boolean
-	Public f2 As New frmCorrect
+	Public messageForm As New frmCorrect
 	Public questionType As questionTypeEnum = questionTypeEnum.FillInTheBlank
 	Public Enum questionTypeEnum
 		MultipleChoice
@@ -131,9 +131,9 @@ Partial Module Module1
 	Public Function MsgBox(prompt As String, Optional buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional title As String = "") As MsgBoxResult
 		If buttons = MsgBoxStyle.OkOnly Then
 
-			f2 = New frmCorrect(title, prompt)
-			f2.TopMost = True
-			f2.ShowDialog()
+			messageForm = New frmCorrect(title, prompt)
+			messageForm.TopMost = True
+			messageForm.ShowDialog()
 			' Nothing converts to 0, which is not MsgBoxResult.Ok, so callers cannot test the
 			' result of an OkOnly box.
 			Return Nothing
@@ -192,8 +192,7 @@ Partial Module Module1
 				End If
 			End If
 		End If
-		Dim temp As New Font(bFont, 12, FontStyle.Bold)
-		Return temp
+		Return New Font(bFont, 12, FontStyle.Bold)
 
 
 
@@ -345,13 +344,9 @@ errHandler:
 	End Sub
 
 	Public Function InsertString(ByRef x As Object, ByRef insertionString As Object, ByRef Spot As Object) As String
-		Dim temp As String
-
 		' Spot is 1-based: "abcd", "X", 3 gives "abXcd". A Spot below 1 makes Mid throw, and
 		' nothing catches it.
-		temp = Mid(x, 1, Spot - 1) & insertionString & Mid(x, Spot)
-
-		Return temp
+		Return Mid(x, 1, Spot - 1) & insertionString & Mid(x, Spot)
 	End Function
 
 	Function speechTextCleanup(ByRef inString As String) As String

@@ -67,9 +67,7 @@ Class clsCollection
     End Sub
 
     Public Function Count() As Int16
-        Dim Count_ As Int16
-        Count_ = lenght
-        Count = Count_
+        Count = lenght
     End Function
 
     Private Sub Assign(ByRef index As Int16, ByRef Value As Object)

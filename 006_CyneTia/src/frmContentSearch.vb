@@ -245,8 +245,7 @@ Public Class frmContentSearch
             Dim receiveStream As Stream = response.GetResponseStream()
             Using readStream As StreamReader = New StreamReader(receiveStream)
             'map data to object
-            Dim iString As String = readStream.ReadToEnd
-            Dim ReturnedJson As JObject = JObject.Parse(iString)
+            Dim ReturnedJson As JObject = JObject.Parse(readStream.ReadToEnd)
             itemArray = CType(ReturnedJson("results"), JArray)
             End Using
             End Using

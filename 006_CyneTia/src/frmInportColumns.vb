@@ -73,7 +73,6 @@ Public Class frmInportColumns
         For Each tmp In fileLines
             ' Any exception skips just this line and the loop moves on to the next one.
             Try
-                tmp = CType(tmp, String)
 
                 tmp = Replace(tmp, vbTab & vbTab, vbTab & vbTab & String.Empty)
                 If Not tmp Is Nothing Then
@@ -260,10 +259,9 @@ Public Class frmInportColumns
             ' the UI thread.
             Application.DoEvents()
 
-            Dim myString As String = fileLocation
             Dim subPath As String = String.Empty
 
-            Dim fileReadStr As String = GetFileContents(myString, subPath)
+            Dim fileReadStr As String = GetFileContents(fileLocation, subPath)
 
             ' Only CRLF splits lines. A file with LF-only endings arrives as a single line.
             fileLines = Split(fileReadStr, vbCrLf)
@@ -429,12 +427,12 @@ Public Class frmInportColumns
                         tmps = tmps.Replace(Chr(6), ","c)
                     Next tmps
 
-                    Dim newRow As Integer
+                    Dim extraColumn As Integer
 
                     'check to make sure we have enough columns...
-                    For newRow = 0 To (UBound(arr) - DataGridView1.Columns.Count)
+                    For extraColumn = 0 To (UBound(arr) - DataGridView1.Columns.Count)
                         DataGridView1.Columns.Add("col ???", "??? header")
-                    Next newRow
+                    Next extraColumn
 
                     Dim tmpRow As New DataGridViewRow
                     Dim var As String

@@ -26,8 +26,8 @@ Public Class frmLanguageChooser
             Else
                 ' The saved language is a file path; only its bare file name is matched against
                 ' the start of each entry.
-                Dim kk As String = Path.GetFileNameWithoutExtension(language)
-                index = lstLanguages.FindString(kk)
+                Dim languageName As String = Path.GetFileNameWithoutExtension(language)
+                index = lstLanguages.FindString(languageName)
             End If
 
             ' No match yields -1, so SetSelected throws and the empty Catch leaves nothing

@@ -118,9 +118,7 @@ Friend Class question
 
     Public Shared Function getListFromXML(ByVal xmlText As String) As List(Of extraStep)
 
-        Dim e As New List(Of extraStep)
-
-        Return e
+        Return New List(Of extraStep)
     End Function
 
     Public Function getXMLstring(ByVal extra As extraType) As String
