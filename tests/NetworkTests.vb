@@ -67,12 +67,8 @@ Public Class NetworkTests
         Return boxes
     End Function
 
-    Private Shared Sub Enter(ByVal form As Form, ByVal box As String, ByVal text As String)
-        C(form, box).Text = text
-        Run(form, box & "_KeyPress", New KeyPressEventArgs(ChrW(13)))
-    End Sub
 
-    ' Joining needs JC.Net's hidden handshake word (Net.vb:220), so a second window can't join here (README); the
+    ' Joining needs JC.Net's hidden handshake word (Net.vb:230), so a second window can't join here (README); the
     ' host listens on 127.0.0.1 and handles a player's messages as they arrive.
     <Fact>
     Public Sub TriviaHostListensAsksGradesAndEnds()

@@ -30,7 +30,7 @@ Public Class SetsTests
         o.GetType().GetMethod(name, F).Invoke(o, {Nothing, EventArgs.Empty})
     End Sub
 
-    Private Shared Sub Type2(ByVal form As Form, ByVal question As String, ByVal answer As String)
+    Private Shared Sub TypeCard(ByVal form As Form, ByVal question As String, ByVal answer As String)
         CType(Member(form, "txtQuestion"), TextBox).Text = question
         CType(Member(form, "txtAnswer"), TextBox).Text = answer
     End Sub
@@ -56,7 +56,7 @@ Public Class SetsTests
 
     Private Shared Sub AddCards(ByVal form As Form)
         For Each c In Cards
-            Type2(form, c(0), c(1))
+            TypeCard(form, c(0), c(1))
             Handler(form, "btnAdd_Click")
         Next
     End Sub
@@ -114,13 +114,13 @@ Public Class SetsTests
         Answered(Sub() Handler(form, "mnuSaveAs_Click"), setFile.Replace(".stx", ""))
         Assert.Equal(setFile, Member(form, "fullPath"))
         ' Every sixth tick of the autosave timer saves to the open setFile.
-        Type2(form, "Smallest planet", "Mercury")
+        TypeCard(form, "Smallest planet", "Mercury")
         Handler(form, "btnAdd_Click")
         For tick As Integer = 1 To 6
             Handler(form, "tmrAutoSave_Tick")
         Next
         ' Closing with a change unsaved asks first; Yes saves it and lets the window close.
-        Type2(form, "Hottest planet", "Venus")
+        TypeCard(form, "Hottest planet", "Venus")
         Handler(form, "btnAdd_Click")
         Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
         Assert.Equal(1, Answered(Sub() form.GetType().GetMethod("frmStudy_FormClosing", F).Invoke(form, {form, closing})))
@@ -191,7 +191,7 @@ Public Class SetsTests
     Public Sub CardListAddsEditsDeletesReversesAndResets()
         Dim form = Study()
         AddCards(form)
-        Type2(form, "No answer", "")
+        TypeCard(form, "No answer", "")
         Handler(form, "btnAdd_Click")
         Dim view As Form = Application.OpenForms("frmViewAll")
         Dim grid As DataGridView = Member(view, "questionList")
@@ -208,7 +208,7 @@ Public Class SetsTests
         CType(Var("list"), Array).GetValue(3).timesWrong = 2S
         M.GetField("currentPos", F).SetValue(Nothing, 1L)
         Handler(form, "toolStripDelete_Click")
-        Type2(form, "Smallest planet", "Mercury")
+        TypeCard(form, "Smallest planet", "Mercury")
         Handler(form, "btnAdd_Click")
         AssertCards(Cards(3), {"Café in English?", "Café au lait", "0", "0"}, {"2 + 2", "4", "0", "2"}, {"Smallest planet", "Mercury", "0", "0"})
 

@@ -122,7 +122,7 @@ Public Class StudyTests
 
             ' Typed and Enter.
             answer.Text = "paris"
-            Dim seen = Dialogs(Sub() Run(form, "txtAnswer_KeyPress", answer, New KeyPressEventArgs(ChrW(13))))
+            Dim seen = Dialogs(Sub() Run(form, "txtAnswer_KeyPress", answer, New KeyPressEventArgs(ControlChars.Cr)))
             Assert.StartsWith("Correct: ", seen.Single())
             Assert.Equal(1S, Card(1).timesRight)
             Assert.Equal(1S, Card(1).streak)
