@@ -217,7 +217,7 @@ Public Class stxUpdater
     End Sub
     Private Sub client_DownloadFileCompleted(ByVal sender As Object, ByVal e As ComponentModel.AsyncCompletedEventArgs)
         progressCallback.Invoke("Download Complete", 1)
-        If IO.File.Exists(localPath) Then
+        If e.Error Is Nothing AndAlso Not e.Cancelled AndAlso IO.File.Exists(localPath) Then
             completedCallback.Invoke()
         Else
             MsgBox(failedString, MsgBoxStyle.OkOnly, "Temjin - Update")

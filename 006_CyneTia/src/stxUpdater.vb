@@ -31,8 +31,8 @@ Friend Class stxUpdater
                     Dim answer As MsgBoxResult = Module1.MsgBox(ak(553460854), MsgBoxStyle.YesNo, ak(553461234))
                     If answer = MsgBoxResult.Yes Then
                         Dim filename As String = Application.StartupPath & ak(553461120) & IO.Path.GetFileName(info.updateURL)
-                        JC.Update.DownloadFile(info.updateURL, filename)
-                        If IO.File.Exists(filename) Then
+                        Dim downloaded As Boolean = JC.Update.DownloadFile(info.updateURL, filename)
+                        If downloaded AndAlso IO.File.Exists(filename) Then
                             Diagnostics.Process.Start(filename)
                             End
                         End If
