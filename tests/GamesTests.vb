@@ -169,6 +169,10 @@ Public Class GamesTests
             Assert.EndsWith("Shield Power: " & CStr(Field(form, "shieldPower")), shown.Last())
             Assert.Equal({78, 1}, Ints(Field(form, "tunnelSizeY"), Field(form, "totalGameDone")))
             Assert.Equal(1, CInt(Card(M.GetField("currentPos").GetValue(Nothing)).timesRight))
+            ' Each frame frees the one it replaces.
+            Dim frame As Image = Ctl(form, "gameArea").BackgroundImage
+            Run(form, "startDrawing")
+            Assert.Throws(Of ArgumentException)(Function() frame.Width)
         End Using
     End Sub
 

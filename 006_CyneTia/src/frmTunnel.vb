@@ -288,7 +288,8 @@ skipResizing2:
         Call drawShip(gameDrawHere)
         Call drawStats(gameDrawHere)
         Call drawLastStop(gameDrawHere)
-        '
+        gameDrawHere.Dispose()
+        If gameArea.BackgroundImage IsNot Nothing Then gameArea.BackgroundImage.Dispose()
         gameArea.BackgroundImage = bitMap1
     End Sub
     Private Sub drawLastStop(ByRef DrawWhere As System.Drawing.Graphics)
