@@ -107,6 +107,7 @@ Public Class StudyTests
         Assert.False(grade(decomposed, cv))
         SetG("accentNotRequired", True)
         Assert.True(grade(decomposed, cv))
+        Assert.True(grade("resume", cv))
         paris.extraSteps.Add(New CyneTia.extraStep("City of Light", CyneTia.extraType.extraCorrectAnswer))
         Assert.True(grade("city of light", paris))
     End Sub

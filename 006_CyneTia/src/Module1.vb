@@ -106,10 +106,10 @@ Partial Module Module1
 		correctAnswer = UCase(correctAnswer)
 		If theAccentNotRequired Then
 
-			' Both sides get the same normalization, so composed and decomposed forms of one
-			' letter compare equal.
-			studentAnswer = studentAnswer.Normalize(NormalizationForm.FormKC)
-			correctAnswer = correctAnswer.Normalize(NormalizationForm.FormKC)
+			' Both sides are decomposed and lose their combining marks, so an answer typed with,
+			' without or with other accents compares equal.
+			studentAnswer = RegularExpressions.Regex.Replace(studentAnswer.Normalize(NormalizationForm.FormD), "\p{Mn}", String.Empty)
+			correctAnswer = RegularExpressions.Regex.Replace(correctAnswer.Normalize(NormalizationForm.FormD), "\p{Mn}", String.Empty)
 		End If
 
 		tempC = stringDiffrence(correctAnswer, studentAnswer)
