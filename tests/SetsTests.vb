@@ -125,11 +125,20 @@ Public Class SetsTests
         Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
         Assert.Equal(1, Answered(Sub() form.GetType().GetMethod("frmStudy_FormClosing", F).Invoke(form, {form, closing})))
         Assert.False(closing.Cancel)
+        Assert.Contains("Venus", File.ReadAllText(setFile))
         ' New asks about the unsaved change; OK goes on and clears the set.
         Assert.Equal(1, Answered(Sub() Handler(form, "mnuNew_Click")))
         Assert.Equal(0S, Var("questionCount"))
         Run("openUnicode", setFile)
         AssertCards(Cards(0), {"Café in English?", "Coffee", "3", "0"}, Cards(2), Cards(3), {"Smallest planet", "Mercury", "0", "0"}, {"Hottest planet", "Venus", "0", "0"})
+        ' The set open on the list page, as Open and Add leave it: opening with a change unsaved asks too, and OK saves it first.
+        form.GetType().GetMethod("updateFileName", F).Invoke(form, {setFile})
+        Run("findNextQuestionToStudy")
+        CType(Member(form, "TabControl1"), TabControl).SelectedIndex = 1
+        TypeCard(form, "Ringed planet", "Saturn")
+        Handler(form, "btnAdd_Click")
+        Assert.Equal(1, Answered(Sub() form.GetType().GetMethod("loadStudyFile").Invoke(form, {setFile})))
+        Assert.Contains("Saturn", File.ReadAllText(setFile))
     End Sub
 
     <Fact>
@@ -160,7 +169,7 @@ Public Class SetsTests
         For Each sep In {vbTab, ","}
             Dim form = Study()
             Dim setFile = TempFile(If(sep = vbTab, "set.tsv", "set.csv"))
-            File.WriteAllText(setFile, """Paris, France""" & sep & "Capital of France?" & vbCrLf & "Coffee" & sep & "Café in English?" & vbCrLf & sep & "No answer" & vbCrLf)
+            File.WriteAllText(setFile, """Paris, France""" & sep & "Capital of France?" & sep & """Lyon" & sep & " France""" & vbCrLf & "Coffee" & sep & "Café in English?" & vbCrLf & sep & "No answer" & vbCrLf)
             Handler(form, "mnuImport_Click")
             Dim import As Form = Application.OpenForms("frmInportColumns")
             Answered(Sub() Handler(import, "btnBrowse_Click"), setFile)
@@ -168,9 +177,12 @@ Public Class SetsTests
             Assert.Equal("Question", grid(0, 0).Value)
             grid(0, 0).Value = "Correct Answer"
             grid(1, 0).Value = "Question"
+            grid(2, 0).Value = "Incorrect Answer"
             ' Browse marks the set as changed, so Import asks first.
             Assert.Equal(1, Answered(Sub() Handler(import, "btnImport_Click")))
             AssertCards(Cards(0), Cards(1))
+            ' A quoted separator in a later column comes back as the separator.
+            Assert.Equal("Lyon" & sep & " France", CType(Var("list"), Array).GetValue(1).extraSteps(0).text)
         Next
     End Sub
 

@@ -28,6 +28,7 @@ Public Class frmInportColumns
             If needToSave Then ans = MsgBox("There have been changes to the current deck. Do you want to save the changes before importing?" & vbCrLf & vbCrLf & "To save click OK (the question pool will still be kept intact). To ignore the changes click Cancel (the question pool will still be kept intact).", MsgBoxStyle.OkCancel)
 
             If ans = 1 Then
+                If needToSave Then autoSave()
                 Dim fileName As String = txtFile.Text
                 If fileName = String.Empty Then
                 Else
@@ -112,7 +113,7 @@ Public Class frmInportColumns
 
                         For j = 0 To arr.Length - 1
 
-                            arr(j) = arr(j).Replace(Chr(5), """"c)
+                            arr(j) = arr(j).Replace(Chr(5), vbTab)
 
                             ' "CORRECT ANSWER" must match exactly: "INCORRECT ANSWER" and "EXTRA
                             ' CORRECT ANSWER" contain it.
@@ -201,7 +202,7 @@ Public Class frmInportColumns
                     tmpQuestion = New question
 
                     For j = 0 To newArray.Length - 1
-
+                        newArray(j) = Replace(newArray(j), Chr(5), ",")
                         If DataGridView1(j, 0).Value.ToString.ToUpper.Contains("QUESTION") Then
                             tmpQuestion.questionText = newArray(j)
                         ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("INCORRECT ANSWER") Then

@@ -13,10 +13,11 @@ Partial Friend Class frmStudy
             Dim startPath As String = findBestPath()
             answer = 1
 
-            ' MsgBox returns 1 for OK and 2 for Cancel, so answer = 1 means continue; Cancel
-            ' leaves the current list loaded.
+            ' MsgBox returns 1 for OK and 2 for Cancel, so answer = 1 means save and continue;
+            ' Cancel leaves the current list loaded.
             If needToSave = True Then answer = MsgBox("Would you like to save your changes?", MsgBoxStyle.OkCancel)
             If answer = 1 Then
+                If needToSave Then autoSave()
                 ' get file name.
                 If e = "" Then
                     e = openDialog(startPath, "Open a file", Extension)
@@ -174,6 +175,7 @@ theEnd_mnuSaveAs_Click:
         Dim answer As Integer = 1
         If needToSave = True Then answer = MsgBox("Would you like to save your changes?", MsgBoxStyle.OkCancel)
         If answer = 1 Then
+            If needToSave Then autoSave()
             resetAll()
             txtQuestion.Text = ""
             studyNotes = ""
