@@ -78,7 +78,10 @@ Public Class PrintTests
             Assert.Equal(1, Field(form, "printQestionIndex"))
             Assert.True(Print(form, "prtMultipleChoice").Count > 1)
             Assert.Equal(1, Field(form, "printQestionIndex"))
-            Assert.True(Print(form, "prtMatching").Count > 1)
+            ' A second matching job, as after its preview, prints the header and answer column again.
+            Dim matching = Print(form, "prtMatching").Count
+            Assert.True(matching > 1)
+            Assert.Equal(matching, Print(form, "prtMatching").Count)
             Assert.Equal(1, Print(form, "prtAnswers").Count)
         End Using
     End Sub

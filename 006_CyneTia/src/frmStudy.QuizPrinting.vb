@@ -112,8 +112,9 @@ Partial Friend Class frmStudy
             End If
         Next
 
-        ' Back to 1 so the next job starts again with the header.
+        ' Back to 1 and the answer column so the next job starts again with the header.
         printQestionIndex = 1
+        pageSwitchQuestion = False
 
     End Sub
 
