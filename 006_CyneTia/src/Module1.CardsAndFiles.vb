@@ -234,7 +234,7 @@ Partial Module Module1
                 tempIndex = InStr(temp, text, rightWord)
             End If
 
-            If rightWord = String.Empty Then
+            If temp > 0 And rightWord = String.Empty Then
                 extract = Mid(text, temp + Len(leftWord))
             ElseIf temp > 0 And (tempIndex - temp - Len(leftWord)) > 0 Then
                 extract = Mid(text, temp + Len(leftWord), tempIndex - temp - Len(leftWord))
