@@ -50,7 +50,7 @@ Public Class NetworkTests
     End Sub
 
     ' Runs a handler while a timer answers the dialogs it opens: input boxes (plain Forms on Mono) get
-    ' the given texts in turn, message boxes Yes.
+    ' the given texts in turn, message boxes Yes, the program's own OK boxes are closed.
     Private Shared Function Answering(ByVal form As Form, ByVal handler As String, ParamArray texts As String()) As Integer
         Dim pending As New Queue(Of String)(texts), boxes As Integer = 0
         Using typist As New Timer With {.Interval = 100}
@@ -58,6 +58,7 @@ Public Class NetworkTests
                                         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                             If box.GetType().DeclaringType Is GetType(MessageBox) Then boxes += 1 : box.DialogResult = DialogResult.Yes
                                             If box.GetType() Is GetType(Form) Then box.Controls.OfType(Of TextBox)().First().Text = pending.Dequeue() : box.AcceptButton.PerformClick()
+                                            If box.GetType().Name = "frmCorrect" Then boxes += 1 : box.Close()
                                         Next
                                     End Sub
             typist.Start()
@@ -98,6 +99,13 @@ Public Class NetworkTests
             arrive("clientanswer*g1;Ada;" & asked.answer)
             Pump(Function() C(host, "txtQuestion").Text = "Game over! Winner: Ada: 1")
             host.Close()
+        End Using
+        ' A score screen left without a name stays a player's window: the next question shows.
+        Using main = Study("Capital of France", "Paris"), player = NewForm("frmTrivia")
+            player.Show()
+            Assert.Equal(2, Answering(player, "btnScoreScreen_Click_1", ""))
+            player.GetType().GetMethod("RD", Flags).Invoke(player, {"startquestion*Capital of France?"})
+            Assert.Equal("Capital of France?", C(player, "txtQuestion").Text)
         End Using
     End Sub
 

@@ -533,8 +533,6 @@ Public Class frmTrivia
     Dim ignoreSignals As Boolean = False
 
     Private Sub btnScoreScreen_Click_1(sender As Object, e As EventArgs) Handles btnScoreScreen.Click
-        ignoreSignals = True
-
         If lstServers.SelectedIndex = -1 Then
             Dim response As MsgBoxResult = MsgBox("The game has not been loaded. If there is a game loaded into the Study side you can choose to load it automatically. If not you will be send to the study module. You can return to this game by selecting 'Play trivia' from the 'Trivia' tab. Would you like to load the currently loaded trivia game?", _
                                                   MsgBoxStyle.YesNo, "Load File?")
@@ -565,6 +563,7 @@ Public Class frmTrivia
                         txtMaxQuestions.Visible = True
                         lblCover.Visible = False
 
+                        ignoreSignals = True
                         pnlScore.Visible = True
                         pnlScore.BringToFront()
                         lstScores.Visible = False
@@ -609,6 +608,7 @@ Public Class frmTrivia
                     Else
                         If Net.connected = True Then
 
+                            ignoreSignals = True
                             pnlScore.Visible = True
                             pnlScore.BringToFront()
                             lstScores.Visible = False
