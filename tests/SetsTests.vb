@@ -174,7 +174,7 @@ Public Class SetsTests
             Dim import As Form = Application.OpenForms("frmInportColumns")
             Answered(Sub() Handler(import, "btnBrowse_Click"), setFile)
             Dim grid As DataGridView = Member(import, "DataGridView1")
-            Assert.Equal("Question", grid(0, 0).Value)
+            Assert.Equal({"Question", "Lyon" & sep & " France"}, {grid(0, 0).Value, grid(2, 1).Value})
             grid(0, 0).Value = "Correct Answer"
             grid(1, 0).Value = "Question"
             grid(2, 0).Value = "Incorrect Answer"

@@ -202,7 +202,7 @@ Public Class frmInportColumns
                     tmpQuestion = New question
 
                     For j = 0 To newArray.Length - 1
-                        newArray(j) = Replace(newArray(j), Chr(5), ",")
+                        newArray(j) = newArray(j).Replace(Chr(5), ",")
                         If DataGridView1(j, 0).Value.ToString.ToUpper.Contains("QUESTION") Then
                             tmpQuestion.questionText = newArray(j)
                         ElseIf DataGridView1(j, 0).Value.ToString.ToUpper.Contains("INCORRECT ANSWER") Then
@@ -379,7 +379,7 @@ Public Class frmInportColumns
 
                         For Each var In arr
                             tmpCell = New DataGridViewTextBoxCell
-                            tmpCell.Value = var
+                            tmpCell.Value = var.Replace(Chr(5), vbTab)
                             tmpRow.Cells.Add(tmpCell)
                         Next var
 
@@ -441,7 +441,7 @@ Public Class frmInportColumns
 
                     For Each var In arr
                         tmpCell = New DataGridViewTextBoxCell
-                        tmpCell.Value = var
+                        tmpCell.Value = var.Replace(Chr(5), ",")
                         tmpRow.Cells.Add(tmpCell)
                     Next var
 
