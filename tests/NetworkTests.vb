@@ -181,5 +181,21 @@ Public Class NetworkTests
             Threading.Thread.Sleep(12000)
             Assert.Equal({newerUrl}, asked)
         End Using
+        ' A download that fails is not run as the installer: the failure is shown instead.
+        Dim ran As Boolean = False, boxes As Integer = 0
+        Using host As New Form, closer As New Timer With {.Interval = 100}
+            host.Show() ' the download reports back on this thread
+            AddHandler closer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().DeclaringType Is GetType(MessageBox)).ToList()
+                                            boxes += 1 : box.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            closer.Start()
+            Dim refused As String = "http://127.0.0.1:" & CoreClassesTests.FreePort() & "/setup.exe"
+            Dim updater As New CoreClasses.stxUpdater(refused, 25, Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()), Sub() Return)
+            updater.DownloadFile(refused, updater.localPath, Sub(text, progress) Return, Sub() ran = True)
+            Pump(Function() boxes > 0)
+        End Using
+        Assert.False(ran)
     End Sub
 End Class
