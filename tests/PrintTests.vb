@@ -71,13 +71,17 @@ Public Class PrintTests
             StartJob(form)
             Assert.Equal(20, Print(form, "prt3x5").Count) ' each card's front, then its back
 
-            ' A question that does not fit opens the next page instead of being skipped.
+            ' A question that does not fit opens the next page instead of being skipped. Every page keeps the
+            ' version the menu chose, so the answer key shows the header's.
+            form.GetType().GetField("globalTestVer", Flags).SetValue(form, 4242L)
             Dim fillIn = Print(form, "prtFillInTheBlank")
             Assert.True(fillIn.Count > 1)
             Assert.Equal(10, Rules(fillIn))
             Assert.Equal(1, Field(form, "printQestionIndex"))
+            Assert.Equal(4242L, Field(form, "globalTestVer"))
             Assert.True(Print(form, "prtMultipleChoice").Count > 1)
             Assert.Equal(1, Field(form, "printQestionIndex"))
+            Assert.Equal(4242L, Field(form, "globalTestVer"))
             ' A second matching job, as after its preview, prints the header and answer column again.
             Dim matching = Print(form, "prtMatching").Count
             Assert.True(matching > 1)

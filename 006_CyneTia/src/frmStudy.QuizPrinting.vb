@@ -151,11 +151,7 @@ Partial Friend Class frmStudy
         Dim indexArr(4) As Integer
         Dim offsetIndex As Integer = 0
 
-        ' Rnd() is in [0, 1), so Int(Rnd() * 100000) is 0 to 99999, and adding 1 gives 1 to
-        ' 100000.
-        globalTestVer = Int(Rnd() * 100000) + 1
-
-        ' The order is mixed once for the whole job by mnuMultipleChoice_Click.
+        ' The order and the version are chosen once for the whole job by mnuMultipleChoice_Click.
         qIndex = qIndexSheet
 
         If printQestionIndex = 1 Then
@@ -258,11 +254,8 @@ Partial Friend Class frmStudy
 
         Dim textSize As SizeF = TextRenderer.MeasureText(c.ar(-1384905916), printFont)
 
-        ' The order is mixed once for the whole job by mnuFillInBlank_Click.
+        ' The order and the version are chosen once for the whole job by mnuFillInBlank_Click.
         deck = qIndexSheet
-
-        ' 1 to 100000, on the same reasoning as in the multiple-choice test.
-        globalTestVer = Int(Rnd() * 100000) + 1
 
         If printQestionIndex = 1 Then
             splitLines = printMultiline(ev, c.ar(-1384905904), printFontBold, pos, ev.MarginBounds.Width, 0)
@@ -335,6 +328,8 @@ Partial Friend Class frmStudy
         printQestionIndex = 1
         ReDim qIndexSheet(3000)
         schuffleDeck(qIndexSheet)
+        ' 1 to 100000, on the same reasoning as in the multiple-choice test.
+        globalTestVer = Int(Rnd() * 100000) + 1
         Dim printPrevDia As PrintPreviewDialog = New PrintPreviewDialog()
 
         printPrevDia.Document = prtFillInTheBlank
@@ -353,6 +348,9 @@ Partial Friend Class frmStudy
         End If
 
         printQestionIndex = 1
+        ' Rnd() is in [0, 1), so Int(Rnd() * 100000) is 0 to 99999, and adding 1 gives 1 to
+        ' 100000. The test header and the answer key show this one number.
+        globalTestVer = Int(Rnd() * 100000) + 1
 
         ' schuffleDeck needs slots that hold no card number yet, so each job starts from new arrays.
         ReDim qIndexSheet(3000)
